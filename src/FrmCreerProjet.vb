@@ -1,0 +1,6 @@
+Imports Microsoft.Office.Interop
+''' <summary>
+''' Controls, layout and Dispose come from the designer-generated partial declaration.
+''' </summary>
+Public Class FrmCreerProjet
+End Class
