@@ -1271,8 +1271,8 @@ L0:     ValueListCount = A - 1
 
             If ToutConserver(CI) <> 0 Then
                 Trouve = False
-                For Each item In newvalue
-                    If item.unique = ToutConserver(CI) Then
+                For Each NoLien In Split(newvalue, Sep)
+                    If Val(NoLien) > 0 AndAlso MsApp.ActiveProject.Tasks(CLng(Val(NoLien))).UniqueID = ToutConserver(CI) Then
                         Trouve = True
                     End If
                 Next

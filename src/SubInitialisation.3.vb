@@ -319,4 +319,36 @@ Partial Module SubInitialisation
 
     End Sub
 
+    ''' <summary>
+    ''' Rebuilds the custom resource tables named by the resource views, in the same way as
+    ''' CreerTablesTaches; TaskTable is False, so these are resource tables and take resource fields.
+    ''' </summary>
+    Public Sub CreerTablesRessources()
+
+        With General.MsApp
+            'Creation de la table "Ressources Octroyées"
+            .TableEditEx(Langues.tabResOctroye, False, True, True, , .FieldConstantToFieldName(MSProject.PjField.pjResourceID), , "", 5, 1, False, True, 255, 1, , 1, , , False)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , .FieldConstantToFieldName(MSProject.PjField.pjResourceName), Langues.strNomRes, 30, 0, , True, 255, 1, , 1, , , True)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , .FieldConstantToFieldName(MSProject.PjField.pjResourceGroup), "", 8, 1, , True, 255, 1, , 1, , , False)
+            ' The subcontractor fields keep their own custom names, as their titles are empty.
+            .TableEditEx(Langues.tabResOctroye, False, , , , , General.NomST, "", 25, 0, , True, 255, 1, , 1, , , True)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , General.ContactST, "", 20, 0, , True, 255, 1, , 1, , , False)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , General.AdresseST, "", 30, 0, , True, 255, 1, , 1, , , True)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , General.TelST, "", 14, 0, , True, 255, 1, , 1, , , False)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , General.CelST, "", 14, 0, , True, 255, 1, , 1, , , False)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , General.MailST, "", 25, 0, , True, 255, 1, , 1, , , False)
+            .TableEditEx(Langues.tabResOctroye, False, , , , , General.ResMontantSC, Langues.strMontantBudgetaire, 15, 2, , True, 255, 1, , 1, , , False, False)
+
+            'Creation de la table "Inscrire les coûts budgétaires"
+            .TableEditEx(Langues.tabInscrireBudget, False, True, True, , .FieldConstantToFieldName(MSProject.PjField.pjResourceID), , "", 5, 1, False, True, 255, 1, , 1, , , False)
+            .TableEditEx(Langues.tabInscrireBudget, False, , , , , .FieldConstantToFieldName(MSProject.PjField.pjResourceName), Langues.strNomRes, 40, 0, , True, 255, 1, , 1, , , True)
+            .TableEditEx(Langues.tabInscrireBudget, False, , , , , .FieldConstantToFieldName(MSProject.PjField.pjResourceGroup), "", 8, 1, , True, 255, 1, , 1, , , False)
+            ' The budget amount is entered on the resource row; the cost column shows how the
+            ' assignments below it break that budget down.
+            .TableEditEx(Langues.tabInscrireBudget, False, , , , , General.ResMontantSC, Langues.strMontantBudgetaire, 15, 2, , True, 255, 1, , 1, , , False)
+            .TableEditEx(Langues.tabInscrireBudget, False, , , , , .FieldConstantToFieldName(MSProject.PjField.pjResourceCost), Langues.strBudgetVentile, 15, 2, , True, 255, 1, , 1, , , False, False)
+        End With
+
+    End Sub
+
 End Module

@@ -6,13 +6,6 @@ Option Explicit On
 Friend NotInheritable Class ThisRibbonCollection
 	Inherits Microsoft.Office.Tools.Ribbon.RibbonCollectionBase
 
-	<System.Diagnostics.DebuggerNonUserCodeAttribute()>
-	Friend ReadOnly Property RubanConstruction() As RubanConstruction
-		Get
-			Return Me.GetRibbon(Of RubanConstruction)()
-		End Get
-	End Property
-
 	Friend Sub New(ByVal factory As Microsoft.Office.Tools.Ribbon.RibbonFactory)
 		MyBase.New(factory)
 	End Sub

@@ -1,0 +1,39 @@
+Imports System.Globalization
+Imports System.Threading
+Imports MSProject = Microsoft.Office.Interop.MSProject
+Imports ConstructionHost
+
+''' <summary>The add-in started as the host starts it, in each language the host can run in.</summary>
+Public Class Demarrage
+
+    Friend Shared Function Demarrer(culture As String) As Construction_2017.RubanConstruction
+        Thread.CurrentThread.CurrentCulture = New CultureInfo(culture)
+        Thread.CurrentThread.CurrentUICulture = New CultureInfo(culture)
+        Hote.ChargerAddIn(New MSProject.Application)
+        Return Hote.Ruban()
+    End Function
+
+    <Fact>
+    Public Sub LeDemarrageEnFrancaisNActiveQueLesOutilsDeBase()
+        Dim ruban = Demarrer("fr-CA")
+
+        Assert.Equal("Créer classeur excel", ruban.Creerexcel.Label)
+        Assert.Equal("Réinitialiser", ruban.ReInit.Label)
+        Dim actifs = {ruban.Creerexcel, ruban.ImporterExcel, ruban.LiensConstruction, ruban.ShowDAView, ruban.NouveauDessin,
+                      ruban.SupprimerDessin, ruban.DessinRevise, ruban.Courriel, ruban.PlCourtTerme, ruban.Rapport,
+                      ruban.InscrireDIT, ruban.InscrireDODC, ruban.ProjetProprio, ruban.Inscrire, ruban.EnrgistrerMaJ,
+                      ruban.AnnulerMaJ, ruban.BtnBudget, ruban.BtnPrepVent, ruban.BtnVentClient, ruban.BtnPaiement,
+                      ruban.NoUnique, ruban.DateFin, ruban.ChaineLien, ruban.Verifier, ruban.VerifierDateInv, ruban.Comparer,
+                      ruban.Intervenants, ruban.BtnGabarit, ruban.BtnUniformat, ruban.RecalcDA, ruban.Parametre,
+                      ruban.ReInit, ruban.btnAide, ruban.BtnAPropos}.Where(Function(b) b.Enabled).Select(Function(b) b.Name)
+        Assert.Equal({"Parametre", "ReInit", "btnAide", "BtnAPropos"}, actifs)
+    End Sub
+
+    <Fact>
+    Public Sub LeDemarrageEnAnglaisDonneLesLibellesAnglais()
+        Dim ruban = Demarrer("en-US")
+
+        Assert.Equal("Create Excel Workbook", ruban.Creerexcel.Label)
+        Assert.Equal("Settings", ruban.Parametre.Label)
+    End Sub
+End Class
