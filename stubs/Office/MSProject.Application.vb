@@ -21,7 +21,7 @@ Namespace Microsoft.Office.Interop.MSProject
         Public Event WindowBeforeViewChange(Window As Window, prevView As View, newView As View, projectHasViewWindow As Boolean, Info As EventInfo)
         Public Event ProjectBeforeResourceNew(pj As Project, ByRef Cancel As Boolean)
 
-        Private ReadOnly _projects As New Projects(Me)
+        Private ReadOnly _projects As New Projects()
         Private _active As Project
         Private _calculation As PjCalculation = PjCalculation.pjAutomatic
         Private _newCount As Integer

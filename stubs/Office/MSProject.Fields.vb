@@ -9,6 +9,10 @@ Namespace Microsoft.Office.Interop.MSProject
     Friend Module Fld
         Friend Const ResourceBase As Integer = 205520896
 
+        Friend Function Same(a As String, b As String) As Boolean
+            Return String.Equals(a, b, StringComparison.OrdinalIgnoreCase)
+        End Function
+
         Friend Function Given(o As Object) As Boolean
             Return o IsNot Nothing AndAlso Not TypeOf o Is Global.System.Reflection.Missing
         End Function

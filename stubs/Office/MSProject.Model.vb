@@ -7,30 +7,42 @@ Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.MSProject
 
-    Public Class Projects
+    ' Project's collections: an item by 1-based position or by name, Count, For Each.
+    Public MustInherit Class ListBase(Of T As Class)
         Implements IEnumerable
-        Private ReadOnly App As Application
-        Friend ReadOnly List As New List(Of Project)
-        Friend Sub New(app As Application)
-            Me.App = app
-        End Sub
-        Default Public ReadOnly Property Item(Index As Object) As Project
+        Friend MustOverride Function Items() As List(Of T)
+        Friend MustOverride Function Named(x As T, name As String) As Boolean
+        Default Public ReadOnly Property Item(Index As Object) As T
             Get
+                Dim l = Items()
                 If TypeOf Index Is String Then
-                    Dim p = List.Find(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If p Is Nothing Then Throw New ArgumentException("No open project is named " & CStr(Index))
-                    Return p
+                    Dim r = l.Find(Function(x) Named(x, CStr(Index)))
+                    If r Is Nothing Then Throw New ArgumentException("""" & CStr(Index) & """ is not in " & GetType(T).Name & "s.")
+                    Return r
                 End If
-                Return List(CInt(Index) - 1)
+                Dim i = CInt(Index)
+                If i < 1 OrElse i > l.Count Then Throw New ArgumentException("There is no " & GetType(T).Name & " " & i & ".")
+                Return l(i - 1)
             End Get
         End Property
         Public ReadOnly Property Count As Integer
             Get
-                Return List.Count
+                Return Items().Count
             End Get
         End Property
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.ToList().GetEnumerator()
+            Return Items().ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Projects
+        Inherits ListBase(Of Project)
+        Friend ReadOnly List As New List(Of Project)
+        Friend Overrides Function Items() As List(Of Project)
+            Return List
+        End Function
+        Friend Overrides Function Named(x As Project, name As String) As Boolean
+            Return Same(x.Name, name) OrElse Same(x.FullName, name)
         End Function
     End Class
 
@@ -286,23 +298,24 @@ Namespace Microsoft.Office.Interop.MSProject
             Return ResourceList.Find(Function(r) String.Equals(r.Name, name, StringComparison.OrdinalIgnoreCase))
         End Function
 
-        '--- working time: Monday-Friday (WeekDays' Working), HoursPerDay hours from DefaultStartTime
-        Private Function DayStart(d As Date) As Date
-            Return d.Date + _startTime.TimeOfDay
+        '--- working time: Monday-Friday (WeekDays' Working), HoursPerDay hours a day from
+        ' DefaultStartTime; when DefaultFinishTime leaves more room, the day is split in two
+        ' halves with the break in the middle (8:00-12:00 and 13:00-17:00 for 8 hours).
+        Friend Function Windows(d As Date) As (S As Date, E As Date)()
+            Return If(WorkingDays(d.DayOfWeek), DayWindows(d), {})
         End Function
-        Private Function DayEnd(d As Date) As Date
-            Return DayStart(d).AddHours(_hoursPerDay)
-        End Function
-        Private Function Working(d As Date) As Boolean
-            Return WorkingDays(d.DayOfWeek)
+        Friend Function DayWindows(d As Date) As (S As Date, E As Date)()
+            Dim s = d.Date + _startTime.TimeOfDay, f = d.Date + _finishTime.TimeOfDay
+            Dim day = _hoursPerDay * 60
+            If (f - s).TotalMinutes > day Then Return {(s, s.AddMinutes(day / 2)), (f.AddMinutes(-day / 2), f)}
+            Return {(s, s.AddMinutes(day))}
         End Function
         ' The first working moment at or after t.
         Friend Function NormStart(t As Date) As Date
             For k = 0 To 3700
-                If Working(t) Then
-                    If t < DayStart(t) Then Return DayStart(t)
-                    If t < DayEnd(t) Then Return t
-                End If
+                For Each w In Windows(t)
+                    If t < w.E Then Return If(t > w.S, t, w.S)
+                Next
                 t = t.Date.AddDays(1)
             Next
             Throw New InvalidOperationException("The calendar has no working time.")
@@ -310,10 +323,9 @@ Namespace Microsoft.Office.Interop.MSProject
         ' The last working moment at or before t.
         Friend Function NormFinish(t As Date) As Date
             For k = 0 To 3700
-                If Working(t) Then
-                    If t > DayEnd(t) Then Return DayEnd(t)
-                    If t > DayStart(t) Then Return t
-                End If
+                For Each w In Windows(t).Reverse()
+                    If t > w.S Then Return If(t < w.E, t, w.E)
+                Next
                 t = t.Date.AddMinutes(-1)
             Next
             Throw New InvalidOperationException("The calendar has no working time.")
@@ -324,16 +336,20 @@ Namespace Microsoft.Office.Interop.MSProject
             If m > 0 Then
                 t = NormStart(t)
                 Do
-                    Dim avail = (DayEnd(t) - t).TotalMinutes
+                    Dim tt = t
+                    Dim w = Windows(t).First(Function(x) x.S <= tt AndAlso tt < x.E)
+                    Dim avail = (w.E - t).TotalMinutes
                     If m <= avail Then Return t.AddMinutes(m)
-                    m -= avail : t = NormStart(DayEnd(t))
+                    m -= avail : t = NormStart(w.E)
                 Loop
             End If
             m = -m : t = NormFinish(t)
             Do
-                Dim avail = (t - DayStart(t)).TotalMinutes
+                Dim tt = t
+                Dim w = Windows(t).First(Function(x) x.S < tt AndAlso tt <= x.E)
+                Dim avail = (t - w.S).TotalMinutes
                 If m <= avail Then Return t.AddMinutes(-m)
-                m -= avail : t = NormFinish(DayStart(t))
+                m -= avail : t = NormFinish(w.S)
             Loop
         End Function
         ' Working minutes from a to b (negative when b is earlier).
@@ -342,10 +358,10 @@ Namespace Microsoft.Office.Interop.MSProject
             Dim total = 0.0
             Dim d = a.Date
             While d <= b.Date
-                If Working(d) Then
-                    Dim lo = If(a > DayStart(d), a, DayStart(d)), hi = If(b < DayEnd(d), b, DayEnd(d))
+                For Each w In Windows(d)
+                    Dim lo = If(a > w.S, a, w.S), hi = If(b < w.E, b, w.E)
                     If hi > lo Then total += (hi - lo).TotalMinutes
-                End If
+                Next
                 d = d.AddDays(1)
             End While
             Return Math.Round(total, 3)
@@ -509,6 +525,7 @@ Namespace Microsoft.Office.Interop.MSProject
                     Dim kids = Enumerable.Range(i + 1, n - i - 1).Where(Function(k) parent(k) = i).ToList()
                     total(i) = kids.Min(Function(k) total(k)) : free(i) = kids.Min(Function(k) free(k))
                     t.F(PjField.pjTaskDuration) = WorkBetween(es(i), ef(i))
+                    t.F(PjField.pjTaskEstimated) = kids.Any(Function(k) CBool(If(TaskList(k).Raw(PjField.pjTaskEstimated), False)))
                 Else
                     total(i) = WorkBetween(ef(i), lf(i))
                     Dim fs = WorkBetween(ef(i), pf)
@@ -659,7 +676,7 @@ Namespace Microsoft.Office.Interop.MSProject
                     SetResourceNames(If(Given(v), CStr(v), ""))
                 Case PjField.pjTaskDuration
                     F(fld) = Math.Max(0, Pj.ParseDuration(v, 0))
-                    F(PjField.pjTaskEstimated) = TypeOf v Is String AndAlso CStr(v).Trim().EndsWith("?")
+                    If TypeOf v Is String Then F(PjField.pjTaskEstimated) = CStr(v).Trim().EndsWith("?")
                 Case PjField.pjTaskStart
                     Dim d = Parse("Date", v, Pj, app, fromText)
                     If d Is Nothing Then Throw New ArgumentException("Start cannot be NA.")
@@ -1109,34 +1126,18 @@ Namespace Microsoft.Office.Interop.MSProject
 
     ' A fixed list of tasks (children, links, selection) or, with no list, the project's tasks.
     Public Class Tasks
-        Implements IEnumerable
+        Inherits ListBase(Of Task)
         Private ReadOnly Pj As Project
         Private ReadOnly Fixed As List(Of Task)
         Friend Sub New(pj As Project, fixed As List(Of Task))
             Me.Pj = pj : Me.Fixed = fixed
         End Sub
-        Friend ReadOnly Property List As List(Of Task)
-            Get
-                Return If(Fixed, Pj.TaskList)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Object) As Task
-            Get
-                If TypeOf Index Is String Then
-                    Dim t = List.Find(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If t Is Nothing Then Throw New ArgumentException("There is no task named """ & CStr(Index) & """.")
-                    Return t
-                End If
-                Dim i = CInt(Index)
-                If i < 1 OrElse i > List.Count Then Throw New ArgumentException("There is no task " & i & ".")
-                Return List(i - 1)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
+        Friend Overrides Function Items() As List(Of Task)
+            Return If(Fixed, Pj.TaskList)
+        End Function
+        Friend Overrides Function Named(x As Task, name As String) As Boolean
+            Return Same(x.Name, name)
+        End Function
         ' A new task (before the task with ID Before, else last), at the level of the task it
         ' pushes down (else of the last task); ProjectBeforeTaskNew may cancel it.
         Public Function Add(Optional Name As Object = Nothing, Optional Before As Object = Nothing) As Task
@@ -1157,9 +1158,6 @@ Namespace Microsoft.Office.Interop.MSProject
             Pj.App.TaskNew(Pj, t.ID)
             Pj.App.Changed(Pj)
             Return t
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.ToList().GetEnumerator()
         End Function
     End Class
 
@@ -1236,38 +1234,21 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class Resources
-        Implements IEnumerable
+        Inherits ListBase(Of Resource)
         Private ReadOnly Pj As Project
         Private ReadOnly Fixed As List(Of Resource)
         Friend Sub New(pj As Project, fixed As List(Of Resource))
             Me.Pj = pj : Me.Fixed = fixed
         End Sub
-        Private ReadOnly Property List As List(Of Resource)
-            Get
-                Return If(Fixed, Pj.ResourceList)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Object) As Resource
-            Get
-                If TypeOf Index Is String Then
-                    Dim r = List.Find(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If r Is Nothing Then Throw New ArgumentException("There is no resource named """ & CStr(Index) & """.")
-                    Return r
-                End If
-                Dim i = CInt(Index)
-                If i < 1 OrElse i > List.Count Then Throw New ArgumentException("There is no resource " & i & ".")
-                Return List(i - 1)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
+        Friend Overrides Function Items() As List(Of Resource)
+            Return If(Fixed, Pj.ResourceList)
+        End Function
+        Friend Overrides Function Named(x As Resource, name As String) As Boolean
+            Return Same(x.Name, name)
+        End Function
         ' A new resource; ProjectBeforeResourceNew may cancel it.
         Public Function Add(Optional Name As Object = Nothing, Optional Before As Object = Nothing) As Resource
             If Fixed IsNot Nothing Then Throw New NotSupportedException("Resources can only be added to a project's Resources.")
-            If Given(Name) AndAlso CStr(Name) Is Nothing Then Throw New ArgumentException("A resource needs a name.")
             If Not Pj.App.BeforeResourceNew(Pj) Then Return Nothing
             Dim r As New Resource(Pj) With {.Uid = Pj.NextResourceUid}
             Pj.NextResourceUid += 1
@@ -1275,9 +1256,6 @@ Namespace Microsoft.Office.Interop.MSProject
             Dim pos = If(Given(Before), Math.Max(0, Math.Min(CInt(Before) - 1, Pj.ResourceList.Count)), Pj.ResourceList.Count)
             Pj.ResourceList.Insert(pos, r)
             Return r
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.ToList().GetEnumerator()
         End Function
     End Class
 
@@ -1357,23 +1335,16 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class TaskDependencies
-        Implements IEnumerable
+        Inherits ListBase(Of TaskDependency)
         Private ReadOnly List As List(Of TaskDependency)
         Friend Sub New(list As List(Of TaskDependency))
             Me.List = list
         End Sub
-        Default Public ReadOnly Property Item(Index As Object) As TaskDependency
-            Get
-                Return List(CInt(Index) - 1)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
+        Friend Overrides Function Items() As List(Of TaskDependency)
+            Return List
+        End Function
+        Friend Overrides Function Named(x As TaskDependency, name As String) As Boolean
+            Return False
         End Function
     End Class
 
@@ -1446,8 +1417,7 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
     End Class
 
-    '--- the project calendar: working weekdays, each one shift of HoursPerDay hours from
-    ' DefaultStartTime, shown as two shifts of half a day each ("HH:mm").
+    '--- the project calendar: working weekdays and their two shifts ("HH:mm").
     Public Class Calendar
         Private ReadOnly Pj As Project
         Friend Sub New(pj As Project)
@@ -1465,20 +1435,18 @@ Namespace Microsoft.Office.Interop.MSProject
         End Property
     End Class
 
+    ' 1 = Sunday ... 7 = Saturday (PjWeekday).
     Public Class WeekDays
-        Implements IEnumerable
+        Inherits ListBase(Of WeekDay)
         Private ReadOnly Pj As Project
         Friend Sub New(pj As Project)
             Me.Pj = pj
         End Sub
-        ' 1 = Sunday ... 7 = Saturday (PjWeekday).
-        Default Public ReadOnly Property Item(Index As Object) As WeekDay
-            Get
-                Return New WeekDay(Pj, CInt(Index) - 1)
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Enumerable.Range(0, 7).Select(Function(i) New WeekDay(Pj, i)).ToList().GetEnumerator()
+        Friend Overrides Function Items() As List(Of WeekDay)
+            Return Enumerable.Range(0, 7).Select(Function(i) New WeekDay(Pj, i)).ToList()
+        End Function
+        Friend Overrides Function Named(x As WeekDay, name As String) As Boolean
+            Return False
         End Function
     End Class
 
@@ -1513,8 +1481,11 @@ Namespace Microsoft.Office.Interop.MSProject
         Friend Sub New(pj As Project, half As Integer)
             Me.Pj = pj : Me.Half = half
         End Sub
+        ' The day's two working periods (one period is shown as two halves).
         Private Function At(k As Integer) As String
-            Return CDate(Pj.DefaultStartTime).AddHours(CDbl(Pj.HoursPerDay) * k / 2).ToString("HH:mm", CultureInfo.InvariantCulture)
+            Dim w = Pj.DayWindows(Date.Today)
+            Dim t = If(w.Length = 2, If(k = 0, w(0).S, If(k = 2, w(1).E, If(Half = 0, w(0).E, w(1).S))), w(0).S.AddMinutes(CDbl(Pj.HoursPerDay) * 30 * k))
+            Return t.ToString("HH:mm", CultureInfo.InvariantCulture)
         End Function
         Public Property Start As Object
             Get

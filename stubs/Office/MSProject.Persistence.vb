@@ -86,13 +86,14 @@ Namespace Microsoft.Office.Interop.MSProject
                     New XAttribute("showSummary", g.ShowSummary), New XAttribute("assignments", g.GroupAssignments),
                     g.GroupCriteria.List.Select(Function(c) New XElement("Criterion", New XAttribute("field", c.FieldName), New XAttribute("ascending", c.Ascending),
                         New XAttribute("assignment", c.Assignment), c.Format.Select(Function(o) New XElement("Format", Enc(o)))))))),
-                New XElement("Views", pj.ViewList.Select(Function(v) New XElement("View", New XAttribute("name", v.Name), New XAttribute("single", TypeOf v Is ViewSingle), Simple(v)))))
+                New XElement("Views", pj.ViewList.Select(Function(v) New XElement("View", New XAttribute("name", v.Name), New XAttribute("single", TypeOf v Is ViewSingle), Simple(v)))),
+                New XElement("Options", pj.App.Options.Select(Function(kv) New XElement("Option", New XAttribute("name", kv.Key), kv.Value.Select(Function(o) New XElement("V", Enc(o)))))))
             Dim dir = IO.Path.GetDirectoryName(file)
             If dir <> "" Then IO.Directory.CreateDirectory(dir)
             root.Save(file)
         End Sub
 
-        Friend Sub Load(pj As Project, file As String)
+        Friend Sub Load(pj As Project, file As String, Optional withOptions As Boolean = True)
             Dim root = XElement.Load(file)
             If root.Name <> "MSProjectFile" Then Throw New IO.InvalidDataException("""" & file & """ is not a project file.")
             Dim p = root.Element("Project")
@@ -169,6 +170,9 @@ Namespace Microsoft.Office.Interop.MSProject
                 ReadSimple(e, v)
                 pj.ViewList.Add(v)
             Next
+            For Each e In If(withOptions, root.Element("Options").Elements(), Enumerable.Empty(Of XElement)())
+                pj.App.Options(CStr(e.Attribute("name"))) = e.Elements().Select(Function(x) Dec(x)).ToArray()
+            Next
             pj.Schedule()
         End Sub
 
@@ -176,7 +180,7 @@ Namespace Microsoft.Office.Interop.MSProject
         ' after it, are copied in before row `at`, with their links and (by name) resources.
         Friend Function Insert(pj As Project, file As String, at As Integer) As Task
             Dim src As New Project(pj.App, IO.Path.GetFileName(file))
-            Load(src, file)
+            Load(src, file, False)
             Dim pos = Math.Max(0, Math.Min(at - 1, pj.TaskList.Count))
             Dim baseLevel = If(pos < pj.TaskList.Count, pj.TaskList(pos).Level, If(pj.TaskList.Count = 0, 1, pj.TaskList.Last().Level))
             Dim head As New Task(pj) With {.Uid = pj.NextTaskUid, .Level = baseLevel}

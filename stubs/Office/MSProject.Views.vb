@@ -41,49 +41,39 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class Views
-        Implements IEnumerable
+        Inherits ListBase(Of View)
         Protected ReadOnly Pj As Project
         Friend Sub New(pj As Project)
             Me.Pj = pj
         End Sub
-        Friend Function Find(index As Object) As View
-            If TypeOf index Is View Then Return CType(index, View)
-            Dim v = If(TypeOf index Is String, Pj.FindView(CStr(index)), Pj.ViewList(CInt(index) - 1))
-            If v Is Nothing Then Throw New ArgumentException("The view " & CStr(index) & " does not exist.")
-            Return v
+        Friend Overrides Function Items() As List(Of View)
+            Return Pj.ViewList
         End Function
-        Default Public ReadOnly Property Item(Index As Object) As View
-            Get
-                Return Find(Index)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Pj.ViewList.Count
-            End Get
-        End Property
+        Friend Overrides Function Named(x As View, name As String) As Boolean
+            Return Same(x.Name, name)
+        End Function
+        Friend Function Find(index As Object) As View
+            Return If(TypeOf index Is View, CType(index, View), Item(index))
+        End Function
         Public Function Copy(Source As Object, NewName As String) As View
             If Pj.FindView(NewName) IsNot Nothing Then Throw New ArgumentException("The view " & NewName & " already exists.")
             Dim v = Find(Source).CopyAs(NewName)
             Pj.ViewList.Add(v)
             Return v
         End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Pj.ViewList.ToList().GetEnumerator()
-        End Function
     End Class
 
     Public Class ViewsSingle
         Inherits Views
-        Implements IEnumerable
         Friend Sub New(pj As Project)
             MyBase.New(pj)
         End Sub
+        Friend Overrides Function Items() As List(Of View)
+            Return Pj.ViewList.Where(Function(v) TypeOf v Is ViewSingle).ToList()
+        End Function
         Default Public Shadows ReadOnly Property Item(Index As Object) As ViewSingle
             Get
-                Dim v = TryCast(Find(Index), ViewSingle)
-                If v Is Nothing Then Throw New ArgumentException("The view " & CStr(Index) & " is not a single view.")
-                Return v
+                Return CType(MyBase.Item(Index), ViewSingle)
             End Get
         End Property
         Public Function Add(Name As String, Screen As PjViewScreen, Optional ShowInMenu As Object = Nothing, Optional Table As Object = Nothing, Optional Filter As Object = Nothing,
@@ -96,9 +86,6 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
         Public Shadows Function Copy(Source As Object, NewName As String) As ViewSingle
             Return CType(MyBase.Copy(Source, NewName), ViewSingle)
-        End Function
-        Public Shadows Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Pj.ViewList.OfType(Of ViewSingle)().ToList().GetEnumerator()
         End Function
     End Class
 
@@ -137,20 +124,13 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class TableFields
-        Implements IEnumerable
+        Inherits ListBase(Of TableField)
         Friend ReadOnly List As New List(Of TableField)
-        Default Public ReadOnly Property Item(Index As Object) As TableField
-            Get
-                Return List(CInt(Index) - 1)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
+        Friend Overrides Function Items() As List(Of TableField)
+            Return List
+        End Function
+        Friend Overrides Function Named(x As TableField, name As String) As Boolean
+            Return Same(x.FieldName, name)
         End Function
     End Class
 
@@ -178,29 +158,16 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class Tables
-        Implements IEnumerable
+        Inherits ListBase(Of Table)
         Private ReadOnly Pj As Project, IsTask As Boolean
         Friend Sub New(pj As Project, isTask As Boolean)
             Me.Pj = pj : Me.IsTask = isTask
         End Sub
-        Private Function List() As List(Of Table)
-            Return Pj.Tables.Where(Function(t) t.IsTask = IsTask).ToList()
+        Friend Overrides Function Items() As List(Of Table)
+            Return Pj.Tables.Where(Function(x) x.IsTask = IsTask).ToList()
         End Function
-        Default Public ReadOnly Property Item(Index As Object) As Table
-            Get
-                If Not TypeOf Index Is String Then Return List()(CInt(Index) - 1)
-                Dim t = List().Find(Function(x) x.Name.Equals(CStr(Index), StringComparison.OrdinalIgnoreCase))
-                If t Is Nothing Then Throw New ArgumentException("The table " & CStr(Index) & " does not exist.")
-                Return t
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List().Count
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List().GetEnumerator()
+        Friend Overrides Function Named(x As Table, name As String) As Boolean
+            Return Same(x.Name, name)
         End Function
     End Class
 
@@ -220,29 +187,16 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class Filters
-        Implements IEnumerable
+        Inherits ListBase(Of Filter)
         Private ReadOnly Pj As Project, IsTask As Boolean
         Friend Sub New(pj As Project, isTask As Boolean)
             Me.Pj = pj : Me.IsTask = isTask
         End Sub
-        Private Function List() As List(Of Filter)
-            Return Pj.FilterList.Where(Function(f) f.IsTask = IsTask).ToList()
+        Friend Overrides Function Items() As List(Of Filter)
+            Return Pj.FilterList.Where(Function(x) x.IsTask = IsTask).ToList()
         End Function
-        Default Public ReadOnly Property Item(Index As Object) As Filter
-            Get
-                If Not TypeOf Index Is String Then Return List()(CInt(Index) - 1)
-                Dim f = List().Find(Function(x) x.Name.Equals(CStr(Index), StringComparison.OrdinalIgnoreCase))
-                If f Is Nothing Then Throw New ArgumentException("The filter " & CStr(Index) & " does not exist.")
-                Return f
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List().Count
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List().GetEnumerator()
+        Friend Overrides Function Named(x As Filter, name As String) As Boolean
+            Return Same(x.Name, name)
         End Function
     End Class
 
@@ -299,18 +253,14 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class GroupCriteria
-        Implements IEnumerable
+        Inherits ListBase(Of GroupCriterion)
         Friend ReadOnly List As New List(Of GroupCriterion)
-        Default Public ReadOnly Property Item(Index As Object) As GroupCriterion
-            Get
-                Return List(CInt(Index) - 1)
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
+        Friend Overrides Function Items() As List(Of GroupCriterion)
+            Return List
+        End Function
+        Friend Overrides Function Named(x As GroupCriterion, name As String) As Boolean
+            Return Same(x.FieldName, name)
+        End Function
         Public Function Add(FieldName As String, Optional Ascending As Object = Nothing, Optional FontName As Object = Nothing, Optional FontSize As Object = Nothing,
                             Optional FontBold As Object = Nothing, Optional FontItalic As Object = Nothing, Optional FontUnderLine As Object = Nothing,
                             Optional FontColor As Object = Nothing, Optional CellColor As Object = Nothing, Optional Pattern As Object = Nothing, Optional GroupOn As Object = Nothing,
@@ -321,9 +271,6 @@ Namespace Microsoft.Office.Interop.MSProject
             c.Format = {FontName, FontSize, FontBold, FontItalic, FontUnderLine, FontColor, CellColor, Pattern, GroupOn, StartAt, GroupInterval}.Select(Function(o) If(Given(o), o, Nothing)).ToArray()
             List.Add(c)
             Return c
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
         End Function
     End Class
 
@@ -347,36 +294,23 @@ Namespace Microsoft.Office.Interop.MSProject
     End Class
 
     Public Class Groups
-        Implements IEnumerable
+        Inherits ListBase(Of Group)
         Private ReadOnly Pj As Project, IsTask As Boolean
         Friend Sub New(pj As Project, isTask As Boolean)
             Me.Pj = pj : Me.IsTask = isTask
         End Sub
-        Private Function List() As List(Of Group)
-            Return Pj.GroupList.Where(Function(g) g.IsTask = IsTask).ToList()
+        Friend Overrides Function Items() As List(Of Group)
+            Return Pj.GroupList.Where(Function(x) x.IsTask = IsTask).ToList()
         End Function
-        Default Public ReadOnly Property Item(Index As Object) As Group
-            Get
-                If Not TypeOf Index Is String Then Return List()(CInt(Index) - 1)
-                Dim g = List().Find(Function(x) x.Name.Equals(CStr(Index), StringComparison.OrdinalIgnoreCase))
-                If g Is Nothing Then Throw New ArgumentException("The group " & CStr(Index) & " does not exist.")
-                Return g
-            End Get
-        End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List().Count
-            End Get
-        End Property
+        Friend Overrides Function Named(x As Group, name As String) As Boolean
+            Return Same(x.Name, name)
+        End Function
         Public Function Add(Name As String, FieldName As String) As Group
-            If List().Exists(Function(x) x.Name.Equals(Name, StringComparison.OrdinalIgnoreCase)) Then Throw New ArgumentException("The group " & Name & " already exists.")
+            If Items().Exists(Function(x) Same(x.Name, Name)) Then Throw New ArgumentException("The group " & Name & " already exists.")
             Dim g As New Group(Pj, Name, IsTask)
             g.GroupCriteria.Add(FieldName)
             Pj.GroupList.Add(g)
             Return g
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List().GetEnumerator()
         End Function
     End Class
 

@@ -6,16 +6,22 @@ Imports ConstructionHost
 ''' <summary>The add-in started as the host starts it, in each language the host can run in.</summary>
 Public Class Demarrage
 
-    Friend Shared Function Demarrer(culture As String) As Construction_2017.RubanConstruction
+    ''' <summary>
+    ''' Starts the add-in in a new host. The test keeps the host's Application, as the host does:
+    ''' the add-in's modules are touched only once it has started.
+    ''' </summary>
+    Friend Shared Function Demarrer(culture As String) As MSProject.Application
         Thread.CurrentThread.CurrentCulture = New CultureInfo(culture)
         Thread.CurrentThread.CurrentUICulture = New CultureInfo(culture)
-        Hote.ChargerAddIn(New MSProject.Application)
-        Return Hote.Ruban()
+        Dim app As New MSProject.Application
+        Hote.ChargerAddIn(app)
+        Return app
     End Function
 
     <Fact>
     Public Sub LeDemarrageEnFrancaisNActiveQueLesOutilsDeBase()
-        Dim ruban = Demarrer("fr-CA")
+        Demarrer("fr-CA")
+        Dim ruban = Hote.Ruban()
 
         Assert.Equal("Créer classeur excel", ruban.Creerexcel.Label)
         Assert.Equal("Réinitialiser", ruban.ReInit.Label)
@@ -31,7 +37,8 @@ Public Class Demarrage
 
     <Fact>
     Public Sub LeDemarrageEnAnglaisDonneLesLibellesAnglais()
-        Dim ruban = Demarrer("en-US")
+        Demarrer("en-US")
+        Dim ruban = Hote.Ruban()
 
         Assert.Equal("Create Excel Workbook", ruban.Creerexcel.Label)
         Assert.Equal("Settings", ruban.Parametre.Label)
