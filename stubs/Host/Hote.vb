@@ -32,11 +32,21 @@ Public NotInheritable Class Hote
         Return Construction_2017.Globals.Ribbons.RubanConstruction
     End Function
 
+    ''' <summary>
+    ''' Starts as Project does: a blank project is there before the add-in loads; the file named on
+    ''' the command line is opened once the add-in runs.
+    ''' </summary>
+    Public Shared Function Ouvrir(args As String()) As FenetrePrincipale
+        Dim app As New MSProject.Application
+        app.NewProjectFile()
+        ChargerAddIn(app)
+        If args.Length > 0 Then app.FileOpenEx(IO.Path.GetFullPath(args(0)))
+        Return New FenetrePrincipale(app, Ruban())
+    End Function
+
     <STAThread>
     Public Shared Sub Main(args As String())
         Application.EnableVisualStyles()
-        Dim app As New MSProject.Application
-        ChargerAddIn(app)
-        Ruban()
+        Application.Run(Ouvrir(args))
     End Sub
 End Class

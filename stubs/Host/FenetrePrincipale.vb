@@ -1,0 +1,206 @@
+' Stand-in for Microsoft Project's main window: the add-in's ribbon tab as groups of buttons, a
+' File menu, a grid of the active project's tasks (the rows and columns of the current view) and a
+' status line with the current view, table and filter.
+Imports MSProject = Microsoft.Office.Interop.MSProject
+Imports Microsoft.Office.Tools.Ribbon
+
+Public Class FenetrePrincipale
+    Inherits Form
+
+    Private ReadOnly MsApp As MSProject.Application
+    Private ReadOnly Boutons As New Dictionary(Of Button, RibbonControl)
+    Private ReadOnly Bulles As New ToolTip
+    Private ReadOnly Grille As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
+                                                      .SelectionMode = DataGridViewSelectionMode.CellSelect, .RowHeadersWidth = 24}
+    Private ReadOnly Etat As New ToolStripStatusLabel
+    Private Remplissage As Boolean
+
+    ' Columns every grid shows first; the current table's columns follow.
+    Private Shared ReadOnly ColonnesFixes As MSProject.PjField() = {MSProject.PjField.pjTaskID, MSProject.PjField.pjTaskName, MSProject.PjField.pjTaskDuration,
+        MSProject.PjField.pjTaskStart, MSProject.PjField.pjTaskFinish, MSProject.PjField.pjTaskPredecessors, MSProject.PjField.pjTaskResourceNames}
+
+    Public Sub New(app As MSProject.Application, ruban As RibbonBase)
+        MsApp = app
+        Text = "Construction"
+        Width = 1200 : Height = 700
+        Dim onglet = ruban.Tabs(0)
+        Dim bande As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
+        For Each groupe In onglet.Groups
+            ' Buttons in columns of three, as a ribbon group lays them out.
+            Dim cadre As New GroupBox With {.Text = groupe.Label}
+            Dim x = 6, largeur = 0
+            For i = 0 To groupe.Items.Count - 1
+                Dim b = CreerBouton(groupe.Items(i))
+                b.Text = groupe.Items(i).Label
+                b.Location = New Drawing.Point(x, 18 + (i Mod 3) * 28)
+                cadre.Controls.Add(b)
+                largeur = Math.Max(largeur, b.PreferredSize.Width)
+                If i Mod 3 = 2 OrElse i = groupe.Items.Count - 1 Then x += largeur + 4 : largeur = 0
+            Next
+            cadre.Size = New Drawing.Size(x + 4, 108)
+            bande.Controls.Add(cadre)
+        Next
+
+        Dim menu As New MenuStrip
+        Dim fichier As New ToolStripMenuItem("Fichier")
+        fichier.DropDownItems.Add("Nouveau", Nothing, Sub() Agir(Sub() MsApp.NewProjectFile()))
+        fichier.DropDownItems.Add("Ouvrir...", Nothing, Sub() Ouvrir())
+        fichier.DropDownItems.Add("Enregistrer", Nothing, Sub() Agir(Sub() MsApp.FileSave()))
+        fichier.DropDownItems.Add("Enregistrer sous...", Nothing, Sub() Agir(Sub() MsApp.FileSaveAs()))
+        fichier.DropDownItems.Add("Fermer", Nothing, Sub() Agir(Sub() MsApp.FileCloseEx()))
+        For Each controle In ruban.OfficeMenu.Items.OfType(Of RibbonButton)()
+            fichier.DropDownItems.Add(controle.Label, Nothing, Sub() Agir(AddressOf controle.PerformClick))
+        Next
+        Dim tache As New ToolStripMenuItem("Tâche")
+        tache.DropDownItems.Add("Insérer une tâche", Nothing, Sub() Agir(AddressOf InsererTache))
+        tache.DropDownItems.Add("Supprimer la tâche", Nothing, Sub() Agir(AddressOf SupprimerTache))
+        menu.Items.AddRange({fichier, tache})
+
+        Dim statut As New StatusStrip
+        statut.Items.Add(Etat)
+        Controls.Add(Grille)
+        Controls.Add(bande)
+        Controls.Add(menu)
+        Controls.Add(statut)
+        MainMenuStrip = menu
+
+        AddHandler RibbonComponent.Changed, Sub() MettreAJourRuban()
+        AddHandler Grille.SelectionChanged, AddressOf SelectionChangee
+        AddHandler Grille.CellValueChanged, AddressOf CelluleModifiee
+        AddHandler Grille.KeyDown, AddressOf Touche
+        MettreAJourRuban()
+        Afficher()
+    End Sub
+
+    Private Function CreerBouton(controle As RibbonControl) As Button
+        Dim b As New Button With {.AutoSize = True, .Height = 26}
+        Boutons(b) = controle
+        Dim menu = TryCast(controle, RibbonMenu)
+        If menu Is Nothing Then
+            AddHandler b.Click, Sub() Agir(AddressOf DirectCast(controle, RibbonButton).PerformClick)
+        Else
+            Dim liste As New ContextMenuStrip
+            For Each element In menu.Items.OfType(Of RibbonButton)()
+                Dim item = liste.Items.Add(element.Label, Nothing, Sub() Agir(AddressOf element.PerformClick))
+                item.Tag = element
+            Next
+            AddHandler liste.Opening, Sub()
+                                          For Each item As ToolStripItem In liste.Items
+                                              Dim element = DirectCast(item.Tag, RibbonButton)
+                                              item.Text = element.Label
+                                              item.Enabled = element.Enabled
+                                          Next
+                                      End Sub
+            b.ContextMenuStrip = liste
+            AddHandler b.Click, Sub() liste.Show(b, 0, b.Height)
+        End If
+        Return b
+    End Function
+
+    ''' <summary>Labels, tips and Enabled as the add-in last set them.</summary>
+    Private Sub MettreAJourRuban()
+        For Each paire In Boutons
+            paire.Key.Text = paire.Value.Label
+            paire.Key.Enabled = paire.Value.Enabled
+            Dim bouton = TryCast(paire.Value, RibbonButton)
+            If bouton IsNot Nothing Then Bulles.SetToolTip(paire.Key, bouton.ScreenTip)
+        Next
+    End Sub
+
+    ''' <summary>Runs what the user asked for, then shows the project as it now is.</summary>
+    Private Sub Agir(action As Action)
+        Try
+            action()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Microsoft Project")
+        End Try
+        Afficher()
+    End Sub
+
+    Private Sub Ouvrir()
+        Using dialogue As New OpenFileDialog With {.Filter = "Projets (*.mpp)|*.mpp|Tous les fichiers|*.*"}
+            If dialogue.ShowDialog(Me) = DialogResult.OK Then Agir(Sub() MsApp.FileOpenEx(dialogue.FileName))
+        End Using
+    End Sub
+
+    Private Function Colonnes(pj As MSProject.Project) As List(Of KeyValuePair(Of Integer, String))
+        Dim liste = ColonnesFixes.Select(Function(f) New KeyValuePair(Of Integer, String)(f, MsApp.FieldConstantToFieldName(f))).ToList()
+        liste.AddRange(pj.ShownColumns().Where(Function(c) Not liste.Any(Function(x) x.Key = c.Key)))
+        Return liste
+    End Function
+
+    ''' <summary>The grid and the status line for the active project and its current view.</summary>
+    Public Sub Afficher()
+        Dim position As Drawing.Point? = Nothing
+        If Grille.CurrentCell IsNot Nothing Then position = New Drawing.Point(Grille.CurrentCell.ColumnIndex, Grille.CurrentCell.RowIndex)
+        Remplissage = True
+        Grille.Rows.Clear()
+        Grille.Columns.Clear()
+        Dim pj = MsApp.ActiveProject
+        If pj IsNot Nothing Then
+            Text = pj.Name & " - Construction"
+            For Each c In Colonnes(pj)
+                Dim colonne = Grille.Columns(Grille.Columns.Add("c" & c.Key, c.Value))
+                colonne.Tag = c.Key
+                colonne.ReadOnly = c.Key = MSProject.PjField.pjTaskID
+            Next
+            For Each t In pj.ShownTasks()
+                Dim ligne = Grille.Rows(Grille.Rows.Add(Grille.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) CObj(t.GetField(CInt(c.Tag)))).ToArray()))
+                ligne.Tag = t
+            Next
+            Etat.Text = String.Format("Affichage : {0}   Table : {1}   Filtre : {2}   {3}", pj.CurrentView, pj.CurrentTable, pj.CurrentFilter,
+                                      If(TypeOf MsApp.StatusBar Is String, MsApp.StatusBar, ""))
+        Else
+            Text = "Construction"
+            Etat.Text = ""
+        End If
+        Remplissage = False
+        ' The cursor stays where the user left it.
+        If position IsNot Nothing AndAlso position.Value.Y < Grille.Rows.Count AndAlso position.Value.X < Grille.Columns.Count Then
+            Grille.CurrentCell = Grille.Rows(position.Value.Y).Cells(position.Value.X)
+        End If
+        SelectionChangee(Nothing, EventArgs.Empty)
+    End Sub
+
+    Private Function LignesChoisies() As List(Of MSProject.Task)
+        Return Grille.SelectedCells.Cast(Of DataGridViewCell)().OrderBy(Function(c) c.RowIndex).Select(Function(c) DirectCast(Grille.Rows(c.RowIndex).Tag, MSProject.Task)).Distinct().ToList()
+    End Function
+
+    Private Sub SelectionChangee(sender As Object, e As EventArgs)
+        If Remplissage OrElse MsApp.ActiveProject Is Nothing Then Return
+        MsApp.ActiveProject.SelectTasks(LignesChoisies())
+    End Sub
+
+    ''' <summary>An edited cell goes through the model, which asks the add-in first.</summary>
+    Private Sub CelluleModifiee(sender As Object, e As DataGridViewCellEventArgs)
+        If Remplissage OrElse e.RowIndex < 0 Then Return
+        Dim t = DirectCast(Grille.Rows(e.RowIndex).Tag, MSProject.Task)
+        Dim valeur = Grille.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+        BeginInvoke(New Action(Sub() Agir(Sub() t.SetField(CInt(Grille.Columns(e.ColumnIndex).Tag), If(valeur Is Nothing, "", valeur.ToString())))))
+    End Sub
+
+    Private Sub Touche(sender As Object, e As KeyEventArgs)
+        If Grille.IsCurrentCellInEditMode Then Return
+        If e.KeyCode = Keys.Insert Then Agir(AddressOf InsererTache) : e.Handled = True
+        If e.KeyCode = Keys.Delete Then Agir(AddressOf SupprimerTache) : e.Handled = True
+    End Sub
+
+    ''' <summary>A new task above the selected row (at the end when no row is selected).</summary>
+    Private Sub InsererTache()
+        Dim pj = MsApp.ActiveProject
+        Dim choix = LignesChoisies()
+        If choix.Count = 0 Then pj.Tasks.Add() Else pj.Tasks.Add(Before:=choix(0).ID)
+    End Sub
+
+    Private Sub SupprimerTache()
+        For Each t In LignesChoisies()
+            t.Delete()
+        Next
+    End Sub
+
+    Protected Overrides Sub OnDeactivate(e As EventArgs)
+        MyBase.OnDeactivate(e)
+        ' Only when another program takes the focus, not the add-in's own dialogs.
+        BeginInvoke(New Action(Sub() If Form.ActiveForm Is Nothing Then MsApp.DeactivateWindow()))
+    End Sub
+End Class
