@@ -217,6 +217,7 @@ Namespace Microsoft.Office.Interop.MSProject
                                    Optional WriteResPassword As Object = Nothing, Optional ClearBaseline As Object = Nothing, Optional ClearActuals As Object = Nothing,
                                    Optional ClearResourceRates As Object = Nothing, Optional ClearFixedCosts As Object = Nothing) As Boolean
             If _active Is Nothing Then Return False
+            If Given(WriteResPassword) Then _active.WriteResPassword = CStr(WriteResPassword)
             Return SaveProject(_active, Name)
         End Function
 

@@ -42,7 +42,7 @@ Namespace Microsoft.Office.Interop.MSProject
             Return List
         End Function
         Friend Overrides Function Named(x As Project, name As String) As Boolean
-            Return Same(x.Name, name) OrElse Same(x.FullName, name)
+            Return Same(x.Name, name) OrElse Same(x.FullName, name) OrElse (name.IndexOfAny({"\"c, "/"c}) >= 0 AndAlso Same(x.FullName, IO.Path.GetFullPath(name)))
         End Function
     End Class
 
@@ -73,6 +73,7 @@ Namespace Microsoft.Office.Interop.MSProject
         Friend ReadOnly WorkingDays As Boolean() = {False, True, True, True, True, True, False}   ' Sunday..Saturday
         Friend NextTaskUid As Integer = 1, NextResourceUid As Integer = 1
         Friend IsReadOnly As Boolean
+        Friend WriteResPassword As String = ""         ' the write-reservation password given to Save As, kept in the file
         Private _name As String, _file As String = ""
         Private _start As Date, _startTime As Date = Date.FromOADate(0).AddHours(8), _finishTime As Date = Date.FromOADate(0).AddHours(17)
         Private _hoursPerDay As Double = 8, _hoursPerWeek As Double = 40

@@ -166,7 +166,7 @@ Namespace Microsoft.Office.Interop.MSProject
                 pj.GroupList.Add(g)
             Next
             For Each e In root.Element("Views").Elements()
-                Dim v = If(CBool(e.Attribute("single")), New ViewSingle(pj, ""), New View(pj, ""))
+                Dim v = If(CBool(e.Attribute("single")), New ViewSingle(pj, CStr(e.Attribute("name"))), New View(pj, CStr(e.Attribute("name"))))
                 ReadSimple(e, v)
                 pj.ViewList.Add(v)
             Next
@@ -212,8 +212,8 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
 
         ' Export of the current view: a plain text listing of what it shows - view, table and
-        ' filter names, the table's column titles, then one tab-separated line per row that passes
-        ' the filter.
+        ' filter names, the page header and footer set for the view, the table's column titles,
+        ' then one tab-separated line per row that passes the filter.
         Friend Sub ExportView(pj As Project, file As String)
             Dim view = pj.FindView(pj.CurrentView)
             Dim resourceView = view IsNot Nothing AndAlso (view.Screen = PjViewScreen.pjResourceSheet OrElse view.Screen = PjViewScreen.pjResourceUsage OrElse view.Screen = PjViewScreen.pjResourceForm OrElse view.Screen = PjViewScreen.pjResourceGraph)
@@ -222,8 +222,13 @@ Namespace Microsoft.Office.Interop.MSProject
             Dim cols = If(table Is Nothing, New List(Of TableField) From {New TableField("ID", resourceView), New TableField("Name", resourceView)}, table.TableFields.List)
             Dim ids = cols.Select(Function(c) FromName(c.FieldName, resourceView, pj)).ToList()
             Dim lines As New List(Of String) From {
-                "View: " & pj.CurrentView, "Table: " & pj.CurrentTable, "Filter: " & pj.CurrentFilter,
-                String.Join(vbTab, cols.Select(Function(c) If(c.Title <> "", c.Title, c.FieldName)))}
+                "View: " & pj.CurrentView, "Table: " & pj.CurrentTable, "Filter: " & pj.CurrentFilter}
+            For Each part In {"Header", "Footer"}
+                For Each kv In pj.App.Options.Where(Function(o) o.Key.StartsWith("FilePageSetup" & part & ":" & pj.CurrentView & ":", StringComparison.OrdinalIgnoreCase))
+                    lines.Add(part & " " & CType(CInt(kv.Key.Substring(kv.Key.LastIndexOf(":"c) + 1)), PjAlignment).ToString().Substring(2) & ": " & Replace(CStr(kv.Value(0)), vbCrLf, " / "))
+                Next
+            Next
+            lines.Add(String.Join(vbTab, cols.Select(Function(c) If(c.Title <> "", c.Title, c.FieldName))))
             If resourceView Then
                 lines.AddRange(pj.ResourceList.Select(Function(r) String.Join(vbTab, ids.Select(Function(i) r.GetField(i)))))
             Else
@@ -234,14 +239,15 @@ Namespace Microsoft.Office.Interop.MSProject
             IO.File.WriteAllLines(file, lines)
         End Sub
 
-        ' A task passes a filter when its criteria, read in order with their And/Or, hold;
+        ' A task passes a filter when its criteria, read in order with their And/Or, hold; a row
+        ' with Parenthesis opens a group, joined to what comes before by that row's And/Or;
         ' summary tasks pass only when the filter shows them. Criteria asking the user (a value
         ' in quotes ending with "?") are not asked and hold.
         Friend Function FilterPasses(pj As Project, f As Filter, t As Task) As Boolean
             If f.Criteria.Count = 0 Then Return True
             If t.IsSummary AndAlso Not f.ShowSummaryTasks Then Return False
-            Dim result = True
-            Dim first = True
+            Dim result = True, group = True
+            Dim first = True, groupOr = False
             For Each c In f.Criteria
                 Dim ok As Boolean
                 If c.Value.TrimEnd().EndsWith("?") Then
@@ -251,10 +257,15 @@ Namespace Microsoft.Office.Interop.MSProject
                     ok = Criteria.Passes(pj, t.GetField(id), Kind(id), c.Test, c.Value, False)
                 End If
                 Dim orOp = c.Operation.Equals("Or", StringComparison.OrdinalIgnoreCase) OrElse c.Operation.Equals("Ou", StringComparison.OrdinalIgnoreCase)
-                result = If(first, ok, If(orOp, result OrElse ok, result AndAlso ok))
+                If c.Parenthesis AndAlso Not first Then
+                    result = If(groupOr, result OrElse group, result AndAlso group)
+                    group = ok : groupOr = orOp
+                Else
+                    group = If(first, ok, If(orOp, group OrElse ok, group AndAlso ok))
+                End If
                 first = False
             Next
-            Return result
+            Return If(groupOr, result OrElse group, result AndAlso group)
         End Function
     End Module
 
