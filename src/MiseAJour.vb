@@ -195,9 +195,9 @@ Module MiseAJour
                 End If
             Else
 
-                If TacheExiste(strODC) Then
-                    Tpred = MsApp.ActiveProject.Tasks.Item(strODC)
-                    ' Inserts NomDIT before the strODC task, so NextActiviteID (its ID + 1) is
+                If TacheExiste(TitreODC) Then
+                    Tpred = MsApp.ActiveProject.Tasks.Item(TitreODC)
+                    ' Inserts NomDIT before the TitreODC summary, so NextActiviteID (its ID + 1) is
                     ' that task's new ID.
                     T = MsApp.ActiveProject.Tasks.Add(NomDIT, Tpred.ID)
                     T.OutlineLevel = 1
@@ -268,6 +268,7 @@ Module MiseAJour
             End If
 
             Dim FLangue As New FrmLangue
+            DocProps = MsApp.ActiveProject.CustomDocumentProperties
             ChoixLangue = CInt(DocProps("Langue").Value)
 
             Dim TitreActivite As String
