@@ -1344,9 +1344,8 @@ Public NotInheritable Class ThisAddIn
         ' ***************
         If ExistePropriete(MsApp.ActiveProject, "Macro") Then
 
-            ' Same parsing as on opening, but without the DEBUG case. The property must read as a
-            ' version once ADDIN is removed.
-            Ma2 = Version.Parse(Trim(Replace(UCase(Propriete("Macro").Value), "ADDIN", "")))
+            ' Same parsing as on opening: a debug Macro value reads as version 1.0.0.0.
+            Ma2 = If(InStr(UCase(Propriete("Macro").Value), "DEBUG") = 0, Version.Parse(Trim(Replace(UCase(Propriete("Macro").Value), "ADDIN", ""))), Version.Parse("1.0.0.0"))
 
             'si la verreon du projet actf et la même que la version du add_in alors
             If Ma2 = VersionAddin Then
