@@ -612,22 +612,22 @@ Public NotInheritable Class ThisAddIn
         If NouveauJournal = True Then
             ' The journal lives beside the project. The last 4 characters (".mpp") are dropped and
             ' "Journal.txt" is added, so "Tour.mpp" gives "TourJournal.txt". The saved project is
-            ' taken to be the last one in the Projects collection.
-            NomJournal = Left(MsApp.Projects(MsApp.Projects.Count).FullName, Len(MsApp.Projects(MsApp.Projects.Count).FullName) - 4) + "Journal.txt"
+            ' the active one.
+            NomJournal = Left(MsApp.ActiveProject.FullName, Len(MsApp.ActiveProject.FullName) - 4) + "Journal.txt"
             ' S'il s'agit d'une première sauvegarde, effacer le fichier antérieur
             If My.Computer.FileSystem.FileExists(NomJournal) = True Then My.Computer.FileSystem.DeleteFile(NomJournal)
-            Entree = StrCreationFichier & MsApp.Projects(MsApp.Projects.Count).CurrentDate
+            Entree = StrCreationFichier & MsApp.ActiveProject.CurrentDate
             EcrireJournal(Entree, NomJournal)
 
             EcrireJournal(strEnteteTitre, NomJournal)
 
             ' Projet existant sous un autre nom?
-        ElseIf AncienNom <> MsApp.Projects(MsApp.Projects.Count).FullName Then
+        ElseIf AncienNom <> MsApp.ActiveProject.FullName Then
 
             ' Ecrire dans ancien fichier que ancien projet enregistré sous nouveau nom
             NomJournal = Left(AncienNom, Len(AncienNom) - 4) + "Journal.txt"
             DateSauvegarde = FormatDateTime(Now, DateFormat.GeneralDate)
-            Entree = DateSauvegarde & vbTab & strEnteteSaveas & MsApp.Projects(MsApp.Projects.Count).Name
+            Entree = DateSauvegarde & vbTab & strEnteteSaveas & MsApp.ActiveProject.Name
             ' Ecrire l'entrée
             EcrireJournal(Entree, NomJournal)
 
@@ -639,7 +639,7 @@ Public NotInheritable Class ThisAddIn
             Entree = Left(NomJournal, Position)
 
             ' Ecrire dans nouveau fichier que ancien projet copié dans nouveau projet
-            NomJournal = Left(MsApp.Projects(MsApp.Projects.Count).FullName, Len(MsApp.Projects(MsApp.Projects.Count).FullName) - 4) + "Journal.txt"
+            NomJournal = Left(MsApp.ActiveProject.FullName, Len(MsApp.ActiveProject.FullName) - 4) + "Journal.txt"
             EcrireJournal(strEnteteTitre, NomJournal)
 
             DateSauvegarde = FormatDateTime(Now, DateFormat.GeneralDate)
@@ -656,7 +656,7 @@ Public NotInheritable Class ThisAddIn
             ' Ajouter date et heure dans le fichier journal
             DateSauvegarde = FormatDateTime(Now, DateFormat.GeneralDate)
             Entree = DateSauvegarde & vbTab & strEnteteSave
-            NomJournal = Left(MsApp.Projects(MsApp.Projects.Count).FullName, Len(MsApp.Projects(MsApp.Projects.Count).FullName) - 4) + "Journal.txt"
+            NomJournal = Left(MsApp.ActiveProject.FullName, Len(MsApp.ActiveProject.FullName) - 4) + "Journal.txt"
 
             ' Ecrire l'entrée
             EcrireJournal(Entree, NomJournal)
