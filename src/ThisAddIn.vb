@@ -1298,6 +1298,8 @@ Public NotInheritable Class ThisAddIn
 
 
             If tacheDessin.GetField(TypeActID) = 1 Then
+                ' These writes are the add-in's own, so they are neither checked nor logged.
+                CopieEnCours = True
 
                 ' The required delivery date is the fabrication task's finish moved forward by its
                 ' free slack. DateAdd counts in working time, so with 8-hour days a slack of 960
@@ -1319,6 +1321,7 @@ Public NotInheritable Class ThisAddIn
                 ' TotalSlack is in minutes. Dividing by 60 gives hours, and dividing by
                 ' HoursPerDay gives days: 4800 / 60 / 8 = 10.
                 tacheDessin.SetField(MargeFabID, tacheDessin.SuccessorTasks(1).SuccessorTasks(1).TotalSlack / 60 / MsApp.ActiveProject.HoursPerDay)
+                CopieEnCours = False
             End If
 
             ' Cleared so the next recalculation doesn't adjust the same task again.
