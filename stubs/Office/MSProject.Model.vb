@@ -1156,6 +1156,9 @@ Namespace Microsoft.Office.Interop.MSProject
                 t.Apply(kv.Key, kv.Value.DefaultValue, True)
             Next
             Pj.TaskList.Insert(pos, t)
+            ' A name typed into the empty row is the new task's first edit, announced (and
+            ' refusable) before ProjectTaskNew.
+            If Given(Name) AndAlso Not Pj.App.BeforeTaskChange(t, PjField.pjTaskName, CStr(Name)) Then t.F(PjField.pjTaskName) = ""
             Pj.App.TaskNew(Pj, t.ID)
             Pj.App.Changed(Pj)
             Return t
