@@ -89,7 +89,7 @@ Module Dessins_Atelier
             MsApp.OptionsSchedule(, , False)
 
 
-            If IsNothing(System.Type.GetTypeFromProgID("Excel.application")) Then
+            If IsNothing(CreateObject("Excel.application")) Then
                 MsgBox(msg3DA, MsgBoxStyle.OkOnly, msgTitreImporterDA)
                 Exit Sub
             End If

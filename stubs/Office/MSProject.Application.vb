@@ -624,17 +624,22 @@ Namespace Microsoft.Office.Interop.MSProject
             Return True
         End Function
 
-        ' Sort: with Renumber, the tasks are put in the order of the keys (within each summary
-        ' when Outline is True or omitted) and renumbered; otherwise only the view's order is noted.
+        ' Sort: with Renumber, the tasks (the resources in a resource view) are put in the order
+        ' of the keys (tasks within each summary when Outline is True or omitted) and renumbered;
+        ' otherwise only the view's order is noted.
         Public Function Sort(Optional Key1 As Object = Nothing, Optional Key1Ascending As Object = Nothing, Optional Key2 As Object = Nothing, Optional Key2Ascending As Object = Nothing,
                              Optional Key3 As Object = Nothing, Optional Key3Ascending As Object = Nothing, Optional Renumber As Object = Nothing, Optional Outline As Object = Nothing) As Boolean
             Dim pj = Cal()
+            Dim v = pj.FindView(pj.CurrentView)
+            Dim res = v IsNot Nothing AndAlso {PjViewScreen.pjResourceSheet, PjViewScreen.pjResourceUsage, PjViewScreen.pjResourceForm, PjViewScreen.pjResourceGraph}.Contains(CType(v.Screen, PjViewScreen))
             Dim keys As New List(Of (Integer, Boolean))
             For Each k In {(Key1, Key1Ascending), (Key2, Key2Ascending), (Key3, Key3Ascending)}
-                If Given(k.Item1) AndAlso CStr(k.Item1) <> "" Then keys.Add((FromName(CStr(k.Item1), False, pj), Not Given(k.Item2) OrElse CBool(k.Item2)))
+                If Given(k.Item1) AndAlso CStr(k.Item1) <> "" Then keys.Add((FromName(CStr(k.Item1), res, pj), Not Given(k.Item2) OrElse CBool(k.Item2)))
             Next
             Remember("Sort", Key1, Key1Ascending, Key2, Key2Ascending, Key3, Key3Ascending, Renumber, Outline)
-            If Given(Renumber) AndAlso CBool(Renumber) Then pj.SortTasks(keys)
+            If Given(Renumber) AndAlso CBool(Renumber) Then
+                If res Then pj.SortResources(keys) Else pj.SortTasks(keys)
+            End If
             Return True
         End Function
 

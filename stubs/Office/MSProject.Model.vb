@@ -555,6 +555,19 @@ Namespace Microsoft.Office.Interop.MSProject
             _summary.F(PjField.pjTaskTotalSlack) = 0.0 : _summary.F(PjField.pjTaskFreeSlack) = 0.0
         End Sub
 
+        ' Sort with renumbering in a resource view: the resources in key order.
+        Friend Sub SortResources(keys As List(Of (Integer, Boolean)))
+            Dim l = ResourceList.ToList()
+            l.Sort(Function(a, b)
+                       For Each k In keys
+                           Dim c = Comparer.Default.Compare(a.Raw(k.Item1), b.Raw(k.Item1))
+                           If c <> 0 Then Return If(k.Item2, c, -c)
+                       Next
+                       Return a.ID.CompareTo(b.ID)
+                   End Function)
+            ResourceList.Clear() : ResourceList.AddRange(l)
+        End Sub
+
         ' Sort with renumbering: the tasks under each summary (and at the top) are put in key order.
         Friend Sub SortTasks(keys As List(Of (Integer, Boolean)))
             Dim cmp = Function(a As Task, b As Task) As Integer
