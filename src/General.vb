@@ -1265,7 +1265,7 @@ L0:     ValueListCount = A - 1
             End If
         Next Lien
 
-        Trouve = False
+        Trouve = True
 
         For CI = 0 To 2
 
