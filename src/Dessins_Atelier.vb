@@ -1385,7 +1385,6 @@ Module Dessins_Atelier
         Dim frmAppro As New FrmApprovisionnement
 
         EffacerDessin = True
-        CopieEnCours = True
         Nbre = MsApp.ActiveSelection.Tasks.Count
 
 
@@ -1407,6 +1406,7 @@ Module Dessins_Atelier
             MsgBox(msg25DA)
             Exit Sub
         End If
+        CopieEnCours = True
 
         NomLigneCourante = LigneCourante.Name
         If MsgBox(msg20DA & NomLigneCourante, MsgBoxStyle.YesNo + vbCritical + vbQuestion) <> vbYes Then

@@ -5,6 +5,7 @@ Public Class frmImporterDessins
 
         Dim myTask As Object
 
+        Cancel = False
 
         Label1.Text = Langues.lbl1frmImporterDessins
         Label2.Text = Langues.lbl2frmImporterDessins

@@ -7,6 +7,7 @@ Public Class frmLiensConstruction
     Public LigneItem As ListViewItem
 
     Private Sub frmLiensConstrution_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cancel = False
         Me.Text = captfrmLiensConstruction
         Label1.Text = lbl2frmLiensConstruction
         Label2.Text = lbl1frmLiensConstruction
