@@ -573,13 +573,15 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
 
         ' Replaces Value by Replacement in the field of the rows that pass the test (the selected
-        ' rows when more than one is selected, else all rows from the current one).
+        ' rows when more than one is selected, else all rows from the current one, or all rows
+        ' with ReplaceAll).
         Public Function ReplaceEx(Optional Field As Object = Nothing, Optional Test As Object = Nothing, Optional Value As Object = Nothing, Optional Replacement As Object = Nothing,
                                   Optional ReplaceAll As Object = Nothing, Optional [Next] As Object = Nothing, Optional MatchCase As Object = Nothing, Optional FloatingTable As Object = Nothing,
                                   Optional p9 As Object = Nothing, Optional p10 As Object = Nothing) As Boolean
             Dim pj = Cal()
             Dim f = FromName(CStr(Field), False, pj)
-            Dim rows = If(pj.SelectedTasks().Count > 1, pj.SelectedTasks(), pj.TaskList.Skip(CurrentRow() - 1).ToList())
+            Dim all = Given(ReplaceAll) AndAlso CBool(ReplaceAll)
+            Dim rows = If(pj.SelectedTasks().Count > 1, pj.SelectedTasks(), pj.TaskList.Skip(If(all, 0, CurrentRow() - 1)).ToList())
             Dim mc = Given(MatchCase) AndAlso CBool(MatchCase)
             Dim found = False
             For Each t In rows
@@ -587,7 +589,7 @@ Namespace Microsoft.Office.Interop.MSProject
                 If Criteria.Passes(pj, s, Kind(f), CStr(Test), CStr(Value), mc) Then
                     t.SetField(f, Microsoft.VisualBasic.Strings.Replace(s, CStr(Value), CStr(Replacement), Compare:=If(mc, CompareMethod.Binary, CompareMethod.Text)))
                     found = True
-                    If Not (Given(ReplaceAll) AndAlso CBool(ReplaceAll)) Then Exit For
+                    If Not all Then Exit For
                 End If
             Next
             Return found
@@ -744,6 +746,10 @@ Namespace Microsoft.Office.Interop.MSProject
         Public Function HighlightSuccessors(Optional p1 As Object = Nothing) As Boolean
             Remember("HighlightSuccessors", p1)
             Return True
+        End Function
+        Friend Function Highlighted(name As String) As Boolean
+            Dim o As Object() = Nothing
+            Return Options.TryGetValue(name, o) AndAlso Given(o(0)) AndAlso CBool(o(0))
         End Function
         Public Function RemoveHighlight() As Boolean
             For Each k In {"HighlightDrivenSuccessors", "HighlightDrivingPredecessors", "HighlightPredecessors", "HighlightSuccessors"}

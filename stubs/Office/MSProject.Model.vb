@@ -1070,8 +1070,10 @@ Namespace Microsoft.Office.Interop.MSProject
             End Get
         End Property
 
-        '--- critical-path relations to the selected task (Project's Task Path)
-        Private Function Related(pred As Boolean, driving As Boolean) As Boolean
+        '--- critical-path relations to the selected task (Project's Task Path), set only for the
+        ' relations whose highlighting is on
+        Private Function Related(pred As Boolean, driving As Boolean, highlight As String) As Boolean
+            If Not Pj.App.Highlighted(highlight) Then Return False
             Dim sel = Pj.SelectedTasks().FirstOrDefault()
             If sel Is Nothing OrElse sel Is Me Then Return False
             Dim seen As New HashSet(Of Task), todo As New Stack(Of Task)
@@ -1091,22 +1093,22 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
         Public ReadOnly Property PathPredecessor As Object
             Get
-                Return Related(True, False)
+                Return Related(True, False, "HighlightPredecessors")
             End Get
         End Property
         Public ReadOnly Property PathDrivingPredecessor As Object
             Get
-                Return Related(True, True)
+                Return Related(True, True, "HighlightDrivingPredecessors")
             End Get
         End Property
         Public ReadOnly Property PathSuccessor As Object
             Get
-                Return Related(False, False)
+                Return Related(False, False, "HighlightSuccessors")
             End Get
         End Property
         Public ReadOnly Property PathDrivenSuccessor As Object
             Get
-                Return Related(False, True)
+                Return Related(False, True, "HighlightDrivenSuccessors")
             End Get
         End Property
 

@@ -182,7 +182,8 @@ Namespace Microsoft.Office.Interop.MSProject
             Dim src As New Project(pj.App, IO.Path.GetFileName(file))
             Load(src, file, False)
             Dim pos = Math.Max(0, Math.Min(at - 1, pj.TaskList.Count))
-            Dim baseLevel = If(pos < pj.TaskList.Count, pj.TaskList(pos).Level, If(pj.TaskList.Count = 0, 1, pj.TaskList.Last().Level))
+            ' At the level of the task above, one deeper below a summary (Project's smart insert).
+            Dim baseLevel = If(pos = 0, 1, pj.TaskList(pos - 1).Level + If(pj.TaskList(pos - 1).IsSummary, 1, 0))
             Dim head As New Task(pj) With {.Uid = pj.NextTaskUid, .Level = baseLevel}
             pj.NextTaskUid += 1
             head.F(PjField.pjTaskName) = IO.Path.GetFileNameWithoutExtension(file)
