@@ -424,7 +424,7 @@ Module General
                         Tache.SetField(ChaineID, strOui)
                         TrouverChaine = True
                     Else
-                        MsApp.SetTaskField(Chaine, strNon, Tache.ID)
+                        MsApp.SetTaskField(Chaine, strNon, , , Tache.ID)
                     End If
                 End If
             Next Tache
