@@ -209,7 +209,7 @@ Module General
         If Cancel = True Then
         ElseIf Not Cancel Then
             ' Int drops any fraction of the spinner value.
-            Repetermodele(NomFichier, Int(frmRep.SpnNombreEtagesSequence), 1, frmRep.CboNomZone.SelectedItem)
+            Repetermodele(NomFichier, Int(frmRep.SpnNombreEtagesSequence.Value), 1, frmRep.CboNomZone.SelectedItem)
         End If
 
     End Sub
@@ -1079,8 +1079,6 @@ L0:     ValueListCount = A - 1
 
             Next ligneUni
 
-            .TempWKS.Close()
-
         End With
 
         Dim Tache As MSProject.Task
@@ -1095,6 +1093,7 @@ L0:     ValueListCount = A - 1
                 End If
             End If
         Next
+        frmUni.TempWKS.Close()
 
         ' Quit and the forced collection release the interop references so the Excel process can
         ' end.

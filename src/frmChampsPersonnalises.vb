@@ -119,8 +119,8 @@ Friend Class frmChampsPersonnalises
             Langues.NomODC = Me.TxtODC.Text
 
             Dim dp As Microsoft.Office.Core.DocumentProperties = MsApp.ActiveProject.CustomDocumentProperties
-            dp.Item("").Value = Langues.NomDIT
-            dp.Item("").Value = Langues.NomODC
+            dp.Item("DIT").Value = Langues.NomDIT
+            dp.Item("ODC").Value = Langues.NomODC
 
 
             Globals.Ribbons.RubanConstruction.InscrireDIT.Label = Replace(Langues.InscrireDITLabel, oldDIT, Langues.NomDIT)
@@ -210,7 +210,7 @@ Friend Class frmChampsPersonnalises
         End If
     End Sub
 
-    Private Sub TabCouriel_TabIndexChanged(sender As Object, e As EventArgs) Handles TabCouriel.TabIndexChanged
+    Private Sub TabCouriel_TabIndexChanged(sender As Object, e As EventArgs) Handles CboCompteCourriel.SelectedIndexChanged
         My.Settings.CompteCourriel = CStr(CboCompteCourriel.SelectedItem)
     End Sub
 
