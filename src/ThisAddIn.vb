@@ -1347,8 +1347,8 @@ Public NotInheritable Class ThisAddIn
         ' ***************
         If ExistePropriete(MsApp.ActiveProject, "Macro") Then
 
-            ' Same parsing as on opening: a debug Macro value reads as version 1.0.0.0.
-            Ma2 = If(InStr(UCase(Propriete("Macro").Value), "DEBUG") = 0, Version.Parse(Trim(Replace(UCase(Propriete("Macro").Value), "ADDIN", ""))), Version.Parse("1.0.0.0"))
+            ' A debug Macro value is written by a debug add-in, so it reads as the add-in's version.
+            Ma2 = If(InStr(UCase(Propriete("Macro").Value), "DEBUG") = 0, Version.Parse(Trim(Replace(UCase(Propriete("Macro").Value), "ADDIN", ""))), VersionAddin)
 
             'si la verreon du projet actf et la même que la version du add_in alors
             If Ma2 = VersionAddin Then

@@ -277,8 +277,8 @@ Public Class Evenements
         End Using
 
         Assert.Equal("", CStr(App().StatusBar))
-        ' The debug Macro value reads as version 1.0.0.0, not this add-in's: only the base tools stay on.
-        Assert.False(Hote.Ruban().Creerexcel.Enabled)
-        Assert.True(Hote.Ruban().ReInit.Enabled)
+        ' A debug Macro value is this debug add-in's own version: the ribbon stays on, drawings off.
+        Assert.True(Hote.Ruban().Creerexcel.Enabled)
+        Assert.False(Hote.Ruban().NouveauDessin.Enabled)
     End Sub
 End Class
