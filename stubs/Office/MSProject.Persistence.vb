@@ -219,7 +219,6 @@ Namespace Microsoft.Office.Interop.MSProject
             Dim view = pj.FindView(pj.CurrentView)
             Dim resourceView = view IsNot Nothing AndAlso (view.Screen = PjViewScreen.pjResourceSheet OrElse view.Screen = PjViewScreen.pjResourceUsage OrElse view.Screen = PjViewScreen.pjResourceForm OrElse view.Screen = PjViewScreen.pjResourceGraph)
             Dim table = pj.Tables.Find(Function(t) t.IsTask = Not resourceView AndAlso t.Name.Equals(pj.CurrentTable, StringComparison.OrdinalIgnoreCase))
-            Dim filter = pj.FilterList.Find(Function(f) f.IsTask = Not resourceView AndAlso f.Name.Equals(pj.CurrentFilter, StringComparison.OrdinalIgnoreCase))
             Dim cols = If(table Is Nothing, New List(Of TableField) From {New TableField("ID", resourceView), New TableField("Name", resourceView)}, table.TableFields.List)
             Dim ids = cols.Select(Function(c) FromName(c.FieldName, resourceView, pj)).ToList()
             Dim lines As New List(Of String) From {
@@ -233,9 +232,7 @@ Namespace Microsoft.Office.Interop.MSProject
             If resourceView Then
                 lines.AddRange(pj.ResourceList.Select(Function(r) String.Join(vbTab, ids.Select(Function(i) r.GetField(i)))))
             Else
-                For Each t In pj.TaskList
-                    If filter Is Nothing OrElse FilterPasses(pj, filter, t) Then lines.Add(String.Join(vbTab, ids.Select(Function(i) t.GetField(i))))
-                Next
+                lines.AddRange(pj.ShownTasks().Select(Function(t) String.Join(vbTab, ids.Select(Function(i) t.GetField(i)))))
             End If
             IO.File.WriteAllLines(file, lines)
         End Sub
