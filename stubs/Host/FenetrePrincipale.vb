@@ -1,6 +1,6 @@
-' Stand-in for Microsoft Project's main window: the add-in's ribbon tab as groups of buttons, a
-' File menu, a grid of the active project's tasks (the rows and columns of the current view) and a
-' status line with the current view, table and filter.
+' Stand-in for Microsoft Project's main window: the add-in's ribbon tab as groups of buttons, the
+' File, Task and View menus, a grid of the active project's tasks or resources (the rows and
+' columns of the current view) and a status line with the current view, table and filter.
 Imports MSProject = Microsoft.Office.Interop.MSProject
 Imports Microsoft.Office.Tools.Ribbon
 
@@ -13,11 +13,15 @@ Public Class FenetrePrincipale
     Private ReadOnly Grille As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
                                                       .SelectionMode = DataGridViewSelectionMode.CellSelect, .RowHeadersWidth = 24}
     Private ReadOnly Etat As New ToolStripStatusLabel
+    Private ReadOnly Affichage As New ToolStripMenuItem("Affichage")
     Private Remplissage As Boolean
+    ' The add-in's modal dialogs that are showing, the last one on top.
+    Private ReadOnly Modales As New List(Of Form)
 
-    ' Columns every grid shows first; the current table's columns follow.
+    ' Columns every grid of tasks (of resources) shows first; the current table's columns follow.
     Private Shared ReadOnly ColonnesFixes As MSProject.PjField() = {MSProject.PjField.pjTaskID, MSProject.PjField.pjTaskName, MSProject.PjField.pjTaskDuration,
         MSProject.PjField.pjTaskStart, MSProject.PjField.pjTaskFinish, MSProject.PjField.pjTaskPredecessors, MSProject.PjField.pjTaskResourceNames}
+    Private Shared ReadOnly ColonnesRessources As MSProject.PjField() = {MSProject.PjField.pjResourceID, MSProject.PjField.pjResourceName}
 
     Public Sub New(app As MSProject.Application, ruban As RibbonBase)
         MsApp = app
@@ -54,7 +58,7 @@ Public Class FenetrePrincipale
         Dim tache As New ToolStripMenuItem("Tâche")
         tache.DropDownItems.Add("Insérer une tâche", Nothing, Sub() Agir(AddressOf InsererTache))
         tache.DropDownItems.Add("Supprimer la tâche", Nothing, Sub() Agir(AddressOf SupprimerTache))
-        menu.Items.AddRange({fichier, tache})
+        menu.Items.AddRange({fichier, tache, Affichage})
 
         Dim statut As New StatusStrip
         statut.Items.Add(Etat)
@@ -68,6 +72,8 @@ Public Class FenetrePrincipale
         AddHandler Grille.SelectionChanged, AddressOf SelectionChangee
         AddHandler Grille.CellValueChanged, AddressOf CelluleModifiee
         AddHandler Grille.KeyDown, AddressOf Touche
+        AddHandler Application.Idle, AddressOf ReactiverFenetres
+        AddHandler Disposed, Sub() RemoveHandler Application.Idle, AddressOf ReactiverFenetres
         MettreAJourRuban()
         Afficher()
     End Sub
@@ -124,7 +130,7 @@ Public Class FenetrePrincipale
     End Sub
 
     Private Function Colonnes(pj As MSProject.Project) As List(Of KeyValuePair(Of Integer, String))
-        Dim liste = ColonnesFixes.Select(Function(f) New KeyValuePair(Of Integer, String)(f, MsApp.FieldConstantToFieldName(f))).ToList()
+        Dim liste = If(pj.ShowsResources(), ColonnesRessources, ColonnesFixes).Select(Function(f) New KeyValuePair(Of Integer, String)(f, MsApp.FieldConstantToFieldName(f))).ToList()
         liste.AddRange(pj.ShownColumns().Where(Function(c) Not liste.Any(Function(x) x.Key = c.Key)))
         Return liste
     End Function
@@ -142,10 +148,10 @@ Public Class FenetrePrincipale
             For Each c In Colonnes(pj)
                 Dim colonne = Grille.Columns(Grille.Columns.Add("c" & c.Key, c.Value))
                 colonne.Tag = c.Key
-                colonne.ReadOnly = c.Key = MSProject.PjField.pjTaskID
+                colonne.ReadOnly = c.Key = MSProject.PjField.pjTaskID OrElse c.Key = MSProject.PjField.pjResourceID
             Next
-            For Each t In pj.ShownTasks()
-                Dim ligne = Grille.Rows(Grille.Rows.Add(Grille.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) CObj(t.GetField(CInt(c.Tag)))).ToArray()))
+            For Each t In If(pj.ShowsResources(), pj.ShownResources().Cast(Of Object)(), pj.ShownTasks())
+                Dim ligne = Grille.Rows(Grille.Rows.Add(Grille.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) CObj(t.GetField(CType(c.Tag, MSProject.PjField)))).ToArray()))
                 ligne.Tag = t
             Next
             Etat.Text = String.Format("Affichage : {0}   Table : {1}   Filtre : {2}   {3}", pj.CurrentView, pj.CurrentTable, pj.CurrentFilter,
@@ -160,10 +166,11 @@ Public Class FenetrePrincipale
             Grille.CurrentCell = Grille.Rows(position.Value.Y).Cells(position.Value.X)
         End If
         SelectionChangee(Nothing, EventArgs.Empty)
+        ListerVues()
     End Sub
 
     Private Function LignesChoisies() As List(Of MSProject.Task)
-        Return Grille.SelectedCells.Cast(Of DataGridViewCell)().OrderBy(Function(c) c.RowIndex).Select(Function(c) DirectCast(Grille.Rows(c.RowIndex).Tag, MSProject.Task)).Distinct().ToList()
+        Return Grille.SelectedCells.Cast(Of DataGridViewCell)().OrderBy(Function(c) c.RowIndex).Select(Function(c) Grille.Rows(c.RowIndex).Tag).OfType(Of MSProject.Task)().Distinct().ToList()
     End Function
 
     Private Sub SelectionChangee(sender As Object, e As EventArgs)
@@ -171,12 +178,12 @@ Public Class FenetrePrincipale
         MsApp.ActiveProject.SelectTasks(LignesChoisies())
     End Sub
 
-    ''' <summary>An edited cell goes through the model, which asks the add-in first.</summary>
+    ''' <summary>An edited cell goes through the model (the task's or the resource's SetField), which asks the add-in first.</summary>
     Private Sub CelluleModifiee(sender As Object, e As DataGridViewCellEventArgs)
         If Remplissage OrElse e.RowIndex < 0 Then Return
-        Dim t = DirectCast(Grille.Rows(e.RowIndex).Tag, MSProject.Task)
+        Dim t = Grille.Rows(e.RowIndex).Tag
         Dim valeur = Grille.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
-        BeginInvoke(New Action(Sub() Agir(Sub() t.SetField(CInt(Grille.Columns(e.ColumnIndex).Tag), If(valeur Is Nothing, "", valeur.ToString())))))
+        BeginInvoke(New Action(Sub() Agir(Sub() t.SetField(CType(Grille.Columns(e.ColumnIndex).Tag, MSProject.PjField), If(valeur Is Nothing, "", valeur.ToString())))))
     End Sub
 
     Private Sub Touche(sender As Object, e As KeyEventArgs)
@@ -200,7 +207,43 @@ Public Class FenetrePrincipale
 
     Protected Overrides Sub OnDeactivate(e As EventArgs)
         MyBase.OnDeactivate(e)
-        ' Only when another program takes the focus, not the add-in's own dialogs.
-        BeginInvoke(New Action(Sub() If Form.ActiveForm Is Nothing Then MsApp.DeactivateWindow()))
+        ' Only when another program takes the focus, not the add-in's own dialogs nor this window's menus.
+        BeginInvoke(New Action(Sub() If Form.ActiveForm Is Nothing AndAlso Not MenuOuvert() Then MsApp.DeactivateWindow()))
+    End Sub
+
+    Private Function MenuOuvert() As Boolean
+        Return MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().Any(Function(m) m.DropDown.Visible) OrElse
+               Boutons.Keys.Any(Function(b) b.ContextMenuStrip IsNot Nothing AndAlso b.ContextMenuStrip.Visible)
+    End Function
+
+    ''' <summary>
+    ''' On Windows, a modal dialog that ends with Hide gives the input back to the window under it;
+    ''' Mono's WinForms leaves that window disabled. The top dialog, or with none every window, takes
+    ''' input again.
+    ''' </summary>
+    Private Sub ReactiverFenetres(sender As Object, e As EventArgs)
+        Dim visibles = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+        Modales.RemoveAll(Function(f) Not (f.Visible AndAlso f.Modal))
+        Modales.AddRange(visibles.Where(Function(f) f.Modal AndAlso Not Modales.Contains(f)))
+        Dim dessus As Form = If(Modales.Count = 0, Me, Modales.Last())
+        Dim rendues = If(Modales.Count = 0, visibles, {dessus}.ToList()).Where(Function(f) Not f.Enabled).ToList()
+        For Each f In rendues
+            f.Enabled = True
+        Next
+        ' The keyboard goes back to the top one.
+        If rendues.Count > 0 Then
+            dessus.Activate()
+            If dessus.ActiveControl IsNot Nothing Then dessus.ActiveControl.Focus()
+        End If
+    End Sub
+
+    ''' <summary>The View menu: the active project's views that are shown in menus, applied as Project applies them.</summary>
+    Private Sub ListerVues()
+        Affichage.DropDownItems.Clear()
+        If MsApp.ActiveProject Is Nothing Then Return
+        For Each nom In MsApp.ActiveProject.ViewsInMenu()
+            Dim item = DirectCast(Affichage.DropDownItems.Add(nom, Nothing, Sub() Agir(Sub() MsApp.ViewApply(nom))), ToolStripMenuItem)
+            item.Checked = nom = MsApp.ActiveProject.CurrentView
+        Next
     End Sub
 End Class

@@ -47,6 +47,8 @@ Public NotInheritable Class Hote
     <STAThread>
     Public Shared Sub Main(args As String())
         Application.EnableVisualStyles()
+        ' An error in an add-in's dialog is shown, as Project shows it, and the window stays.
+        AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.Message, "Microsoft Project")
         Application.Run(Ouvrir(args))
     End Sub
 End Class

@@ -633,8 +633,7 @@ Namespace Microsoft.Office.Interop.MSProject
         Public Function Sort(Optional Key1 As Object = Nothing, Optional Key1Ascending As Object = Nothing, Optional Key2 As Object = Nothing, Optional Key2Ascending As Object = Nothing,
                              Optional Key3 As Object = Nothing, Optional Key3Ascending As Object = Nothing, Optional Renumber As Object = Nothing, Optional Outline As Object = Nothing) As Boolean
             Dim pj = Cal()
-            Dim v = pj.FindView(pj.CurrentView)
-            Dim res = v IsNot Nothing AndAlso {PjViewScreen.pjResourceSheet, PjViewScreen.pjResourceUsage, PjViewScreen.pjResourceForm, PjViewScreen.pjResourceGraph}.Contains(CType(v.Screen, PjViewScreen))
+            Dim res = pj.ShowsResources()
             Dim keys As New List(Of (Integer, Boolean))
             For Each k In {(Key1, Key1Ascending), (Key2, Key2Ascending), (Key3, Key3Ascending)}
                 If Given(k.Item1) AndAlso CStr(k.Item1) <> "" Then keys.Add((FromName(CStr(k.Item1), res, pj), Not Given(k.Item2) OrElse CBool(k.Item2)))

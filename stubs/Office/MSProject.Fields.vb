@@ -74,7 +74,7 @@ Namespace Microsoft.Office.Interop.MSProject
             Throw New ArgumentException("The field """ & name & """ does not exist.")
         End Function
 
-        ' Kind of value a field holds: Text, Number, Flag, Date, Cost or Duration.
+        ' Kind of value a field holds: Text, Number, Flag, Date, Cost, Duration or Type (a resource's).
         Friend Function Kind(f As Integer) As String
             Dim n As String = Nothing
             If Custom.TryGetValue(f, n) Then
@@ -93,13 +93,18 @@ Namespace Microsoft.Office.Interop.MSProject
                      PjField.pjTaskRemainingCost, PjField.pjTaskBCWP, PjField.pjTaskBudgetCost, PjField.pjResourceCost
                     Return "Cost"
                 Case PjField.pjTaskID, PjField.pjTaskUniqueID, PjField.pjTaskOutlineLevel, PjField.pjTaskPercentComplete, PjField.pjTaskType,
-                     PjField.pjTaskConstraintType, PjField.pjResourceID, PjField.pjResourceUniqueID, PjField.pjResourceType
+                     PjField.pjTaskConstraintType, PjField.pjResourceID, PjField.pjResourceUniqueID
                     Return "Number"
+                Case PjField.pjResourceType
+                    Return "Type"
                 Case PjField.pjTaskSummary, PjField.pjTaskEstimated, PjField.pjTaskManual
                     Return "Flag"
             End Select
             Return "Text"
         End Function
+
+        ' A resource's type as Project shows it (PjResourceTypes order), in English and in French.
+        Private ReadOnly TypeNames As String()() = {New String() {"Work", "Material", "Cost"}, New String() {"Travail", "Consommable", "Coût"}}
 
         Friend Function Culture() As CultureInfo
             Return CultureInfo.CurrentCulture
@@ -115,6 +120,7 @@ Namespace Microsoft.Office.Interop.MSProject
                 Case "Cost" : Return CDbl(If(v, 0.0)).ToString("C", Culture())
                 Case "Flag" : Return If(CBool(If(v, False)), app.YesText, app.NoText)
                 Case "Duration" : Return pj.DurationText(CDbl(If(v, 0.0)), False)
+                Case "Type" : Return TypeNames(If(app.French, 1, 0))(CInt(If(v, 0.0)))
             End Select
             Return If(v Is Nothing, "", CStr(v))
         End Function
@@ -145,6 +151,11 @@ Namespace Microsoft.Office.Interop.MSProject
                 Case "Duration"
                     If s Is Nothing Then Return CDbl(v)
                     Return pj.ParseDuration(s, If(fromText, 0, 1))
+                Case "Type"
+                    If s Is Nothing Then Return CDbl(v)
+                    Dim i = Array.FindIndex(TypeNames(0).Concat(TypeNames(1)).ToArray(), Function(n) Same(n, s))
+                    If i < 0 Then Throw New ArgumentException("The value """ & s & """ is not a resource type.")
+                    Return CDbl(i Mod 3)
             End Select
             Return If(s, CStr(v))
         End Function

@@ -216,8 +216,7 @@ Namespace Microsoft.Office.Interop.MSProject
         ' filter names, the page header and footer set for the view, the table's column titles,
         ' then one tab-separated line per row that passes the filter.
         Friend Sub ExportView(pj As Project, file As String)
-            Dim view = pj.FindView(pj.CurrentView)
-            Dim resourceView = view IsNot Nothing AndAlso (view.Screen = PjViewScreen.pjResourceSheet OrElse view.Screen = PjViewScreen.pjResourceUsage OrElse view.Screen = PjViewScreen.pjResourceForm OrElse view.Screen = PjViewScreen.pjResourceGraph)
+            Dim resourceView = pj.ShowsResources()
             Dim table = pj.Tables.Find(Function(t) t.IsTask = Not resourceView AndAlso t.Name.Equals(pj.CurrentTable, StringComparison.OrdinalIgnoreCase))
             Dim cols = If(table Is Nothing, New List(Of TableField) From {New TableField("ID", resourceView), New TableField("Name", resourceView)}, table.TableFields.List)
             Dim ids = cols.Select(Function(c) FromName(c.FieldName, resourceView, pj)).ToList()
@@ -230,20 +229,21 @@ Namespace Microsoft.Office.Interop.MSProject
             Next
             lines.Add(String.Join(vbTab, cols.Select(Function(c) If(c.Title <> "", c.Title, c.FieldName))))
             If resourceView Then
-                lines.AddRange(pj.ResourceList.Select(Function(r) String.Join(vbTab, ids.Select(Function(i) r.GetField(i)))))
+                lines.AddRange(pj.ShownResources().Select(Function(r) String.Join(vbTab, ids.Select(Function(i) r.GetField(i)))))
             Else
                 lines.AddRange(pj.ShownTasks().Select(Function(t) String.Join(vbTab, ids.Select(Function(i) t.GetField(i)))))
             End If
             IO.File.WriteAllLines(file, lines)
         End Sub
 
-        ' A task passes a filter when its criteria, read in order with their And/Or, hold; a row
-        ' with Parenthesis opens a group, joined to what comes before by that row's And/Or;
-        ' summary tasks pass only when the filter shows them. Criteria asking the user (a value
+        ' A task (a resource) passes a filter when its criteria, read in order with their And/Or,
+        ' hold; a row with Parenthesis opens a group, joined to what comes before by that row's
+        ' And/Or; summary tasks pass only when the filter shows them. Criteria asking the user (a value
         ' in quotes ending with "?") are not asked and hold.
-        Friend Function FilterPasses(pj As Project, f As Filter, t As Task) As Boolean
+        Friend Function FilterPasses(pj As Project, f As Filter, row As Object) As Boolean
             If f.Criteria.Count = 0 Then Return True
-            If t.IsSummary AndAlso Not f.ShowSummaryTasks Then Return False
+            Dim t = TryCast(row, Task)
+            If t IsNot Nothing AndAlso t.IsSummary AndAlso Not f.ShowSummaryTasks Then Return False
             Dim result = True, group = True
             Dim first = True, groupOr = False
             For Each c In f.Criteria
@@ -251,8 +251,8 @@ Namespace Microsoft.Office.Interop.MSProject
                 If c.Value.TrimEnd().EndsWith("?") Then
                     ok = True
                 Else
-                    Dim id = FromName(c.Field, False, pj)
-                    ok = Criteria.Passes(pj, t.GetField(id), Kind(id), c.Test, c.Value, False)
+                    Dim id = FromName(c.Field, t Is Nothing, pj)
+                    ok = Criteria.Passes(pj, If(t IsNot Nothing, t.GetField(id), DirectCast(row, Resource).GetField(id)), Kind(id), c.Test, c.Value, False)
                 End If
                 Dim orOp = c.Operation.Equals("Or", StringComparison.OrdinalIgnoreCase) OrElse c.Operation.Equals("Ou", StringComparison.OrdinalIgnoreCase)
                 If c.Parenthesis AndAlso Not first Then
