@@ -27,13 +27,26 @@ Public Class Suivi
         Return CType(CInt(pj.CustomDocumentProperties(nom).Value), MSProject.PjField)
     End Function
 
+    ''' <summary>Types the subcontractor's e-mail in its row of the view Ressources octroyées, in the host's window, as a user does.</summary>
+    Private Shared Sub InscrireCourriel(pj As MSProject.Project, r As MSProject.Resource, adresse As String)
+        Using fenetre As New FenetrePrincipale(Globals.ThisAddIn.Application, Hote.Ruban())
+            fenetre.Show()
+            Dim affichage = fenetre.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().Single(Function(m) m.Text = "Affichage")
+            affichage.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text = Langues.vueRessourcesOctroyees).PerformClick()
+            Dim grille = fenetre.Controls.OfType(Of DataGridView)().Single()
+            Dim ligne = grille.Rows.Cast(Of DataGridViewRow)().Single(Function(l) CStr(l.Cells(0).Value) = CStr(r.ID))
+            ligne.Cells(grille.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) CInt(c.Tag) = Champ(pj, "MailST")).Index).Value = adresse
+            Application.DoEvents()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TransmettreEnvoieLEcheancierDeChaqueSousTraitantAvecAdresse()
         Dim outbox = CycleDeVie.Dossier()
         Environment.SetEnvironmentVariable("CONSTRUCTION_OUTBOX", outbox)
         Dim pj = Chantier()
         Dim avec = pj.Tasks("Coffrage").Resources(1), sans = pj.Tasks("Électricité").Resources(1)
-        avec.SetField(Champ(pj, "MailST"), "coffreur@example.com")
+        InscrireCourriel(pj, avec, "coffreur@example.com")
         Dim envoyes As String() = Nothing, nonEnvoyes As String() = Nothing
         Using d As New Dialogues(
             Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
