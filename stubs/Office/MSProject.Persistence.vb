@@ -217,9 +217,9 @@ Namespace Microsoft.Office.Interop.MSProject
         ' then one tab-separated line per row that passes the filter.
         Friend Sub ExportView(pj As Project, file As String)
             Dim resourceView = pj.ShowsResources()
-            Dim table = pj.Tables.Find(Function(t) t.IsTask = Not resourceView AndAlso t.Name.Equals(pj.CurrentTable, StringComparison.OrdinalIgnoreCase))
-            Dim cols = If(table Is Nothing, New List(Of TableField) From {New TableField("ID", resourceView), New TableField("Name", resourceView)}, table.TableFields.List)
-            Dim ids = cols.Select(Function(c) FromName(c.FieldName, resourceView, pj)).ToList()
+            Dim cols = pj.ShownColumns()
+            If cols.Count = 0 Then cols = {"ID", "Name"}.Select(Function(n) New KeyValuePair(Of Integer, String)(FromName(n, resourceView, pj), n)).ToList()
+            Dim ids = cols.Select(Function(c) c.Key).ToList()
             Dim lines As New List(Of String) From {
                 "View: " & pj.CurrentView, "Table: " & pj.CurrentTable, "Filter: " & pj.CurrentFilter}
             For Each part In {"Header", "Footer"}
@@ -227,7 +227,7 @@ Namespace Microsoft.Office.Interop.MSProject
                     lines.Add(part & " " & CType(CInt(kv.Key.Substring(kv.Key.LastIndexOf(":"c) + 1)), PjAlignment).ToString().Substring(2) & ": " & Replace(CStr(kv.Value(0)), vbCrLf, " / "))
                 Next
             Next
-            lines.Add(String.Join(vbTab, cols.Select(Function(c) If(c.Title <> "", c.Title, c.FieldName))))
+            lines.Add(String.Join(vbTab, cols.Select(Function(c) c.Value)))
             If resourceView Then
                 lines.AddRange(pj.ShownResources().Select(Function(r) String.Join(vbTab, ids.Select(Function(i) r.GetField(i)))))
             Else
