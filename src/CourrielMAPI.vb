@@ -26,11 +26,12 @@ Module Courrielmapi
 
         MsApp.OutlineShowAllTasks() 'ici je montre toutes les tâches, que ce soit des sommaires ou des tâches elle-meme
         frmTexteCourriel.ShowDialog()
-        ' Cancel is set by the dialog. Leaving here sends nothing.
-        If Cancel = True Then Exit Sub
+        ' Cancel is set by the dialog. Leaving here sends nothing, but still ends the session and
+        ' frees the forms.
+        If Cancel = True Then GoTo Fin
         EmailAccount = Session.Accounts(frmTexteCourriel.cobComptes.Text)
         FrmChoixST.ShowDialog()
-        If Cancel = True Then Exit Sub
+        If Cancel = True Then GoTo Fin
         With MsApp.ActiveProject 'début du corps du programme 
             If IsDate(MsApp.ActiveProject.StatusDate) = True Then
                 ' With a status date, each update gets its own folder named after that date.
@@ -95,8 +96,12 @@ Module Courrielmapi
                         If String.IsNullOrEmpty(ToRecipient) = False Then
                             SubjectEmail = .Name & Langues.Msg1Mail & .StatusDate
                             BodyEmail = frmTexteCourriel.rtbTexteCourriel.Text
-                            SendMail(EmailAccount.Name, ToRecipient, "", "", SubjectEmail, BodyEmail, PDFPath)
-                            frmEnvoie.lstEnvoye.Items.Add(Dessin)
+                            ' SendMail shows its own error, so a failed send is only listed.
+                            If SendMail(EmailAccount.Name, ToRecipient, "", "", SubjectEmail, BodyEmail, PDFPath) Then
+                                frmEnvoie.lstEnvoye.Items.Add(Dessin)
+                            Else
+                                frmEnvoie.lstNonEnvoye.Items.Add(Dessin)
+                            End If
                         Else
                             frmEnvoie.lstNonEnvoye.Items.Add(Dessin & " " & Langues.msgPasAdresse)
                         End If
@@ -121,6 +126,7 @@ Module Courrielmapi
         MsApp.ViewApply(Langues.vueDiagGantt)
         MsApp.FilterApply(Langues.filtAllTAsks)
 
+Fin:
         Session = Nothing
         frmAvancement.Dispose()
         frmTexteCourriel.Dispose()

@@ -84,6 +84,38 @@ Public Class Suivi
         Assert.True(File.Exists(Path.Combine(Path.ChangeExtension(message, Nothing), avec.Name & ".PDF")))
     End Sub
 
+    <Fact>
+    Public Sub TransmettreListeNonEnvoyeUnCourrielQuiNaPuPartir()
+        Dim outbox = Path.Combine(CycleDeVie.Dossier(), "Outbox")
+        File.WriteAllText(outbox, "")
+        Environment.SetEnvironmentVariable("CONSTRUCTION_OUTBOX", outbox)
+        Dim pj = Chantier()
+        Dim avec = pj.Tasks("Coffrage").Resources(1)
+        InscrireCourriel(pj, avec, "coffreur@example.com")
+        Dim envoyes As String() = Nothing, nonEnvoyes As String() = Nothing
+        Using d As New Dialogues(
+            Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
+                                                          Activer(f)
+                                                          f.cmbOK.PerformClick()
+                                                      End Sub),
+            Dialogues.Formulaire(Of FrmChoixST)(Sub(f)
+                                                    f.cmbTousES.PerformClick()
+                                                    f.cmbOK.PerformClick()
+                                                End Sub),
+            Dialogues.Bouton("OK"), Dialogues.Bouton("OK"),
+            Dialogues.Formulaire(Of frmEnvoie)(Sub(f)
+                                                   envoyes = f.lstEnvoye.Items.Cast(Of String)().ToArray()
+                                                   nonEnvoyes = f.lstNonEnvoye.Items.Cast(Of String)().ToArray()
+                                                   f.cmdOK.PerformClick()
+                                               End Sub))
+            Hote.Ruban().Courriel.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+
+        Assert.Empty(envoyes)
+        Assert.Contains(avec.Name, nonEnvoyes)
+    End Sub
+
     ''' <summary>What the current view shows, as the host prints it.</summary>
     Private Shared Function Vue() As String
         Dim fichier = Path.Combine(CycleDeVie.Dossier(), "vue.txt")
