@@ -23,14 +23,16 @@ Partial Public Class frmDateDetat
         DateDEtat = dtpEtat.Value
         SemAvant = CInt(spmSemAv.Value)
         SemApres = CInt(spmSemAp.Value)
+        Cancel = False
         Me.Close()
 
     End Sub
 
 
     Private Sub frmDateDetat_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' Cleared on every activation so that only a click on cmbAnnuler leaves Cancel True.
-        Cancel = False
+        ' Set on every activation so that only a click on cmbOK leaves Cancel False; cmbAnnuler
+        ' and the close box leave it True.
+        Cancel = True
     End Sub
 
 

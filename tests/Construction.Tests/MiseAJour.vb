@@ -48,6 +48,22 @@ Public Class MisesAJour
     End Sub
 
     <Fact>
+    Public Sub InscrireAvancementFermeParLaCaseDeFermetureNeFaitRien()
+        Dim pj = Suivi.Chantier()
+        Dim original = pj.FullName
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmDateDetat)(Sub(f)
+                                                                          Suivi.Activer(f)
+                                                                          f.Close()
+                                                                      End Sub))
+            Hote.Ruban().Inscrire.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+
+        Assert.Equal(original, Globals.ThisAddIn.Application.ActiveProject.FullName)
+        Assert.False(File.Exists(Copie(original)))
+    End Sub
+
+    <Fact>
     Public Sub EnregistrerMiseAJourSauvegardeLAvancementDansLaCopieEtLOriginal()
         Dim pj = Suivi.Chantier()
         Dim original = Inscrire(pj)
