@@ -173,12 +173,10 @@ Partial Module SubInitialisation
             ' Every call in this site report group passes a row height of 3 instead of 1. A column
             ' added to this table should pass 3 as well so all calls agree.
             .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskName), "", 53, 0, , True, 255, 3, , 0, False, , True)
-            .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskStart), Langues.strADebute, 14, 0, , True, 255, 3, , 1, False, , False)
-            .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskFinish), Langues.strTermineLe, 18, 2, , True, 255, 3, , 1, False, , False)
-            .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskDuration), Langues.strADure, 11, 0, , True, 255, 3, , 1, False, , False)
-            ' General.LivRequise is added twice in this table, under the delivered title here and
-            ' the planned delivery title further down.
-            .TableEditEx(Langues.tabRapportChantier, True, , , , , General.LivRequise, Langues.strLivreLe, 17, 0, , True, 255, 3, , 0, False, , False)
+            .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskActualStart), Langues.strADebute, 14, 0, , True, 255, 3, , 1, False, , False)
+            .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskActualFinish), Langues.strTermineLe, 18, 2, , True, 255, 3, , 1, False, , False)
+            .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskActualDuration), Langues.strADure, 11, 0, , True, 255, 3, , 1, False, , False)
+            .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskActualFinish), Langues.strLivreLe, 17, 0, , True, 255, 3, , 0, False, , False)
             .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskStart), Langues.StrDebutPrev, 17, 2, , True, 255, 3, , 1, False, , False)
             .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskDuration), Langues.strDureePrev, 15, 2, , True, 255, 3, , 1, False, , False)
             .TableEditEx(Langues.tabRapportChantier, True, , , , , .FieldConstantToFieldName(MSProject.PjField.pjTaskFinish), Langues.strFinPrev, 16, 2, , True, 255, 3, , 1, False, , False)

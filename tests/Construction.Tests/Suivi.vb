@@ -159,6 +159,25 @@ Public Class Suivi
         Assert.Contains("Électricité", Vue())
     End Sub
 
+    <Fact>
+    Public Sub RapportDeChantierMontreLesValeursReelles()
+        Dim pj = Chantier()
+        Dim t = pj.Tasks("Électricité")
+        t.SetField(Champ(pj, "LivRequise"), Date.Today.AddDays(5).ToShortDateString())
+        Using d As New Dialogues(DateDEtat())
+            Hote.Ruban().Rapport.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+
+        Dim lignes = Vue().Split({vbCrLf, vbLf}, StringSplitOptions.None)
+        Dim titres = lignes.First(Function(l) l.Contains(Langues.strADebute)).Split(CChar(vbTab))
+        Dim valeurs = lignes.First(Function(l) l.Contains("Électricité")).Split(CChar(vbTab))
+        For Each c As (Titre As String, Champ As MSProject.PjField) In {(Langues.strADebute, MSProject.PjField.pjTaskActualStart), (Langues.strTermineLe, MSProject.PjField.pjTaskActualFinish),
+                       (Langues.strADure, MSProject.PjField.pjTaskActualDuration), (Langues.strLivreLe, MSProject.PjField.pjTaskActualFinish)}
+            Assert.Equal(t.GetField(c.Champ), valeurs(Array.IndexOf(titres, c.Titre)))
+        Next
+    End Sub
+
     Private Shared Sub Cocher(arbre As TreeView, tache As String)
         arbre.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = tache).Checked = True
     End Sub
