@@ -186,8 +186,8 @@ Module MiseAJour
                         i += 1
                         T = MsApp.ActiveProject.Tasks.Item(T.ID + 1)
                     Loop
-                    i += 1
-                    If T.ID = MsApp.ActiveProject.Tasks.Count Then
+                    If T.GetField(TypeActID) = 5 Then
+                        i += 1
                         NextActiviteID = 0
                     Else
                         NextActiviteID = T.ID
@@ -249,7 +249,10 @@ Module MiseAJour
             MsApp.Calculation = PjCalculation.pjManual
 
             FODC.ShowDialog()
-        If Cancel Then Exit Sub
+        If Cancel Then
+            MsApp.Calculation = PjCalculation.pjAutomatic
+            Exit Sub
+        End If
 
             For Each T In MsApp.ActiveProject.Tasks
                 ' Tasks yields Nothing for blank rows.
@@ -260,12 +263,6 @@ Module MiseAJour
                     End If
                 End If
             Next
-
-            If Not ODC Then
-                TODC = MsApp.ActiveProject.Tasks.Add(TitreODC)
-                TODC.OutlineLevel = 1
-                TODC.SetField(TypeActID, 6)
-            End If
 
             Dim FLangue As New FrmLangue
             DocProps = MsApp.ActiveProject.CustomDocumentProperties
@@ -297,6 +294,12 @@ Module MiseAJour
                         TitreODC = "Demandes de changement"
                         msg1ODC = "Émission "
                 End Select
+            End If
+
+            If Not ODC Then
+                TODC = MsApp.ActiveProject.Tasks.Add(TitreODC)
+                TODC.OutlineLevel = 1
+                TODC.SetField(TypeActID, 6)
             End If
 
             TitreActivite = prefModifNoODC + FODC.txtNoAvis.Text & " " & FODC.txtDescription.Text

@@ -186,8 +186,10 @@ Public Class Suivi
     Public Sub InscrireDITAjouteLaDemandeSousLeSommaireDIT()
         Dim pj = Chantier()
         InscrireODC()
+        Dim proposes As New List(Of String)
         For Each no In {1, 2}
             Using d As New Dialogues(Dialogues.Formulaire(Of frmDIT)(Sub(f)
+                                                                        proposes.Add(f.txtDITNo.Text.Trim())
                                                                         f.txtDITNo.Text = CStr(no)
                                                                         f.txtDescription.Text = "Détail " & no
                                                                         f.cobCons.Text = "Architecte"
@@ -200,6 +202,7 @@ Public Class Suivi
         Next
 
         ' The first one creates the DIT summary before the change orders, the second goes under it.
+        Assert.Equal({"1", "2"}, proposes)
         Assert.Equal({"QRT", "QRT No 1 Détail 1", "QRT No 2 Détail 2", "Demandes de changement"}, Enumerable.Range(4, 4).Select(Function(i) pj.Tasks(i).Name))
         Assert.Equal({1, 2, 2}, Enumerable.Range(4, 3).Select(Function(i) CInt(pj.Tasks(i).OutlineLevel)))
         Assert.All(Enumerable.Range(4, 3), Sub(i) Assert.Equal("5", pj.Tasks(i).GetField(Champ(pj, "TypeAct"))))
@@ -241,6 +244,17 @@ Public Class Suivi
         Assert.Equal(Date.Today.AddHours(17), CDate(ajoutees(2).ActualFinish))
         Assert.Equal("Bétonnage", ajoutees(6).SuccessorTasks(1).Name)
         Assert.Equal("ODC", pj.CurrentView)
+    End Sub
+
+    <Fact>
+    Public Sub InscrireODCAnnuleLaisseLeCalculAutomatique()
+        Dim pj = Chantier()
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmODC)(Sub(f) f.cmbAnnuler.PerformClick()))
+            Hote.Ruban().InscrireDODC.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+
+        Assert.Equal(MSProject.PjCalculation.pjAutomatic, Globals.ThisAddIn.Application.Calculation)
     End Sub
 
     <Fact>
