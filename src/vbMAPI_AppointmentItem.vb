@@ -71,7 +71,7 @@ Public Interface vbMAPI_AppointmentItem
 	Property AllDayEvent As Boolean
 	Property BusyStatus As EnumBusyStatus
 	Property ConferenceServerAllowExternal As Boolean
-	Property ConferenceServerPassword As Boolean
+	Property ConferenceServerPassword As String
 	Property Duration As Integer
 	''' <summary>
 	''' End is a VB keyword, hence the underscore. The vtable binds by position, not by name.
