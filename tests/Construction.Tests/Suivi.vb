@@ -84,6 +84,38 @@ Public Class Suivi
         Assert.True(File.Exists(Path.Combine(Path.ChangeExtension(message, Nothing), avec.Name & ".PDF")))
     End Sub
 
+    <Fact>
+    Public Sub TransmettreListeNonEnvoyeUnCourrielQuiNaPuPartir()
+        Dim outbox = Path.Combine(CycleDeVie.Dossier(), "Outbox")
+        File.WriteAllText(outbox, "")
+        Environment.SetEnvironmentVariable("CONSTRUCTION_OUTBOX", outbox)
+        Dim pj = Chantier()
+        Dim avec = pj.Tasks("Coffrage").Resources(1)
+        InscrireCourriel(pj, avec, "coffreur@example.com")
+        Dim envoyes As String() = Nothing, nonEnvoyes As String() = Nothing
+        Using d As New Dialogues(
+            Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
+                                                          Activer(f)
+                                                          f.cmbOK.PerformClick()
+                                                      End Sub),
+            Dialogues.Formulaire(Of FrmChoixST)(Sub(f)
+                                                    f.cmbTousES.PerformClick()
+                                                    f.cmbOK.PerformClick()
+                                                End Sub),
+            Dialogues.Bouton("OK"), Dialogues.Bouton("OK"),
+            Dialogues.Formulaire(Of frmEnvoie)(Sub(f)
+                                                   envoyes = f.lstEnvoye.Items.Cast(Of String)().ToArray()
+                                                   nonEnvoyes = f.lstNonEnvoye.Items.Cast(Of String)().ToArray()
+                                                   f.cmdOK.PerformClick()
+                                               End Sub))
+            Hote.Ruban().Courriel.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+
+        Assert.Empty(envoyes)
+        Assert.Contains(avec.Name, nonEnvoyes)
+    End Sub
+
     ''' <summary>What the current view shows, as the host prints it.</summary>
     Private Shared Function Vue() As String
         Dim fichier = Path.Combine(CycleDeVie.Dossier(), "vue.txt")
@@ -127,6 +159,25 @@ Public Class Suivi
         Assert.Contains("Électricité", Vue())
     End Sub
 
+    <Fact>
+    Public Sub RapportDeChantierMontreLesValeursReelles()
+        Dim pj = Chantier()
+        Dim t = pj.Tasks("Électricité")
+        t.SetField(Champ(pj, "LivRequise"), Date.Today.AddDays(5).ToShortDateString())
+        Using d As New Dialogues(DateDEtat())
+            Hote.Ruban().Rapport.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+
+        Dim lignes = Vue().Split({vbCrLf, vbLf}, StringSplitOptions.None)
+        Dim titres = lignes.First(Function(l) l.Contains(Langues.strADebute)).Split(CChar(vbTab))
+        Dim valeurs = lignes.First(Function(l) l.Contains("Électricité")).Split(CChar(vbTab))
+        For Each c As (Titre As String, Champ As MSProject.PjField) In {(Langues.strADebute, MSProject.PjField.pjTaskActualStart), (Langues.strTermineLe, MSProject.PjField.pjTaskActualFinish),
+                       (Langues.strADure, MSProject.PjField.pjTaskActualDuration), (Langues.strLivreLe, MSProject.PjField.pjTaskActualFinish)}
+            Assert.Equal(t.GetField(c.Champ), valeurs(Array.IndexOf(titres, c.Titre)))
+        Next
+    End Sub
+
     Private Shared Sub Cocher(arbre As TreeView, tache As String)
         arbre.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = tache).Checked = True
     End Sub
@@ -135,8 +186,10 @@ Public Class Suivi
     Public Sub InscrireDITAjouteLaDemandeSousLeSommaireDIT()
         Dim pj = Chantier()
         InscrireODC()
+        Dim proposes As New List(Of String)
         For Each no In {1, 2}
             Using d As New Dialogues(Dialogues.Formulaire(Of frmDIT)(Sub(f)
+                                                                        proposes.Add(f.txtDITNo.Text.Trim())
                                                                         f.txtDITNo.Text = CStr(no)
                                                                         f.txtDescription.Text = "Détail " & no
                                                                         f.cobCons.Text = "Architecte"
@@ -149,6 +202,7 @@ Public Class Suivi
         Next
 
         ' The first one creates the DIT summary before the change orders, the second goes under it.
+        Assert.Equal({"1", "2"}, proposes)
         Assert.Equal({"QRT", "QRT No 1 Détail 1", "QRT No 2 Détail 2", "Demandes de changement"}, Enumerable.Range(4, 4).Select(Function(i) pj.Tasks(i).Name))
         Assert.Equal({1, 2, 2}, Enumerable.Range(4, 3).Select(Function(i) CInt(pj.Tasks(i).OutlineLevel)))
         Assert.All(Enumerable.Range(4, 3), Sub(i) Assert.Equal("5", pj.Tasks(i).GetField(Champ(pj, "TypeAct"))))
@@ -190,6 +244,17 @@ Public Class Suivi
         Assert.Equal(Date.Today.AddHours(17), CDate(ajoutees(2).ActualFinish))
         Assert.Equal("Bétonnage", ajoutees(6).SuccessorTasks(1).Name)
         Assert.Equal("ODC", pj.CurrentView)
+    End Sub
+
+    <Fact>
+    Public Sub InscrireODCAnnuleLaisseLeCalculAutomatique()
+        Dim pj = Chantier()
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmODC)(Sub(f) f.cmbAnnuler.PerformClick()))
+            Hote.Ruban().InscrireDODC.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+
+        Assert.Equal(MSProject.PjCalculation.pjAutomatic, Globals.ThisAddIn.Application.Calculation)
     End Sub
 
     <Fact>
