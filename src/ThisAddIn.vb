@@ -749,7 +749,7 @@ Public NotInheritable Class ThisAddIn
                 End If
 
                 If Tache.OutlineParent.GetField(TypeActID) = 11 Then
-                    For Each TacheSC In Tache.OutlineChildren
+                    For Each TacheSC In Tache.OutlineParent.OutlineChildren
                         If InStr(TacheSC.Name, prefixPrepDessins) Then
                             TacheSC.Name = prefixPrepDessins & nouveauNom
                             TacheSC.SuccessorTasks(1).Name = prefixAppDessins & nouveauNom
@@ -761,7 +761,7 @@ Public NotInheritable Class ThisAddIn
                             TacheSC.SuccessorTasks(1).Name = prefixAppFiche & nouveauNom
                         End If
                     Next
-                    Tache.OutlineChildren(1).SuccessorTasks(1).SuccessorTasks(1).Name = prefixFabDessins & nouveauNom
+                    Tache.OutlineParent.OutlineChildren(1).SuccessorTasks(1).SuccessorTasks(1).Name = prefixFabDessins & nouveauNom
                 End If
 
             Case 11

@@ -92,6 +92,34 @@ Public Class Evenements
     End Sub
 
     <Fact>
+    Public Sub DansLaVueDesDessinsRenommerUnDessinDUnSousTitreRenommeSesVoisinsEtLaFabrication()
+        ' A drawing and a sample under one sub-title (type 11), as the import lays out code 4.
+        Dim pj = CycleDeVie.NouveauProjet(Path.Combine(CycleDeVie.Dossier(), "Tour.mpp"))
+        Dim ech = "Préparation de l'échantillon Acier", apprEch = "Approbation de l'échantillon Acier"
+        For Each x In {("Préparation des dessins d'atelier", 1), ("Acier", 2), (NomPrep, 3), (ech, 3), ("Approbation des dessins d'atelier", 1),
+                       (NomAppr, 2), (apprEch, 2), ("Fabrication/Livraison", 1), (NomFab, 2), (NomMontage, 1)}
+            pj.Tasks.Add(x.Item1).OutlineLevel = x.Item2
+        Next
+        For Each x In {(NomAppr, NomPrep), (apprEch, ech), (NomFab, NomAppr), (NomFab, apprEch), (NomMontage, NomFab)}
+            pj.Tasks(x.Item1).LinkPredecessors(pj.Tasks(x.Item2))
+        Next
+        For Each x In {("Acier", "11"), (NomFab, "3"), (NomAppr, "2"), (apprEch, "2"), (NomPrep, "1"), (ech, "1")}
+            pj.Tasks(x.Item1).SetField(Champ(pj, "TypeAct"), x.Item2)
+        Next
+        Using d As New Dialogues(Dialogues.Bouton("OK"))
+            App().ViewApply("Dessins d'atelier")
+        End Using
+
+        pj.Tasks(NomPrep).Name = "Préparation du dessin Colonnes"
+
+        Assert.Equal({"Préparation du dessin Colonnes", "Préparation de l'échantillon Colonnes", "Approbation du dessin Colonnes",
+                      "Approbation de l'échantillon Colonnes", "Fabrication/Livraison Colonnes"}, {3, 4, 6, 7, 9}.Select(Function(i) pj.Tasks(i).Name))
+        ' The add-in's own renames are over: the next manual edit is logged.
+        pj.Tasks(NomMontage).Name = "Montage de l'acier"
+        Assert.EndsWith(vbTab & "Name" & vbTab & "Montage de l'acier", Journal(pj).Last())
+    End Sub
+
+    <Fact>
     Public Sub LesPredecesseursDUnePreparationGardentSonOctroi()
         Dim pj = Chantier()
         Dim prep = pj.Tasks(NomPrep), octroi = pj.Tasks(NomOctroi)
