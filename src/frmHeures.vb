@@ -72,7 +72,6 @@ Public Class frmHeures
         ' Closes only once the daily hours check passes. Otherwise the form stays open for another
         ' correction.
         If VerifierEcheancier.VerifierHeuresJournaliere(General.ProjetActuel) Then
-            MsApp.ChangeWorkingTimeEx(Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value)
             Me.Close()
         End If
     End Sub
@@ -101,8 +100,8 @@ Public Class frmHeures
                 End If
             End With
         Next
-        livHeures.Items(0).SubItems(column + 1).Text = Strings.Left(General.ProjetActuel.DefaultStartTime, 5)
-        livHeures.Items(1).SubItems(column + 1).Text = Strings.Left(General.ProjetActuel.DefaultFinishTime, 5)
+        livHeures.Items(0).SubItems(column + 1).Text = Strings.Right(General.ProjetActuel.DefaultStartTime.ToString, 8)
+        livHeures.Items(1).SubItems(column + 1).Text = Strings.Right(General.ProjetActuel.DefaultFinishTime, 8)
         livHeures.Items(2).SubItems(column + 1).Text = General.ProjetActuel.HoursPerDay
         livHeures.Items(3).SubItems(column + 1).Text = General.ProjetActuel.HoursPerWeek
 

@@ -305,6 +305,21 @@ Public Class Evenements
     End Sub
 
     <Fact>
+    Public Sub LesHeuresDeLAvertissementRestentCellesDeLActivationQuandLaListeRecoitLeFocus()
+        General.ProjetActuel = CycleDeVie.NouveauProjet(Path.Combine(CycleDeVie.Dossier(), "Tour.mpp"))
+        Using f As New frmHeures
+            f.Show()
+            Suivi.Activer(f)
+            Dim options = Function() f.livHeures.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(i.SubItems.Count - 1).Text).ToArray()
+            Dim activees = options()
+
+            GetType(Control).GetMethod("OnEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.livHeures, {EventArgs.Empty})
+
+            Assert.Equal(activees, options())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub QuitterUnProjetSuitSaVersionEtDemandeSiLaFinResteSuivie()
         Dim dossier = CycleDeVie.Dossier()
         Dim deux = Path.Combine(dossier, "Deux.mpp"), un = Path.Combine(dossier, "Un.mpp")
