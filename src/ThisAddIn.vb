@@ -24,6 +24,9 @@ Public NotInheritable Class ThisAddIn
         ' Récupère les paramètres nécessaires pour une prise en charge efficace
         FixerOptions()
 
+        ' Known from the start, so a new project's window compares its Macro with it as an opened one does.
+        VersionAddin = If(Deployment.Application.ApplicationDeployment.IsNetworkDeployed, Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion, Version.Parse("0.0.0.0"))
+
         ActiverRuban(True, False, False)
         ' These user keys are written on every startup, under the 16.0 key only.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Office\16.0\MS Project\general", "DisableBootToOfficeStart", 0)
