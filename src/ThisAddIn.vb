@@ -305,6 +305,8 @@ Public NotInheritable Class ThisAddIn
         ' Refermer les formulaires
         '****************
         InterfaceNbr.Dispose()
+        InterfaceHeures.Dispose()
+        interfaceLangue.Dispose()
 
     End Sub
 
@@ -453,6 +455,10 @@ Public NotInheritable Class ThisAddIn
                 ProjetExistantOpen = False
 
                 FrmAvis.CmbAnnuler.Text = strAnnuler
+                FrmAvis.Dispose()
+                InterfaceHeures.Dispose()
+                interfaceNbr.Dispose()
+                interfaceLangue.Dispose()
                 Return
             End If
 
@@ -598,6 +604,7 @@ Public NotInheritable Class ThisAddIn
         InterfaceHeures.Dispose()
         interfaceNbr.Dispose()
         FrmAvis.Dispose()
+        interfaceLangue.Dispose()
 
     End Sub
 
@@ -1382,6 +1389,7 @@ Public NotInheritable Class ThisAddIn
 
 
         End If
+        FormDateFin.Dispose()
 
     End Sub
 
