@@ -24,6 +24,9 @@ Public NotInheritable Class ThisAddIn
         ' Récupère les paramètres nécessaires pour une prise en charge efficace
         FixerOptions()
 
+        ' Known from the start, so a new project's window compares its Macro with it as an opened one does.
+        VersionAddin = If(Deployment.Application.ApplicationDeployment.IsNetworkDeployed, Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion, Version.Parse("0.0.0.0"))
+
         ActiverRuban(True, False, False)
         ' These user keys are written on every startup, under the 16.0 key only.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Office\16.0\MS Project\general", "DisableBootToOfficeStart", 0)
@@ -302,6 +305,8 @@ Public NotInheritable Class ThisAddIn
         ' Refermer les formulaires
         '****************
         InterfaceNbr.Dispose()
+        InterfaceHeures.Dispose()
+        interfaceLangue.Dispose()
 
     End Sub
 
@@ -450,6 +455,10 @@ Public NotInheritable Class ThisAddIn
                 ProjetExistantOpen = False
 
                 FrmAvis.CmbAnnuler.Text = strAnnuler
+                FrmAvis.Dispose()
+                InterfaceHeures.Dispose()
+                interfaceNbr.Dispose()
+                interfaceLangue.Dispose()
                 Return
             End If
 
@@ -486,7 +495,7 @@ Public NotInheritable Class ThisAddIn
                     strGroupeEG = "EG"
                     strGroupeProprio = "CL"
                     strArchitecte = "Architecte"
-                    strStructure = "Ingénieurs en structure"
+                    strStructure = "Ingénieur en structure"
                     strMecanique = "Ingénieur en mécanique"
                     strElectricite = "Ingénieur en électricité"
                     strProp = "Client"
@@ -544,6 +553,7 @@ Public NotInheritable Class ThisAddIn
                     prefixPrepFiche = "Spec sheet Preparation "
                     prefixFabDessins = "Manufacturing/Delivery "
                     prefixOctroiSC = "Subcontract Awarding "
+                    strODC = "CO "
                     prefModifNoODC = "Change Request No. "
                     prefPrixODC = "Prepare price for "
                     prefApArchODC = "Price approval for "
@@ -594,6 +604,7 @@ Public NotInheritable Class ThisAddIn
         InterfaceHeures.Dispose()
         interfaceNbr.Dispose()
         FrmAvis.Dispose()
+        interfaceLangue.Dispose()
 
     End Sub
 
@@ -749,7 +760,7 @@ Public NotInheritable Class ThisAddIn
                 End If
 
                 If Tache.OutlineParent.GetField(TypeActID) = 11 Then
-                    For Each TacheSC In Tache.OutlineChildren
+                    For Each TacheSC In Tache.OutlineParent.OutlineChildren
                         If InStr(TacheSC.Name, prefixPrepDessins) Then
                             TacheSC.Name = prefixPrepDessins & nouveauNom
                             TacheSC.SuccessorTasks(1).Name = prefixAppDessins & nouveauNom
@@ -761,7 +772,7 @@ Public NotInheritable Class ThisAddIn
                             TacheSC.SuccessorTasks(1).Name = prefixAppFiche & nouveauNom
                         End If
                     Next
-                    Tache.OutlineChildren(1).SuccessorTasks(1).SuccessorTasks(1).Name = prefixFabDessins & nouveauNom
+                    Tache.OutlineParent.OutlineChildren(1).SuccessorTasks(1).SuccessorTasks(1).Name = prefixFabDessins & nouveauNom
                 End If
 
             Case 11
@@ -1378,6 +1389,7 @@ Public NotInheritable Class ThisAddIn
 
 
         End If
+        FormDateFin.Dispose()
 
     End Sub
 
@@ -1392,7 +1404,7 @@ Public NotInheritable Class ThisAddIn
                 ' Et que l'on sort de l'interface, l'utilisateur veut sauvegarder
                 ' *************
 
-                If MsgBox(Label1frmAvisMAJ, vbCritical) > 0 Then
+                If MsgBox(Label1frmAvisMAJ, vbCritical + vbOKCancel) = vbOK Then
 
                     ' Si on a déjà ouvert le fichier projet, on doit sauvegarder
                     ' Sinon, on passe à la prochaine étape qui est de sauvegarder le fichier
