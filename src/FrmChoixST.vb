@@ -12,8 +12,8 @@ Public Class FrmChoixST
         cmbOK.Text = Langues.cmbOKfrmChoixST
         cmbAnnuler.Text = Langues.strAnnuler
 
-        ' Cleared on load; only the Annuler button sets it back to True.
-        Cancel = False
+        ' Set on load; only OK clears it, so Annuler and the title-bar X send nothing.
+        Cancel = True
 
         Dim RES As Microsoft.Office.Interop.MSProject.Resource
         For Each RES In MsApp.ActiveProject.Resources
@@ -112,6 +112,7 @@ Public Class FrmChoixST
             Courrielmapi.ListeTransmission(cpt) = lstSelectionnes.Items(cpt)
         Next cpt
         'Retour au Form principal
+        Cancel = False
         Me.Hide()
     End Sub
     Private Sub lstExistants_DoubleClick(sender As Object, e As EventArgs) Handles lstExistants.DoubleClick

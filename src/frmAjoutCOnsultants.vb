@@ -18,8 +18,8 @@ Public Class frmAjoutCOnsultants
 
 
         cmdAnnuler.Text = strAnnuler
-        ' Reset on every load so an earlier cancel does not carry over.
-        Cancel = False
+        ' Set on every load; only OK clears it, so Annuler and the title-bar X cancel the job.
+        Cancel = True
 
         Dim RscE As Resource
 
@@ -59,6 +59,7 @@ Public Class frmAjoutCOnsultants
         AjouterConsultant(MsApp.ActiveProject, gstrArchitecte, "Architecte", "CO")
         AjouterConsultant(MsApp.ActiveProject, gstrProp, "Proprietaire", "PR")
         AjouterConsultant(MsApp.ActiveProject, gstrEG, "EG", "PE")
+        Cancel = False
         Me.Close()
 
     End Sub

@@ -55,6 +55,7 @@ Public Class frmChoix
         General.Fractionnement = ChkFraction.Checked
         General.Ressources = ChkRessources.Checked
 
+        General.Cancel = False
         Me.Close()
     End Sub
 
@@ -67,11 +68,11 @@ Public Class frmChoix
     End Sub
 
     ''' <summary>
-    ''' Runs each time the form gains focus, so Cancel stays False unless cmbAnnuler is the last
+    ''' Runs each time the form gains focus, so Cancel stays True unless cmbOK is the last
     ''' action before closing.
     ''' </summary>
     Private Sub frmChoix_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        General.Cancel = False
+        General.Cancel = True
 
     End Sub
 

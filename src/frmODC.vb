@@ -21,6 +21,8 @@ Public Class frmODC
         ChkApprClient.Text = chkApprClientfrmODC
         cmbAnnuler.Text = strAnnuler
         Me.Text = CaptfrmODC
+        ' Only OK clears it, so Annuler and the title-bar X add no change order.
+        Cancel = True
 
         TrvActivites.BeginUpdate()
         TrvPredecesseurs.BeginUpdate()

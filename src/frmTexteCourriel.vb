@@ -16,9 +16,9 @@ Public Class frmTexteCourriel
     Private Sub frmTexteCourriel_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Dim compte As vbMAPI_Account
 
-        ' Activated runs on every return of focus, so Cancel resets each time; only Annuler or
-        ' Escape sets it True, and the title-bar X leaves it False.
-        General.Cancel = False
+        ' Activated runs on every return of focus, so Cancel is set each time; only OK clears it, so
+        ' Annuler, Escape and the title-bar X leave it True.
+        General.Cancel = True
         If String.IsNullOrEmpty(rtbTexteCourriel.Text) Then
             rtbTexteCourriel.Text = Langues.textefrmTexteCourriel
         End If
@@ -38,6 +38,7 @@ Public Class frmTexteCourriel
     Private Sub cmbOK_Click(sender As Object, e As EventArgs) Handles cmbOK.Click
         My.Settings.TexteCourriel = rtbTexteCourriel.Text
         Courrielmapi.strTexteCourriel = rtbTexteCourriel.Text
+        General.Cancel = False
         Me.Close()
 
     End Sub

@@ -116,6 +116,34 @@ Public Class Suivi
         Assert.Contains(avec.Name, nonEnvoyes)
     End Sub
 
+    <Fact>
+    Public Sub TransmettreFermeParLaCaseDeFermetureNEnvoieRien()
+        Dim outbox = CycleDeVie.Dossier()
+        Environment.SetEnvironmentVariable("CONSTRUCTION_OUTBOX", outbox)
+        Dim pj = Chantier()
+        InscrireCourriel(pj, pj.Tasks("Coffrage").Resources(1), "coffreur@example.com")
+        ' The close box on the text, then on the choice of subcontractors.
+        Dim texteOK = Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
+                                                                   Activer(f)
+                                                                   f.cmbOK.PerformClick()
+                                                               End Sub)
+        For Each reponses In {({Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
+                                                                             Activer(f)
+                                                                             f.Close()
+                                                                         End Sub)}),
+                              ({texteOK, Dialogues.Formulaire(Of FrmChoixST)(Sub(f)
+                                                                                 f.cmbTousES.PerformClick()
+                                                                                 f.Close()
+                                                                             End Sub)})}
+            Using d As New Dialogues(reponses)
+                Hote.Ruban().Courriel.PerformClick()
+                Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+            End Using
+        Next
+
+        Assert.Empty(Directory.GetFiles(outbox, "*.txt"))
+    End Sub
+
     ''' <summary>What the current view shows, as the host prints it.</summary>
     Private Shared Function Vue() As String
         Dim fichier = Path.Combine(CycleDeVie.Dossier(), "vue.txt")
@@ -249,12 +277,17 @@ Public Class Suivi
     <Fact>
     Public Sub InscrireODCAnnuleLaisseLeCalculAutomatique()
         Dim pj = Chantier()
-        Using d As New Dialogues(Dialogues.Formulaire(Of frmODC)(Sub(f) f.cmbAnnuler.PerformClick()))
-            Hote.Ruban().InscrireDODC.PerformClick()
-            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
-        End Using
+        Dim taches = pj.Tasks.Count
+        ' Annuler, then the title-bar close box.
+        For Each fermer As Action(Of frmODC) In {Sub(f As frmODC) f.cmbAnnuler.PerformClick(), Sub(f As frmODC) f.Close()}
+            Using d As New Dialogues(Dialogues.Formulaire(fermer))
+                Hote.Ruban().InscrireDODC.PerformClick()
+                Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+            End Using
 
-        Assert.Equal(MSProject.PjCalculation.pjAutomatic, Globals.ThisAddIn.Application.Calculation)
+            Assert.Equal(MSProject.PjCalculation.pjAutomatic, Globals.ThisAddIn.Application.Calculation)
+            Assert.Equal(taches, pj.Tasks.Count)
+        Next
     End Sub
 
     <Fact>
