@@ -41,7 +41,7 @@ Partial Module SubInitialisation
         p.ViewsSingle.Add(vueAutoInscRapportChantier,
                           MSProject.PjViewScreen.pjTaskSheet,
                           False,
-                          vueInscrireRapportChantier,
+                          tabInsRapportChantier,
                           filtAutoRapport,
                           grMAJ,
                           False)

@@ -591,26 +591,25 @@ Partial Module SubInitialisation
             ' is needed before the formula is set.
             .CustomFieldRename(TexteDatesInvID, Langues.NomDatesInvalides)
             .CustomFieldPropertiesEx(TexteDatesInvID, Microsoft.Office.Interop.MSProject.PjCustomFieldAttribute.pjFieldAttributeFormula, PjSummaryCalc.pjCalcNone, False)
-            ' This formula and those that follow write ";" directly as the argument separator
-            ' instead of Langues.Sep. Each part yields "" whenever the status date is above 75000,
-            ' which is taken as unset.
-            Dim SituationRed As String = "Iif([" & Langues.PjProjStatusdate & "] >75000;" _
-                     & """""" & ";IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualStart) & _
-                     "]>75000;" & """""" & ";" & "IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualStart) & "]>[" & Langues.PjProjStatusdate & "];" & """" & _
-                                                 Langues.DebutRI & """;" & """"")))"
-            Dim SituationRif As String = "Iif([" & Langues.PjProjStatusdate & "] >75000;" & """""" & _
-                     ";IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualFinish) & "]>75000;" & """""" & _
-                     ";" & "IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualFinish) & _
-                     "]>[" & Langues.PjProjStatusdate & "];" & """" & _
-                     Langues.FinRI & """;" & """"")))"
+            ' This formula and those that follow take Langues.Sep as the argument separator. Each
+            ' part yields "" whenever the status date is above 75000, which is taken as unset.
+            Dim SituationRed As String = "Iif([" & Langues.PjProjStatusdate & "] >75000" & Langues.Sep _
+                     & """""" & Langues.Sep & "IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualStart) & _
+                     "]>75000" & Langues.Sep & """""" & Langues.Sep & "IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualStart) & "]>[" & Langues.PjProjStatusdate & "]" & Langues.Sep & """" & _
+                                                 Langues.DebutRI & """" & Langues.Sep & """"")))"
+            Dim SituationRif As String = "Iif([" & Langues.PjProjStatusdate & "] >75000" & Langues.Sep & """""" & _
+                     Langues.Sep & "IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualFinish) & "]>75000" & Langues.Sep & """""" & _
+                     Langues.Sep & "IIf([" & .FieldConstantToFieldName(PjField.pjTaskActualFinish) & _
+                     "]>[" & Langues.PjProjStatusdate & "]" & Langues.Sep & """" & _
+                     Langues.FinRI & """" & Langues.Sep & """"")))"
 
-            Dim SituationGreen As String = "Iif([" & Langues.PjProjStatusdate & "] >75000;" & """""" & ";IIf([" & _
-                     .FieldConstantToFieldName(PjField.pjTaskActualStart) & "]<75000;" & """""" & ";" & "IIf([" & _
+            Dim SituationGreen As String = "Iif([" & Langues.PjProjStatusdate & "] >75000" & Langues.Sep & """""" & Langues.Sep & "IIf([" & _
+                     .FieldConstantToFieldName(PjField.pjTaskActualStart) & "]<75000" & Langues.Sep & """""" & Langues.Sep & "IIf([" & _
                      .FieldConstantToFieldName(PjField.pjTaskStart) & _
-                     "]<[" & Langues.PjProjStatusdate & "];" & """" & Langues.DebutI & """;" & """""" & ")))"
-            Dim SituationGif As String = "Iif([" & Langues.PjProjStatusdate & "] >75000;" & """""" & ";IIf([" & _
-             .FieldConstantToFieldName(PjField.pjTaskActualFinish) & "]<75000;" & """""" & ";" & "IIf([" & _
-             .FieldConstantToFieldName(PjField.pjTaskFinish) & "]<[" & Langues.PjProjStatusdate & "];" & """" & Langues.FinI & """;" & """""" & ")))"
+                     "]<[" & Langues.PjProjStatusdate & "]" & Langues.Sep & """" & Langues.DebutI & """" & Langues.Sep & """""" & ")))"
+            Dim SituationGif As String = "Iif([" & Langues.PjProjStatusdate & "] >75000" & Langues.Sep & """""" & Langues.Sep & "IIf([" & _
+             .FieldConstantToFieldName(PjField.pjTaskActualFinish) & "]<75000" & Langues.Sep & """""" & Langues.Sep & "IIf([" & _
+             .FieldConstantToFieldName(PjField.pjTaskFinish) & "]<[" & Langues.PjProjStatusdate & "]" & Langues.Sep & """" & Langues.FinI & """" & Langues.Sep & """""" & ")))"
 
             ' Each part yields either "" or one message, so the text lists every case that
             ' applies, in this order. Start passed with no actual start (DebutI). Finish passed
@@ -623,8 +622,8 @@ Partial Module SubInitialisation
 
             'section Suivi des Achats
             .CustomFieldPropertiesEx(VAID, Microsoft.Office.Interop.MSProject.PjCustomFieldAttribute.pjFieldAttributeFormula, PjSummaryCalc.pjCalcFormula, False, Type.Missing, False)
-            Dim str2 As String = "Iif([" & .FieldConstantToFieldName(PjField.pjTaskCost) & "= 0; " & """" & """" & ";Format(" & "[" & _
-            .FieldConstantToFieldName(PjField.pjTaskActualCost) & "]/[" & .FieldConstantToFieldName(PjField.pjTaskCost) & "];" & """" & "0.00%" & """))"
+            Dim str2 As String = "Iif([" & .FieldConstantToFieldName(PjField.pjTaskCost) & "]= 0" & Langues.Sep & " " & """" & """" & Langues.Sep & "Format(" & "[" & _
+            .FieldConstantToFieldName(PjField.pjTaskActualCost) & "]/[" & .FieldConstantToFieldName(PjField.pjTaskCost) & "]" & Langues.Sep & """" & "0.00%" & """))"
             .CustomFieldSetFormula(VAID, str2)
 
             ' Deleting clears the previous definition, so the field is renamed again right after.
@@ -636,12 +635,12 @@ Partial Module SubInitialisation
             ' Cost 0 gives "" instead of a division by zero. Otherwise the result is Actual Cost /
             ' Cost as text, for example 2500 / 10000 gives "25.00%". TotalExec parses this text,
             ' so changing the format breaks that formula.
-            Dim PrctAchRes As String = "Iif([" & PrctAchResA & "]=0; " & """" & """" & ";Format(" & "[" & PrctAchResB & _
-                                       "]/[" & PrctAchResA & "];" & """" & "0.00%" & """))"
+            Dim PrctAchRes As String = "Iif([" & PrctAchResA & "]=0" & Langues.Sep & " " & """" & """" & Langues.Sep & "Format(" & "[" & PrctAchResB & _
+                                       "]/[" & PrctAchResA & "]" & Langues.Sep & """" & "0.00%" & """))"
             .CustomFieldSetFormula(PourcentageAchID, PrctAchRes)
 
             .CustomFieldPropertiesEx(VPID, Microsoft.Office.Interop.MSProject.PjCustomFieldAttribute.pjFieldAttributeFormula, PjSummaryCalc.pjCalcRollupSum, False, Type.Missing, False)
-            Dim CoutFinalPrev As String = .FieldConstantToFieldName(PjField.pjTaskCost)
+            Dim CoutFinalPrev As String = "[" & .FieldConstantToFieldName(PjField.pjTaskCost) & "]"
             Dim ProjetVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineFinish) & "]"
             Dim DateEtat As String = "[" & Langues.PjProjStatusdate & "]"
             Dim DebutVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineStart) & "]"
@@ -653,10 +652,10 @@ Partial Module SubInitialisation
             ' baseline minutes × cost per baseline minute (the two 480s cancel). For example, a
             ' 4800-minute baseline, Cost 10000 and 1920 minutes elapsed give 1920 / 480 × (10000 /
             ' 4800 × 480) = 4 × 1000 = 4000.
-            str2 = "Iif(" & CoutFinalPrev & "=0;0;" & "Iif(" & ProjetVisee & "<" & DateEtat & ";" & CoutFinalPrev & ";Iif(" & ProjetVisee & ">" & _
+            str2 = "Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & "Iif(" & ProjetVisee & "<" & DateEtat & Langues.Sep & CoutFinalPrev & Langues.Sep & "Iif(" & ProjetVisee & ">" & _
                     DateEtat & "And" & DebutVisee & "<" & DateEtat & _
-                    ";(Iif(" & ProjetVisee & ">" & DateEtat & "And" & DebutVisee & "<" & DateEtat & _
-                    ";(ProjDateDIff(" & DebutVisee & ";" & DateEtat & ";" & Calendarait & ")/480);0))*(Iif(" & CoutFinalPrev & "=0;0;" & CoutFinalPrev & "/" & CoutEstime & "*480));0)))"
+                    Langues.Sep & "(Iif(" & ProjetVisee & ">" & DateEtat & "And" & DebutVisee & "<" & DateEtat & _
+                    Langues.Sep & "(ProjDateDIff(" & DebutVisee & Langues.Sep & DateEtat & Langues.Sep & Calendarait & ")/480)" & Langues.Sep & "0))*(Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & CoutFinalPrev & "/" & CoutEstime & "*480))" & Langues.Sep & "0)))"
             .CustomFieldSetFormula(VPID, str2)
 
             'section Suivi des Présences

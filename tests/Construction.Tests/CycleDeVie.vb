@@ -14,8 +14,8 @@ Public Class CycleDeVie
     End Function
 
     ''' <summary>File > New with the add-in loaded, answering the language, the working hours and Save As.</summary>
-    Friend Shared Function NouveauProjet(fichier As String, Optional langue As String = "Français") As MSProject.Project
-        Dim app = Demarrage.Demarrer("fr-CA")
+    Friend Shared Function NouveauProjet(fichier As String, Optional langue As String = "Français", Optional culture As String = "fr-CA") As MSProject.Project
+        Dim app = Demarrage.Demarrer(culture)
         Using d As New Dialogues(
             Dialogues.Formulaire(Of FrmLangue)(Sub(f)
                                                    f.CboLangue.SelectedItem = langue
@@ -31,6 +31,11 @@ Public Class CycleDeVie
 
     Private Shared Function Propriete(pj As MSProject.Project, nom As String) As Object
         Return pj.CustomDocumentProperties(nom).Value
+    End Function
+
+    Private Shared Function Formule(fichier As String, pj As MSProject.Project, nom As String) As String
+        Dim champ = XElement.Load(fichier).Element("CustomFields").Elements().Single(Function(c) CInt(c.Attribute("id")) = CInt(Propriete(pj, nom)))
+        Return CStr(champ.Elements("P").Single(Function(p) CStr(p.Attribute("n")) = "Formula").Attribute("v"))
     End Function
 
     Private Shared Function Journal(fichier As String) As String()
@@ -115,6 +120,19 @@ Public Class CycleDeVie
         Assert.Equal("OW", pj.Resources("Owner").Group)
         Assert.Equal("CO", pj.Resources("Architect").Group)
         Assert.Equal("Architect", Propriete(pj, "Architecte"))
+    End Sub
+
+    <Fact>
+    Public Sub LesFormulesDUnProjetAnglaisSeparentParDesVirgulesEtCrochetentLeCout()
+        Dim fichier = Path.Combine(Dossier(), "Tower.mpp")
+        Dim pj = NouveauProjet(fichier, "English", "en-GB")
+
+        Assert.Equal("Iif([Cost]=0, """",Format([Actual Cost]/[Cost],""0.00%""))", Formule(fichier, pj, "PourcentageAch"))
+        Dim vp = Formule(fichier, pj, "VP")
+        Assert.StartsWith("Iif([Cost]=0,0,Iif([Baseline Finish]<[Status Date],[Cost],", vp)
+        Assert.DoesNotContain(";", vp)
+        ' Only the two start texts carry a semicolon of their own.
+        Assert.DoesNotContain(";", Formule(fichier, pj, "TexteDatesInv").Replace("start; ", "").Replace("date; ", ""))
     End Sub
 
     <Fact>
