@@ -1175,12 +1175,13 @@ Module Langues
     ''' texts.
     ''' </summary>
     Sub CreerMessage()
-    ' Reads the host's locale identifier at every call. Only the exact LCIDs 1033 (English, United
-    ' States) and 1036 (French, France) match. Another locale, such as 3084 (French, Canada) or
-    ' 2057 (English, United Kingdom), matches neither branch, and all fields keep their previous
-    ' values.
-    Select Case General.MsApp.Application.LocaleID()
-        Case 1033 'la version anglaise
+    ' Reads the host's locale identifier at every call and keeps only its primary language (the
+    ' low 10 bits): 1033 (English, United States), 2057 (English, United Kingdom) and the other
+    ' English locales give 9, 1036 (French, France), 3084 (French, Canada) and the other French
+    ' locales give 12. Another language matches neither branch, and all fields keep their
+    ' previous values.
+    Select Case General.MsApp.Application.LocaleID() And &H3FF
+        Case 9 'la version anglaise
             ' Index 0 is always the French entry and index 1 the English one; this branch shows
             ' them in English.
             LanguesPossibles(0) = "French"
@@ -1648,6 +1649,9 @@ Module Langues
             msgTaskDeleteOctroiContrat = "You can not remove this contract award because successors are linked to it"
 
             'Frame frmAideCourriel
+            lbl1frmAideruction = "The installation is complete"
+            lbl3frmAideruction = "Restart MS Project to have access to all the new features"
+            captfrmAideruction = "End of installation"
             lbl1frmAidecourriel = "To operate the following conditions must be met"
             ' Numbered conditions for the mailing procedure. The group codes listed here are the
             ' English codes assigned above.
@@ -1742,6 +1746,8 @@ Module Langues
             ChoixFrmAvisVersion = "You should reset your file in order to have access to all the fonctions of the Construction Addin" & Chr(13) & Chr(10) & "To reset, under the Construction tab, in the group Tools, click on the Reset button"
             cmbReinitFrmAvisVersion = "Reinitialise"
             cmbPlustardFrmAvisVersion = "Later"
+            RecentefrmAvisVersion = "The version of the Construction AddIn currently on your computer is older than the one used by this project."
+            MiseAjourfrmAvisVersion = "To get the most recent update click on Update"
             strMiseAJour = "Update"
 
             'frmChaine
@@ -2370,7 +2376,7 @@ Module Langues
 
         ' French branch. It assigns the same fields as the English branch, and each must stay
         ' aligned with its English counterpart in index order and in how fragments are joined.
-        Case 1036 'la version française
+        Case 12 'la version française
             ' Index 0 is still French and index 1 English; only the display text is translated.
             LanguesPossibles(0) = "Français"
             LanguesPossibles(1) = "Anglais"
@@ -2893,6 +2899,8 @@ Module Langues
             ChoixFrmAvisVersion = "Vous devez réinitialiser votre fichier pour avoir accès aux fonctions du Complément Construction." & Chr(13) & Chr(10) & "Pour réinitialiser: " & Chr(13) & Chr(10) & "Sous l'onglet Construction," & Chr(13) & Chr(10) & " dans le groupe Outils," & Chr(13) & Chr(10) & " cliquez sur le bouton Réinitialiser"
             RecentefrmAvisVersion = "La version du Complément Construction actuellement sur votre ordinateur est plus ancienne que celle utilisée par ce projet."
             MiseAjourfrmAvisVersion = "Pour obtenir la mise à jour la plus récente cliquez sur Mise à jour"
+            cmbReinitFrmAvisVersion = "Réinitialiser"
+            cmbPlustardFrmAvisVersion = "Plus tard"
             strMiseAJour = "Mise à jour"
 
             'frmChaine
@@ -3191,6 +3199,7 @@ Module Langues
             lbl7frmNvProjet = "-  Les journées de travail pour les dates de contraintes débuteront à  7:30  pour se terminer à 16:00"
             lbl8frmNvProjet = "-  Le logiciel assumera que l'inscription d'une durée de 1 jour signifie qu'il y a 8 heures de travail à exécuter "
             lbl9frmNvProjet = "et de 1 semaine qu'il y a 40 heures de travail à exécuter."
+            lbl11frmNvProjet = "-  La semaine de travail par défaut a été fixée du lundi au vendredi de 7:30 à 12:00 et de 12:30 à 16:00."
             lbl12frmNvProjet = "Vous devez fixer vous-mêmes la date de début du projet et le calendrier de projet dans l'onglet Projet-Informations sur le projet"
             lbl13frmNvProjet = "Si les options que nous avons fixées ne vous satisfont pas vous pouvez les modifier à l'aide des outils standards de Ms Project."
             captfrmNvProjet = "Nouveau Projet de Construction"
@@ -3313,10 +3322,16 @@ Module Langues
             vueVentilationClient = "Ventilation client"
             vueEntrée = "Entrée"
             vueEntrepreneursSpécialisés = "Entrepreneurs spécialisés"
+            vueFacturesForfaitaires = "Factures coûts forfaitaires"
+            vueFacturesUnitaires = "Factures coûts unitaires"
+            vueFacturesHoraires = "Factures coûts horaires"
             vueFournisseurs = "Fournisseurs"
             'Inscrire les Activités() supprimé
             vueINscrireActivites = "Inscrire les activités"
+            vueInscrireCoutUnitaire = "Inscrire coûts unitaires"
+            vueInscrireCoutHoraire = "Inscrire coûts horaires"
             vueInscrireRapportChantier = "Inscrire rapport de chantier"
+            vueInscrireCoutForfaitaire = "Inscrire coûts forfaitaires"
             vuePreparerDemandePaiement = "Préparer demande de paiement"
             vueProprietesActivites = "Propriété des activités"
             vueProprietes = "Propriétés"

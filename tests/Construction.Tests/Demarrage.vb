@@ -2,6 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 Imports MSProject = Microsoft.Office.Interop.MSProject
 Imports ConstructionHost
+Imports Construction_2017
 
 ''' <summary>The add-in started as the host starts it, in each language the host can run in.</summary>
 Public Class Demarrage
@@ -42,5 +43,20 @@ Public Class Demarrage
 
         Assert.Equal("Create Excel Workbook", ruban.Creerexcel.Label)
         Assert.Equal("Settings", ruban.Parametre.Label)
+    End Sub
+
+    ''' <summary>Both languages set the same texts: a text set in one language only stays empty in the other.</summary>
+    <Fact>
+    Public Sub LesDeuxLanguesDonnentLesMemesTextes()
+        Dim textes = Function(culture As String) As String()
+                         Demarrer(culture)
+                         Dim champs = GetType(Langues).GetFields().Where(Function(f) f.FieldType Is GetType(String) AndAlso f.Name <> "Sep").ToArray()
+                         For Each champ In champs
+                             champ.SetValue(Nothing, Nothing)
+                         Next
+                         Langues.CreerMessage()
+                         Return champs.Where(Function(f) f.GetValue(Nothing) IsNot Nothing).Select(Function(f) f.Name).ToArray()
+                     End Function
+        Assert.Equal(textes("en-US"), textes("fr-CA"))
     End Sub
 End Class
