@@ -88,7 +88,7 @@ Module MiseAJour
                 MsApp.ActiveProject.Views(vueAutoInscRapportChantier).Delete()
             End If
             MsApp.ActiveProject.ViewsSingle.Add(vueAutoInscRapportChantier, PjViewScreen.pjTaskSheet, False,
-                                            vueInscrireRapportChantier, filtAutoRapport, grMAJ, False)
+                                            tabInsRapportChantier, filtAutoRapport, grMAJ, False)
 
             MsApp.ViewApply(Name:=vueAutoInscRapportChantier)
             MsApp.Calculation = PjCalculation.pjAutomatic

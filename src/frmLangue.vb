@@ -6,12 +6,12 @@ Public Class FrmLangue
         For I = 0 To 1
             CboLangue.Items.Add(LanguesPossibles(I))
         Next
-        ' Only locales 1033 and 1036 preselect an item; any other locale starts with nothing
-        ' selected.
-        Select Case MsApp.Application.LocaleID()
-            Case 1033
+        ' An English or French locale (primary language 9 or 12) preselects its item; any other
+        ' locale starts with nothing selected.
+        Select Case MsApp.Application.LocaleID() And &H3FF
+            Case 9
                 CboLangue.SelectedItem = "English"
-            Case 1036
+            Case 12
                 CboLangue.SelectedItem = "Français"
         End Select
         CmdOK.Text = strOK
