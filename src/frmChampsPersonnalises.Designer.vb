@@ -179,7 +179,7 @@ Partial Class frmChampsPersonnalises
         ' 
         ' CmbTemplatesPath
         ' 
-        CmbTemplatesPath.DialogResult = System.Windows.Forms.DialogResult.OK
+        CmbTemplatesPath.DialogResult = System.Windows.Forms.DialogResult.None
         CmbTemplatesPath.Location = New System.Drawing.Point(521, 293)
         CmbTemplatesPath.Name = "CmbTemplatesPath"
         CmbTemplatesPath.Size = New System.Drawing.Size(75, 23)

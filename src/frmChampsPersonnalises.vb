@@ -42,8 +42,8 @@ Friend Class frmChampsPersonnalises
         For Each acc As Object In Courrielmapi.Session.Accounts
             Me.CboCompteCourriel.Items.Add(acc.Name)
         Next
-        ' The first account is preselected whatever account is stored in the settings.
-        Me.CboCompteCourriel.Text = Courrielmapi.Session.Accounts(1).Name
+        ' The account stored in the settings is preselected, else the first account.
+        Me.CboCompteCourriel.Text = If(Me.CboCompteCourriel.Items.Contains(My.Settings.CompteCourriel), My.Settings.CompteCourriel, Courrielmapi.Session.Accounts(1).Name)
         Me.CmbAnnuler.Text = Langues.strAnnuler
         Me.cmbLogo.Text = Langues.strParcourir
         Me.CmbTemplatesPath.Text = Langues.strParcourir
@@ -62,9 +62,9 @@ Friend Class frmChampsPersonnalises
         Me.PicLogo.ImageLocation = Me.txtLogo.Text
 
 
-        ' The transmission text is always reset to the default on load. Its TextChanged handler
-        ' then copies that text into My.Settings.TexteCourriel.
-        Me.RtbCourrielTransmission.Text = Langues.textefrmTexteCourriel
+        ' An empty or missing saved transmission text falls back to the default text. Its
+        ' TextChanged handler then copies the text shown into My.Settings.TexteCourriel.
+        Me.RtbCourrielTransmission.Text = If(String.IsNullOrEmpty(My.Settings.TexteCourriel), Langues.textefrmTexteCourriel, My.Settings.TexteCourriel)
 
         ' An empty or missing saved reminder falls back to the default text.
         If String.IsNullOrEmpty(My.Settings.TexteRappelDessins) Then
@@ -104,8 +104,9 @@ Friend Class frmChampsPersonnalises
 
 
         ' When the last task's TypeActID field is 5 or 6, only a message is shown and none of the
-        ' renaming below runs, whatever the user answers.
-        If MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count).GetField(TypeActID) = 6 Or MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count).GetField(TypeActID) = 5 Then
+        ' renaming below runs, whatever the user answers. A project with no task, or whose last row
+        ' is blank, is renamed.
+        If MsApp.ActiveProject.Tasks.Count > 0 AndAlso MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count) IsNot Nothing AndAlso (MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count).GetField(TypeActID) = 6 Or MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count).GetField(TypeActID) = 5) Then
             MsgBox(Langues.frmCPTMsgFin, MsgBoxStyle.OkCancel)
         Else
             ' Keep the old names before Langues is overwritten: Replace needs them to find the
@@ -152,11 +153,11 @@ Friend Class frmChampsPersonnalises
     End Sub
 
     ''' <summary>
-    ''' A cancelled dialog clears both the path and the saved logo setting.
+    ''' A cancelled dialog keeps the path and the saved logo setting.
     ''' </summary>
     Private Sub cmbLogo_Click(sender As Object, e As EventArgs) Handles cmbLogo.Click
         Dim fichier As New System.Windows.Forms.OpenFileDialog
-        fichier.Filter = "Toutes les images (*.emf;*.wmf;*.jpg;*.jpeg;*.jfif;*.jpe;*.png;*.bmp;*.dib;*.emz;*.wmz;*.pcz;*.tif;*.tiff;*.svg;*.pct;*.pict;*.wpg)|*.emf;*.wmf;*.jpg;*.jpeg;*.jfif;*.jpe;*.png;*.bmp;*.dib;*.emz;*.wmz;*.pcz;*.tif;*.tiff;*.svg;*.pct;*.pict;*.wpg2"
+        fichier.Filter = "Toutes les images (*.emf;*.wmf;*.jpg;*.jpeg;*.jfif;*.jpe;*.png;*.bmp;*.dib;*.emz;*.wmz;*.pcz;*.tif;*.tiff;*.svg;*.pct;*.pict;*.wpg)|*.emf;*.wmf;*.jpg;*.jpeg;*.jfif;*.jpe;*.png;*.bmp;*.dib;*.emz;*.wmz;*.pcz;*.tif;*.tiff;*.svg;*.pct;*.pict;*.wpg"
         fichier.InitialDirectory = System.Environment.CurrentDirectory
         fichier.FilterIndex = 1
         Dim p As DialogResult = fichier.ShowDialog()
@@ -164,9 +165,6 @@ Friend Class frmChampsPersonnalises
             Me.txtLogo.Text = fichier.FileName
             My.Settings.LogoFileName = Me.txtLogo.Text
             Me.PicLogo.ImageLocation = Me.txtLogo.Text
-        Else
-            Me.txtLogo.Text = ""
-            My.Settings.LogoFileName = ""
         End If
     End Sub
 
@@ -196,8 +194,8 @@ Friend Class frmChampsPersonnalises
     End Sub
 
     ''' <summary>
-    ''' A cancelled dialog empties the path, and through TextChanged it also clears the registry
-    ''' value at once.
+    ''' A cancelled dialog keeps the path. A chosen folder is written to the registry at once
+    ''' through TextChanged.
     ''' </summary>
     Private Sub CmbTemplatesPath_Click(sender As Object, e As EventArgs) Handles CmbTemplatesPath.Click
         Dim fichier As New System.Windows.Forms.FolderBrowserDialog
@@ -205,8 +203,6 @@ Friend Class frmChampsPersonnalises
         Dim p As DialogResult = fichier.ShowDialog()
         If p = Windows.Forms.DialogResult.OK Then
             Me.txtTemplatePath.Text = fichier.SelectedPath
-        Else
-            Me.txtTemplatePath.Text = ""
         End If
     End Sub
 

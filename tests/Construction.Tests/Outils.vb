@@ -149,6 +149,89 @@ Public Class Outils
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ParametresParcourirPuisAnnulerGardeLeDialogueEtLeDossier()
+        Dim dossier = CycleDeVie.Dossier()
+        Dim pj = CoutsAnalyse.Chantier(Path.Combine(dossier, "Tour.mpp"))
+        Dim cle = "HKEY_CURRENT_USER\Software\Microsoft\Office\16.0\MS Project\Options\Save"
+        Dim modeles = Microsoft.Win32.Registry.GetValue(cle, "PersonalTemplates", Nothing)
+        Microsoft.Win32.Registry.SetValue(cle, "PersonalTemplates", dossier)
+        Try
+            Dim ouvert As Boolean
+            Using d As New Dialogues(Dialogues.Formulaire(Of frmChampsPersonnalises)(
+                                         Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                             f.CmbTemplatesPath.PerformClick()
+                                                                             ouvert = f.DialogResult = DialogResult.None
+                                                                             f.CmbOK.PerformClick()
+                                                                         End Sub))),
+                                     Dialogues.Bouton("Cancel"))
+                Hote.Ruban().Parametre.PerformClick()
+                Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+            End Using
+            Assert.True(ouvert)
+            Assert.Equal(dossier, Microsoft.Win32.Registry.GetValue(cle, "PersonalTemplates", Nothing))
+        Finally
+            Microsoft.Win32.Registry.SetValue(cle, "PersonalTemplates", If(modeles, ""))
+            CoutsAnalyse.Lu(Function() Global.Construction_2017.My.MySettings.Default).Reset()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParametresRouvertGardeLeTexteEtLeCompteEnregistres()
+        Dim dossier = CycleDeVie.Dossier()
+        Dim comptes = Path.Combine(dossier, "comptes.txt")
+        File.WriteAllLines(comptes, {"Chantier", "Bureau"})
+        Environment.SetEnvironmentVariable("CONSTRUCTION_MAIL_ACCOUNTS", comptes)
+        CoutsAnalyse.Chantier(Path.Combine(dossier, "Tour.mpp"))
+        Try
+            Dim affiches As New List(Of String)
+            Dim ouvrir = Sub(remplir As Action(Of frmChampsPersonnalises))
+                             Using d As New Dialogues(Dialogues.Formulaire(Of frmChampsPersonnalises)(
+                                                          Sub(f)
+                                                              affiches.Add(f.RtbCourrielTransmission.Text & " / " & f.CboCompteCourriel.Text)
+                                                              remplir(f)
+                                                              f.CmbOK.PerformClick()
+                                                          End Sub))
+                                 Hote.Ruban().Parametre.PerformClick()
+                                 Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+                             End Using
+                         End Sub
+            ouvrir(Sub(f)
+                       f.RtbCourrielTransmission.Text = "Voici votre échéancier."
+                       f.CboCompteCourriel.SelectedItem = "Bureau"
+                   End Sub)
+            ouvrir(Sub(f)
+                   End Sub)
+
+            Assert.Equal("Voici votre échéancier. / Bureau", affiches(1))
+            Dim s = CoutsAnalyse.Lu(Function() Global.Construction_2017.My.MySettings.Default)
+            s.Reload()
+            Assert.Equal({"Voici votre échéancier.", "Bureau"}, {s.TexteCourriel, s.CompteCourriel})
+        Finally
+            Environment.SetEnvironmentVariable("CONSTRUCTION_MAIL_ACCOUNTS", Nothing)
+            CoutsAnalyse.Lu(Function() Global.Construction_2017.My.MySettings.Default).Reset()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParametresRenommeDitEtOdcDansUnProjetSansTache()
+        Dim pj = CycleDeVie.NouveauProjet(Path.Combine(CycleDeVie.Dossier(), "Tour.mpp"))
+        Try
+            Using d As New Dialogues(Dialogues.Formulaire(Of frmChampsPersonnalises)(Sub(f)
+                                                                                         f.TxtDIT.Text = "DI"
+                                                                                         f.TxtODC.Text = "AM"
+                                                                                         f.CmbOK.PerformClick()
+                                                                                     End Sub))
+                Hote.Ruban().Parametre.PerformClick()
+                Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+                Assert.Empty(d.Messages)
+            End Using
+            Assert.Equal({"DI", "AM"}, {CStr(pj.CustomDocumentProperties("DIT").Value), CStr(pj.CustomDocumentProperties("ODC").Value)})
+        Finally
+            CoutsAnalyse.Lu(Function() Global.Construction_2017.My.MySettings.Default).Reset()
+        End Try
+    End Sub
+
     ' Mono 6.8 finds xdg-open for a shell-executed address but then reports failure without running it
     ' (ShellExecuteEx_internal keeps the first attempt's result), so the click throws Win32Exception here.
     <Fact(Skip:="Mono 6.8 never hands an address to xdg-open: Process.Start(url) throws Win32Exception")>
