@@ -108,7 +108,6 @@ Partial Class frmOptionTemps
         'cboDebut
         '
         Me.cboDebut.FormattingEnabled = True
-        Me.cboDebut.Items.AddRange(New Object() {"00:00", "00:30", "01:00"})
         Me.cboDebut.Location = New System.Drawing.Point(210, 255)
         Me.cboDebut.Name = "cboDebut"
         Me.cboDebut.Size = New System.Drawing.Size(64, 21)

@@ -30,8 +30,8 @@ Public Class frmOptionTemps
             Proj = MsApp.ActiveProject
         End If
         Dim iboucle As Integer = 0
-        ' The bound is inclusive, so each box gets 50 entries, from 00:00 to 24:30.
-        Do While iboucle <= 24
+        ' The bound is inclusive, so each box gets 48 entries, from 00:00 to 23:30.
+        Do While iboucle <= 23
             ' Hours below 10 get a leading zero, so 7 gives "07:00" and "07:30" while 12 gives
             ' "12:00".
             If iboucle > 9 Then
