@@ -339,8 +339,6 @@ Module General
         MsApp.CustomFieldDelete(188743943)
         MsApp.CustomFieldDelete(188743944)
 
-        Stop
-
     End Sub
 
     ''' <summary>
@@ -606,6 +604,7 @@ Module General
             If Not TacheACorriger Is Nothing Then
                 If Split(TacheACorriger.Start.ToString)(1) <> Split(pj.DefaultStartTime.ToString)(1) Then
                     DecalageMin = (DatePart(DateInterval.Minute, CDate(pj.DefaultFinishTime)) + (DatePart(DateInterval.Hour, CDate(pj.DefaultFinishTime)) * 60)) - (DatePart(DateInterval.Minute, CDate(TacheACorriger.Start)) + (DatePart(DateInterval.Hour, CDate(TacheACorriger.Start)) * 60))
+                    TacheACorriger.LevelingDelay = TacheACorriger.LevelingDelay + DecalageMin
                 End If
             End If
         Next
@@ -884,7 +883,7 @@ L0:     ValueListCount = A - 1
 
     End Function
 
-    Public Sub CorrigerTypePreparationDessin(ByVal Projet As MSProject.Project, ByVal ApproExiste As Boolean)
+    Public Sub CorrigerTypePreparationDessin(ByVal Projet As MSProject.Project, ByRef ApproExiste As Boolean)
 
         Dim Tache As MSProject.Task
 
@@ -1006,21 +1005,25 @@ L0:     ValueListCount = A - 1
         Dim NumLigne As Long
         Dim NouvTache As MSProject.Task
         Dim UniSheet As Excel.Worksheet
+        Dim NbTachesAvant As Long = MsApp.ActiveProject.Tasks.Count
 
         MsApp.Calculation = MSProject.PjCalculation.pjManual
         Dessins_Atelier.CopieEnCours = True
 
         ' Excel is started before the dialog, which leaves its workbook in TempWKS. On cancel that
-        ' workbook is closed before Excel quits.
+        ' workbook, if one was chosen, is closed before Excel quits, and calculation and the flag
+        ' are set back.
         XlApp = CreateObject("Excel.application")
         frmUni.ShowDialog()
 
         If Cancel = True Then
-            frmUni.TempWKS.Close(SaveChanges:=False)
+            If frmUni.TempWKS IsNot Nothing Then frmUni.TempWKS.Close(SaveChanges:=False)
             XlApp.Quit()
             XlApp = Nothing
             GC.Collect()
             GC.WaitForPendingFinalizers()
+            MsApp.Calculation = MSProject.PjCalculation.pjAutomatic
+            Dessins_Atelier.CopieEnCours = False
             Exit Sub
         End If
 
@@ -1085,10 +1088,11 @@ L0:     ValueListCount = A - 1
 
         ' Costs are set in a second pass, after every task has been added, because a task only
         ' becomes a summary once lower-level tasks follow it. Summary costs are left for Project
-        ' to roll up. Number12 carries each task's source row back to the sheet.
+        ' to roll up. Number12 carries each task's source row back to the sheet; the tasks that
+        ' were in the project before the import (IDs up to NbTachesAvant) are left alone.
         For Each Tache In MsApp.ActiveProject.Tasks
             If Tache IsNot Nothing Then
-                If Tache.Summary <> True Then
+                If Tache.Summary <> True And Tache.ID > NbTachesAvant Then
                     Tache.Cost = UniSheet.Cells(Tache.Number12, UniformatCout).text
                 End If
             End If
