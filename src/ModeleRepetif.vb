@@ -18,6 +18,8 @@ Module ModeleRepetif
                 ' Nothing is inserted when NbrRepetition is below 1.
                 For NumLigne = 1 To NbrRepetition
                     .Find(MsApp.FieldConstantToFieldName(MSProject.PjField.pjTaskUniqueID), strEgal, Str(IdParent))
+                    ' The copy is inserted at the parent's row, so its first row has this ID.
+                    numLigneParent = .ActiveCell.Task.ID
                     .ConsolidateProjects(NomFichier, False, False)
                     If NumLigne = 1 Then
                         .OutlineIndent()
@@ -27,14 +29,15 @@ Module ModeleRepetif
                     .SelectEnd()
                     .EditGoTo(.ActiveCell.Task.ID)
                     plusNumLigne = .ActiveCell.Task.ID - numLigneParent
-                    .SelectTaskField(numLigneParent, strNom, , , plusNumLigne, True)
+                    ' From the last row, the selection is extended up to the copy's first row.
+                    .SelectTaskField(numLigneParent, strNom, False, , plusNumLigne, True)
                     ' Copy n gets floor DebutEtage - 1 + n. With DebutEtage 3 and three copies,
                     ' that gives 3, 4 and 5. Earlier copies no longer hold XXX, so only the new
                     ' one is numbered.
                     .ReplaceEx(strNom, strContient, "XXX", DebutEtage - 1 + NumLigne, True, True, False, , , True)
                     ' ZZZ is replaced only when a zone name is given.
                     If Not String.IsNullOrEmpty(NomZone) Then
-                        .SelectTaskField(numLigneParent, strNom, , , plusNumLigne, True)
+                        .SelectTaskField(numLigneParent, strNom, False, , plusNumLigne, True)
                         .ReplaceEx(strNom, strContient, "ZZZ", NomZone, True, True, False, , , False)
                     End If
                 Next

@@ -21,7 +21,7 @@ Public Class frmRepetition
                 CboNomZone.Items.Add(Chr(i + Asc("1") - 7))
             End If
         Next
-        CboNomZone.SelectedItem = "A"
+        CboNomZone.SelectedItem = "A"c
         lblNbrEtagesSequence.Text = Langues.lblNombrEtagesSequencefrmRepetition
         SpnNombreEtagesSequence.Value = 1
         LblDebutSequenceEtage.Text = Langues.LblDebutSequenceEtagefrmrepetition
