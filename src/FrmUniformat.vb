@@ -36,7 +36,7 @@ Public Class FrmUniformat
         cmbParcourir.Text = Langues.strParcourir
 
         'charge la liste déroulante avec les lettres (objets colonnes d'Excel en fait)
-        For code As Integer = 65 To 132
+        For code As Integer = 65 To 90
             CboCodeUni.Items.Add(Chr(code))
             CboNomUni.Items.Add(Chr(code))
             CboCoutUni.Items.Add(Chr(code))
@@ -58,6 +58,8 @@ Public Class FrmUniformat
         ' Typing in the box fires this on every keystroke, so nothing opens until the text names
         ' an existing file.
         If Not System.IO.File.Exists(TXtNomFichierUni.Text) Then Exit Sub
+        ' A workbook opened for an earlier choice is closed before the new one opens.
+        If TempWKS IsNot Nothing Then TempWKS.Close(SaveChanges:=False)
         existingWorkbook = XlApp.Workbooks.Open(TXtNomFichierUni.Text)
         TempWKS = existingWorkbook
         ' Clearing first keeps sheet names from a previously opened workbook out of the list.

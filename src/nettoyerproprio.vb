@@ -26,7 +26,10 @@ Module nettoyerproprio
             CheminTempCic = Strings.Left(.ActiveProject.FullName, Len(.ActiveProject.FullName) - 4) & NomFichierProprio
             'Enlever les notes
             For Each r In .ActiveProject.Resources
-                r.Notes = ""
+                ' Blank rows come back as Nothing in Resources.
+                If Not r Is Nothing Then
+                    r.Notes = ""
+                End If
             Next
 
             For Each t In .ActiveProject.Tasks

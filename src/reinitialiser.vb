@@ -27,7 +27,7 @@ Module reinitialiser
         FenMessage.Refresh()
 
         InitialiserChamps(Projet)
-        FenMessage.Close()
+        FenMessage.Hide()
         CreerTout(True)
 
         CopieEnCours = True
@@ -35,6 +35,7 @@ Module reinitialiser
         ' Manual calculation until the fields are corrected; it is set back to automatic below.
         MsApp.Calculation = PjCalculation.pjManual
 
+        FenMessage.Show()
         FenMessage.LblMessage.Text = MsgCorrigerChamps
         FenMessage.Refresh()
 
