@@ -51,6 +51,33 @@ Public Class Outils
     End Sub
 
     <Fact>
+    Public Sub GabaritPrendLaZoneAfficheeEtNeRemplaceQueDansSaCopie()
+        Dim dossier = CycleDeVie.Dossier()
+        Dim gabarit = CycleDeVie.NouveauProjet(Path.Combine(dossier, "Gabarit.mpp"))
+        gabarit.Tasks.Add("Murs étage XXX zone ZZZ")
+        gabarit.SaveAs(gabarit.FullName)
+
+        Dim pj = CoutsAnalyse.Chantier(Path.Combine(dossier, "Tour.mpp"))
+        SansFichierDeMiseAJour()
+        ' A first copy inserted with the zone cleared keeps ZZZ; the second takes the zone the dialog shows.
+        For Each tache In {"Toiture", "Finitions"}
+            Dim sansZone = (tache = "Toiture")
+            App().EditGoTo(pj.Tasks(tache).ID)
+            Using d As New Dialogues(Dialogues.Formulaire(Of frmRepetition)(Sub(f)
+                                                                                f.txtNomModele.Text = gabarit.FullName
+                                                                                If sansZone Then f.CboNomZone.SelectedIndex = -1
+                                                                                f.cmbInserer.PerformClick()
+                                                                            End Sub))
+                Hote.Ruban().BtnGabarit.PerformClick()
+                Assert.True(d.TousRepondus)
+            End Using
+        Next
+
+        Assert.Equal({"Murs étage 1 zone ZZZ", "Murs étage 1 zone A"},
+                     pj.Tasks.Cast(Of MSProject.Task).Where(Function(t) t.Name.StartsWith("Murs")).Select(Function(t) t.Name))
+    End Sub
+
+    <Fact>
     Public Sub UniformatCreeUneTacheParLigneChiffreeEtAnnulerNeCreeRien()
         Dim dossier = CycleDeVie.Dossier()
         Dim pj = CycleDeVie.NouveauProjet(Path.Combine(dossier, "Tour.mpp"))
@@ -82,6 +109,8 @@ Public Class Outils
             Assert.True(d.TousRepondus)
         End Using
         Assert.Equal(0, pj.Tasks.Count)
+        Assert.Equal(MSProject.PjCalculation.pjAutomatic, App().Calculation)
+        Assert.False(CoutsAnalyse.Lu(Function() Dessins_Atelier.CopieEnCours))
 
         Using d As New Dialogues(remplir("OK"))
             Hote.Ruban().BtnUniformat.PerformClick()
@@ -92,6 +121,61 @@ Public Class Outils
         Assert.Equal({"A", "A10", "A1010", "A1020"}, pj.Tasks.Cast(Of MSProject.Task).Select(Function(t) t.GetField(codeId)))
         Assert.Equal(3000.0, CDbl(pj.Tasks("Fondations standards").Cost))
         Assert.Equal(2000.0, CDbl(pj.Tasks("Fondations spéciales").Cost))
+    End Sub
+
+    <Fact>
+    Public Sub UniformatAnnuleSansClasseurPuisNeChiffreQueSesTaches()
+        Dim dossier = CycleDeVie.Dossier()
+        Dim pj = CycleDeVie.NouveauProjet(Path.Combine(dossier, "Tour.mpp"))
+        pj.Tasks.Add("Mobilisation").Cost = 800
+        Dim classeur = Path.Combine(dossier, "Estimation.xlsx")
+        Using wb As New XLWorkbook()
+            Dim ws = wb.AddWorksheet("Uniformat")
+            ws.Cell(1, 1).Value = "Code" : ws.Cell(1, 2).Value = "Élément" : ws.Cell(1, 3).Value = "Coût"
+            ws.Cell(2, 1).Value = "A" : ws.Cell(2, 2).Value = "Sous-structure" : ws.Cell(2, 3).Value = 5000
+            wb.SaveAs(classeur)
+        End Using
+
+        ' Cancelled before any workbook is chosen.
+        Using d As New Dialogues(Dialogues.Formulaire(Of FrmUniformat)(Sub(f) f.CmdAnnuler.PerformClick()))
+            Hote.Ruban().BtnUniformat.PerformClick()
+            Assert.True(d.TousRepondus)
+        End Using
+        Using d As New Dialogues(Dialogues.Formulaire(Of FrmUniformat)(Sub(f)
+                                                                          f.TXtNomFichierUni.Text = classeur
+                                                                          f.CboFeuille.SelectedItem = "Uniformat"
+                                                                          f.NudDonnees.Value = 2
+                                                                          f.CboCodeUni.SelectedItem = "A"c
+                                                                          f.CboNomUni.SelectedItem = "B"c
+                                                                          f.CboCoutUni.SelectedItem = "C"c
+                                                                          f.CmdOk.PerformClick()
+                                                                      End Sub))
+            Hote.Ruban().BtnUniformat.PerformClick()
+            Assert.True(d.TousRepondus)
+        End Using
+
+        Assert.Equal({"1 Mobilisation", "1 Sous-structure"}, Lignes(pj))
+        Assert.Equal({800.0, 5000.0}, pj.Tasks.Cast(Of MSProject.Task).Select(Function(t) CDbl(t.Cost)))
+    End Sub
+
+    <Fact>
+    Public Sub AjusterJoursEtTypesAppliquentEtRendentLeurResultat()
+        Dim pj = CoutsAnalyse.Chantier()
+        ' A task starting at 13:30 is delayed to the default finish time (17:00).
+        Dim finitions = pj.Tasks("Finitions")
+        finitions.Start = CDate(finitions.Start).Date.AddHours(13.5)
+        Dim ajuster As Action = Sub() General.AjusterJoursComplet(pj)
+        ajuster()
+        Assert.Equal(210.0, CDbl(finitions.LevelingDelay))
+
+        ' A leaf task typed 11 is set back to 1, and the caller learns that typed tasks exist.
+        Dim typeAct = CType(CoutsAnalyse.Lu(Function() General.TypeActID), MSProject.PjField)
+        pj.Tasks("Toiture").SetField(typeAct, "11")
+        Dim approExiste = False
+        Dim corriger As Action = Sub() General.CorrigerTypePreparationDessin(pj, approExiste)
+        corriger()
+        Assert.True(approExiste)
+        Assert.Equal("1", pj.Tasks("Toiture").GetField(typeAct))
     End Sub
 
     <Fact>
