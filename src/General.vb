@@ -511,13 +511,9 @@ Module General
 
     Public Function ExtraireHeure(ByVal STRDATE As String) As String
 
-        Dim CaracSepar As Integer
-
-        ' With no space, InStr gives 0, so the result starts at the first character. Five
-        ' characters keep hours and minutes, so "08:00:00" after the space gives "08:00".
-        CaracSepar = InStr(STRDATE, " ") + 1
-
-        ExtraireHeure = Mid(STRDATE, CaracSepar, 5)
+        ' Hours and minutes on 24 hours, as the time lists write them: "08:00" whether the
+        ' culture writes "08:00:00" or "8:00:00 AM".
+        ExtraireHeure = Format(CDate(STRDATE), "HH:mm")
 
     End Function
 

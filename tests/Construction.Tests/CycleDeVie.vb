@@ -125,7 +125,7 @@ Public Class CycleDeVie
     <Fact>
     Public Sub LesFormulesDUnProjetAnglaisSeparentParDesVirgulesEtCrochetentLeCout()
         Dim fichier = Path.Combine(Dossier(), "Tower.mpp")
-        Dim pj = NouveauProjet(fichier, "English", "en-GB")
+        Dim pj = NouveauProjet(fichier, "English", "en-US")
 
         Assert.Equal("Iif([Cost]=0, """",Format([Actual Cost]/[Cost],""0.00%""))", Formule(fichier, pj, "PourcentageAch"))
         Dim vp = Formule(fichier, pj, "VP")
