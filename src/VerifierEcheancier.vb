@@ -239,7 +239,7 @@ Module VerifierEcheancier
 
                         'Verifier s'il ya plusieurs intervenants affectés
                         If .Resources.Count > 1 And Intervenant = True Then
-                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "+I")
+                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "+I,")
                             tsk.SetField(TexteVerID, tsk.GetField(TexteVerID) + IP + ",")
                         End If
 
@@ -247,21 +247,21 @@ Module VerifierEcheancier
                         If tsk.Type <> PjTaskFixedType.pjFixedDuration And TypeDuree = True Then
                             ' Any type other than fixed duration, that is fixed units or fixed
                             ' work, is flagged.
-                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "D")
+                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "D,")
                             tsk.SetField(TexteVerID, tsk.GetField(TexteVerID) + D + ",")
 
                         End If
 
                         'Verifier s'il y a eu un nivelement
                         If tsk.LevelingDelay <> 0 And Nivellement = True Then
-                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "N")
+                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "N,")
                             tsk.SetField(TexteVerID, tsk.GetField(TexteVerID) + N + ",")
                         End If
 
                         'Verifier s'il a ete fractionne
                         If tsk.SplitParts.Count > 1 And Fractionnement = True Then
                             ' An unsplit task has one part, so more than one means it was split.
-                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "F")
+                            tsk.SetField(CodeVerID, tsk.GetField(CodeVerID) + "F,")
                             tsk.SetField(TexteVerID, tsk.GetField(TexteVerID) + F + ",")
                         End If
 
@@ -271,7 +271,7 @@ Module VerifierEcheancier
                             ' Group; the code is appended once per failing resource.
                             For Each res As Object In tsk.Resources
                                 If Not (res.Type = PjResourceTypes.pjResourceTypeCost) Or String.IsNullOrEmpty(res.Group) Then
-                                    tsk.SetField(CodeVerID, .GetField(CodeVerID) + RessourceErreur)
+                                    tsk.SetField(CodeVerID, .GetField(CodeVerID) + RessourceErreur + ",")
                                     tsk.SetField(TexteVerID, .GetField(TexteVerID) + R + ",")
                                 End If
                             Next
@@ -331,9 +331,9 @@ Module VerifierEcheancier
                     'Verifier si elle a differente
                     If Tsk.Name <> NlleTache.Name Then
                         ' The name check comes first and assigns rather than appends; e.g. a
-                        ' renamed task with a new duration gets "NDDD,".
-                        Resultat = NomDifferent
-                        ResultatTexte = ND
+                        ' renamed task with a new duration gets "ND,DD,".
+                        Resultat = NomDifferent + ","
+                        ResultatTexte = ND + ","
                     End If
                     'Verifer s'il y a differentes duree
                     If Tsk.Duration <> NlleTache.Duration Then
@@ -501,7 +501,7 @@ Module VerifierEcheancier
         ProjAncien = MsApp.Projects(NomAncien)
         ProjActuel = MsApp.Projects(NomActuel)
         X.Text = frmAvancementVer
-        X.lblTotal.Text = MsApp.ActiveProject.Tasks.Count
+        X.lblTotal.Text = ProjActuel.Tasks.Count
         X.lblDessin.Text = lblDessinfrmAvancementVer
         X.lblDescription.Text = lblDescriptionfrmAvancementVer
         'Affichage de l'UserForm
@@ -518,8 +518,8 @@ Module VerifierEcheancier
                 ResultatTexte = ""
                 TacheExiste(NomAncien, Tache, Resultat, ResultatTexte)
 
-                ' Tasks with result UniquementDansAncien are collected by name for the list added
-                ' below; all others get their comparison codes written.
+                ' Current tasks get their comparison codes written; the earlier schedule's own
+                ' tasks are collected by name in the loop that follows.
                 If Resultat = UniquementDansAncien Then
                     i = i + 1
                     ' The array starts filling at index 1 and index 0 stays empty, which is why
@@ -541,6 +541,20 @@ Module VerifierEcheancier
 
         Next Tache
 
+        ' Tasks of the earlier schedule that the current one lacks are collected by name for the
+        ' list added below.
+        For Each Tache In ProjAncien.Tasks
+            If Not Tache Is Nothing Then
+                Resultat = ""
+                ResultatTexte = ""
+                TacheExiste(NomActuel, Tache, Resultat, ResultatTexte)
+                If Resultat = UniquementDansActuel Then
+                    i = i + 1
+                    ReDim Preserve UniqueID(i)
+                    UniqueID(i) = Tache.Name
+                End If
+            End If
+        Next Tache
 
         ' When nothing was collected, no rows are added.
         If i = 0 Then
@@ -557,7 +571,7 @@ Module VerifierEcheancier
             Next p
         End If
         Verification = False
-        X.Hide()
+        X.Close()
         ' The current schedule is activated first, so the view is applied to it.
         MsApp.WindowActivate(ProjActuel.Name)
         MsApp.ViewApply(vueComparerEcheancier)

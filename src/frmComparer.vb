@@ -21,8 +21,8 @@ Public Class frmComparer
     ''' </summary>
     Private Sub frmComparer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
-        ' OK leaves this False; Cancel and Escape set it True.
-        General.Cancel = False
+        ' Only OK sets this False; Cancel, Escape and the window's close button leave it True.
+        General.Cancel = True
         cboActuel.Items.Clear()
         cboAncien.Items.Clear()
         For Each fich As MSProject.Project In General.MsApp.Projects
@@ -43,6 +43,7 @@ Public Class frmComparer
         ' Stored as typed or picked, so it may be empty or name no open project.
         General.NomAncien = cboAncien.Text
         General.NomActuel = cboActuel.Text
+        General.Cancel = False
         Me.Close()
     End Sub
 End Class

@@ -189,7 +189,9 @@ Public Class CoutsAnalyse
             App().WindowActivate("Tour.mpp")
         End Using
         pj.Tasks("Toiture").Name = "Toiture et membrane"
+        pj.Tasks("Toiture et membrane").Duration = 6 * 480
         pj.Tasks.Add("Aménagement")
+        pj.Tasks("Finitions").Delete()
 
         Using d As New Dialogues(Dialogues.Formulaire(Of frmComparer)(Sub(f)
                                                                           f.cboAncien.Text = "Ancien.mpp"
@@ -199,9 +201,23 @@ Public Class CoutsAnalyse
             Assert.True(d.TousRepondus)
         End Using
         Dim codes = pj.Tasks.Cast(Of MSProject.Task).Select(Function(t) Champ(t, Function() General.CodeCompID))
-        Assert.Equal({"", "", "ND", "", "NT"}, codes)
-        Assert.Equal(Lu(Function() Langues.ND).Trim(), Champ(pj.Tasks("Toiture et membrane"), Function() General.TexteCompID))
+        ' The task found only in the earlier schedule is listed under a heading.
+        Assert.Equal({"", "", "ND,DD,", "NT", "", "SU"}, codes)
+        Assert.Equal("Finitions", pj.Tasks(6).Name)
+        Assert.Equal(Lu(Function() Langues.ND).Trim() & "," & Lu(Function() Langues.DD) & ",", Champ(pj.Tasks("Toiture et membrane"), Function() General.TexteCompID))
         Assert.Equal("Tour.mpp", App().ActiveProject.Name)
         Assert.Equal(Lu(Function() Langues.vueComparerEcheancier), pj.CurrentView)
+
+        ' Closed by its window's close button, the dialog compares nothing.
+        pj.Tasks("Structure").Name = "Structure d'acier"
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmComparer)(Sub(f)
+                                                                          Suivi.Activer(f)
+                                                                          f.Close()
+                                                                      End Sub))
+            Hote.Ruban().Comparer.PerformClick()
+            Assert.True(d.TousRepondus)
+        End Using
+        Assert.Equal("", Champ(pj.Tasks("Structure d'acier"), Function() General.CodeCompID))
+        Assert.Equal(6, pj.Tasks.Count)
     End Sub
 End Class
