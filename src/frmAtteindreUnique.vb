@@ -19,8 +19,8 @@ Public Class frmAtteindreUnique
 
 
             'interop
-            If MsApp.Find(MsApp.FieldConstantToFieldName(PjField.pjTaskUniqueID), strEgal, Str(txtNoUnique.Text), True, False) = False Then
-                ' Shown only when Find returns False.
+            If Not IsNumeric(txtNoUnique.Text) OrElse MsApp.Find(MsApp.FieldConstantToFieldName(PjField.pjTaskUniqueID), strEgal, Str(txtNoUnique.Text), True, False) = False Then
+                ' Shown when the entry is not a number or Find returns False.
                 MsgBox("Project a parcouru tout le champ sans trouver de correspondance", MsgBoxStyle.Exclamation, "Microsoft Office Project")
 
             End If

@@ -44,8 +44,10 @@ Partial Public Class frmDateDeFin
         Else
             Dim ActTrouves As New Collection
             TreeActSelected(TrvActivites.Nodes(0), ActTrouves)
-            If ActTrouves.Count > 1 Then
+            If ActTrouves.Count <> 1 Then
+                ' None or several ticked: the form stays open for the user to correct the choice.
                 MsgBox("Vous ne pouvez choisir qu'une seule activité")
+                Exit Sub
             Else
                 ' Collection is 1-based, so this is the first checked entry.
                 ActiviteFinale = MsApp.ActiveProject.Tasks(ActTrouves(1))

@@ -65,7 +65,7 @@ Public Class CoutsAnalyse
         Dim pj = Chantier()
         Dim toiture = pj.Tasks("Toiture")
 
-        For Each no In {CStr(toiture.UniqueID), "999"}
+        For Each no In {CStr(toiture.UniqueID), "999", "abc"}
             Using d As New Dialogues(Dialogues.Formulaire(Of frmAtteindreUnique)(Sub(f)
                                                                                      f.txtNoUnique.Text = no
                                                                                      ' Clicked once this answer returns, so that its message can be answered.
@@ -73,7 +73,7 @@ Public Class CoutsAnalyse
                                                                                  End Sub),
                                      Dialogues.Bouton("OK"))
                 Hote.Ruban().NoUnique.PerformClick()
-                If no = "999" Then
+                If no <> CStr(toiture.UniqueID) Then
                     Assert.Equal({"Project a parcouru tout le champ sans trouver de correspondance"}, d.Messages)
                 Else
                     Assert.False(d.TousRepondus)
@@ -107,6 +107,39 @@ Public Class CoutsAnalyse
             pj.Tasks("Fondations").Duration = 15 * 480
             Assert.Empty(d.Messages)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SuivreFinGardeLeChoixTantQuIlNyAPasUneSeuleActivite()
+        Dim pj = Chantier()
+        Dim form As frmDateDeFin = Nothing
+        Dim cocher = Sub(nom As String, oui As Boolean) form.TrvActivites.Nodes.Find(CStr(pj.Tasks(nom).ID), True)(0).Checked = oui
+        Dim ok = Sub() form.BeginInvoke(New Action(AddressOf form.cmdOK.PerformClick))
+
+        ' OK with no activity ticked, then with two: each time the warning, and the choice stays open.
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmDateDeFin)(Sub(f)
+                                                                           form = f
+                                                                           f.OptActivite.Checked = True
+                                                                           ok()
+                                                                       End Sub),
+                                 Sub(m)
+                                     Dialogues.Cliquer(m, "OK")
+                                     cocher("Toiture", True)
+                                     cocher("Structure", True)
+                                     ok()
+                                 End Sub,
+                                 Sub(m)
+                                     Dialogues.Cliquer(m, "OK")
+                                     cocher("Structure", False)
+                                     ok()
+                                 End Sub)
+            Hote.Ruban().DateFin.PerformClick()
+            Assert.True(d.TousRepondus)
+            Assert.Equal({"Vous ne pouvez choisir qu'une seule activité", "Vous ne pouvez choisir qu'une seule activité"}, d.Messages)
+        End Using
+        Assert.Equal("Toiture", Lu(Function() SUivre_date_Fin.ActiviteFinale).Name)
+        Hote.Ruban().DateFin.PerformClick()
+        Assert.Equal("", App().StatusBar)
     End Sub
 
     <Fact>
