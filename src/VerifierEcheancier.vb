@@ -492,14 +492,17 @@ Module VerifierEcheancier
         End If
         Dim ProjAncien As Project
 
+        ' Both schedules are found before calculation and the change checks are switched off, so
+        ' a name that matches no open project leaves neither behind.
+        ProjAncien = MsApp.Projects(NomAncien)
+        ProjActuel = MsApp.Projects(NomActuel)
+
         ' Calculation is switched to manual only after the dialog, so a cancel has nothing to
         ' restore.
         MsApp.Calculation = PjCalculation.pjManual
 
         CopieEnCours = True
 
-        ProjAncien = MsApp.Projects(NomAncien)
-        ProjActuel = MsApp.Projects(NomActuel)
         X.Text = frmAvancementVer
         X.lblTotal.Text = ProjActuel.Tasks.Count
         X.lblDessin.Text = lblDessinfrmAvancementVer

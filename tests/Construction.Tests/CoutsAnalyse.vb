@@ -252,5 +252,12 @@ Public Class CoutsAnalyse
         End Using
         Assert.Equal("", Champ(pj.Tasks("Structure d'acier"), Function() General.CodeCompID))
         Assert.Equal(6, pj.Tasks.Count)
+
+        ' OK with no earlier schedule named: the error leaves calculation and the change checks as they were.
+        Using New Dialogues(Dialogues.Formulaire(Of frmComparer)(Sub(f) f.cmdOK.PerformClick()))
+            Assert.ThrowsAny(Of ArgumentException)(Sub() Hote.Ruban().Comparer.PerformClick())
+        End Using
+        Assert.False(Lu(Function() Dessins_Atelier.CopieEnCours))
+        Assert.Equal(MSProject.PjCalculation.pjAutomatic, App().Calculation)
     End Sub
 End Class
