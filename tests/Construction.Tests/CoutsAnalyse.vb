@@ -65,7 +65,7 @@ Public Class CoutsAnalyse
         Dim pj = Chantier()
         Dim toiture = pj.Tasks("Toiture")
 
-        For Each no In {CStr(toiture.UniqueID), "999"}
+        For Each no In {CStr(toiture.UniqueID), "999", "abc"}
             Using d As New Dialogues(Dialogues.Formulaire(Of frmAtteindreUnique)(Sub(f)
                                                                                      f.txtNoUnique.Text = no
                                                                                      ' Clicked once this answer returns, so that its message can be answered.
@@ -73,7 +73,7 @@ Public Class CoutsAnalyse
                                                                                  End Sub),
                                      Dialogues.Bouton("OK"))
                 Hote.Ruban().NoUnique.PerformClick()
-                If no = "999" Then
+                If no <> CStr(toiture.UniqueID) Then
                     Assert.Equal({"Project a parcouru tout le champ sans trouver de correspondance"}, d.Messages)
                 Else
                     Assert.False(d.TousRepondus)
@@ -107,6 +107,39 @@ Public Class CoutsAnalyse
             pj.Tasks("Fondations").Duration = 15 * 480
             Assert.Empty(d.Messages)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SuivreFinGardeLeChoixTantQuIlNyAPasUneSeuleActivite()
+        Dim pj = Chantier()
+        Dim form As frmDateDeFin = Nothing
+        Dim cocher = Sub(nom As String, oui As Boolean) form.TrvActivites.Nodes.Find(CStr(pj.Tasks(nom).ID), True)(0).Checked = oui
+        Dim ok = Sub() form.BeginInvoke(New Action(AddressOf form.cmdOK.PerformClick))
+
+        ' OK with no activity ticked, then with two: each time the warning, and the choice stays open.
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmDateDeFin)(Sub(f)
+                                                                           form = f
+                                                                           f.OptActivite.Checked = True
+                                                                           ok()
+                                                                       End Sub),
+                                 Sub(m)
+                                     Dialogues.Cliquer(m, "OK")
+                                     cocher("Toiture", True)
+                                     cocher("Structure", True)
+                                     ok()
+                                 End Sub,
+                                 Sub(m)
+                                     Dialogues.Cliquer(m, "OK")
+                                     cocher("Structure", False)
+                                     ok()
+                                 End Sub)
+            Hote.Ruban().DateFin.PerformClick()
+            Assert.True(d.TousRepondus)
+            Assert.Equal({"Vous ne pouvez choisir qu'une seule activité", "Vous ne pouvez choisir qu'une seule activité"}, d.Messages)
+        End Using
+        Assert.Equal("Toiture", Lu(Function() SUivre_date_Fin.ActiviteFinale).Name)
+        Hote.Ruban().DateFin.PerformClick()
+        Assert.Equal("", App().StatusBar)
     End Sub
 
     <Fact>
@@ -189,7 +222,9 @@ Public Class CoutsAnalyse
             App().WindowActivate("Tour.mpp")
         End Using
         pj.Tasks("Toiture").Name = "Toiture et membrane"
+        pj.Tasks("Toiture et membrane").Duration = 6 * 480
         pj.Tasks.Add("Aménagement")
+        pj.Tasks("Finitions").Delete()
 
         Using d As New Dialogues(Dialogues.Formulaire(Of frmComparer)(Sub(f)
                                                                           f.cboAncien.Text = "Ancien.mpp"
@@ -199,9 +234,30 @@ Public Class CoutsAnalyse
             Assert.True(d.TousRepondus)
         End Using
         Dim codes = pj.Tasks.Cast(Of MSProject.Task).Select(Function(t) Champ(t, Function() General.CodeCompID))
-        Assert.Equal({"", "", "ND", "", "NT"}, codes)
-        Assert.Equal(Lu(Function() Langues.ND).Trim(), Champ(pj.Tasks("Toiture et membrane"), Function() General.TexteCompID))
+        ' The task found only in the earlier schedule is listed under a heading.
+        Assert.Equal({"", "", "ND,DD,", "NT", "", "SU"}, codes)
+        Assert.Equal("Finitions", pj.Tasks(6).Name)
+        Assert.Equal(Lu(Function() Langues.ND).Trim() & "," & Lu(Function() Langues.DD) & ",", Champ(pj.Tasks("Toiture et membrane"), Function() General.TexteCompID))
         Assert.Equal("Tour.mpp", App().ActiveProject.Name)
         Assert.Equal(Lu(Function() Langues.vueComparerEcheancier), pj.CurrentView)
+
+        ' Closed by its window's close button, the dialog compares nothing.
+        pj.Tasks("Structure").Name = "Structure d'acier"
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmComparer)(Sub(f)
+                                                                          Suivi.Activer(f)
+                                                                          f.Close()
+                                                                      End Sub))
+            Hote.Ruban().Comparer.PerformClick()
+            Assert.True(d.TousRepondus)
+        End Using
+        Assert.Equal("", Champ(pj.Tasks("Structure d'acier"), Function() General.CodeCompID))
+        Assert.Equal(6, pj.Tasks.Count)
+
+        ' OK with no earlier schedule named: the error leaves calculation and the change checks as they were.
+        Using New Dialogues(Dialogues.Formulaire(Of frmComparer)(Sub(f) f.cmdOK.PerformClick()))
+            Assert.ThrowsAny(Of ArgumentException)(Sub() Hote.Ruban().Comparer.PerformClick())
+        End Using
+        Assert.False(Lu(Function() Dessins_Atelier.CopieEnCours))
+        Assert.Equal(MSProject.PjCalculation.pjAutomatic, App().Calculation)
     End Sub
 End Class
