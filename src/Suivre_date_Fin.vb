@@ -14,7 +14,9 @@ Module SUivre_date_Fin
         If SuivreFinActif = True Then
             ' Modal, so the status message appears only after the dialog closes.
             FormSuivreFin.ShowDialog()
-            General.MsApp.StatusBar = Langues.gmsgSuivreFin
+            ' Closed without OK, the dialog leaves Cancel True and tracking stays off.
+            SuivreFinActif = Not General.Cancel
+            If SuivreFinActif Then General.MsApp.StatusBar = Langues.gmsgSuivreFin
         Else
             General.MsApp.StatusBar = ""
         End If

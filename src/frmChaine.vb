@@ -10,6 +10,8 @@ Public Class frmChaine
         CmdAnnuler.Text = strAnnuler
         OptFilter.Checked = True
         Me.Text = CaptionfrmChaine
+        ' Only OK clears it, so closing the window shows no chain.
+        Cancel = True
 
 
     End Sub
@@ -34,6 +36,7 @@ Public Class frmChaine
         MsApp.HighlightSuccessors(ChkSuc.Checked)
         MsApp.HighlightDrivenSuccessors(ChkSucEnt.Checked)
 
+        Cancel = False
         Me.Hide()
     End Sub
 

@@ -24,6 +24,8 @@ Partial Public Class frmDateDeFin
         ' Stays disabled until OptActivite is checked; its CheckedChanged handler turns it back on
         ' and off.
         TrvActivites.Enabled = False
+        ' Only OK clears it, so closing the window follows nothing.
+        Cancel = True
     End Sub
 
 
@@ -54,6 +56,7 @@ Partial Public Class frmDateDeFin
             End If
             FinProjetPrecedente = CDate(ActiviteFinale.Finish)
         End If
+        Cancel = False
         Me.Close()
     End Sub
 End Class

@@ -140,6 +140,14 @@ Public Class CoutsAnalyse
         Assert.Equal("Toiture", Lu(Function() SUivre_date_Fin.ActiviteFinale).Name)
         Hote.Ruban().DateFin.PerformClick()
         Assert.Equal("", App().StatusBar)
+
+        ' Closed with the window's close box: nothing is followed.
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmDateDeFin)(Sub(f) f.Close()))
+            Hote.Ruban().DateFin.PerformClick()
+            Assert.True(d.TousRepondus)
+        End Using
+        Assert.Equal("", App().StatusBar)
+        Assert.False(Lu(Function() SUivre_date_Fin.SuivreFinActif))
     End Sub
 
     <Fact>
@@ -170,6 +178,12 @@ Public Class CoutsAnalyse
             Assert.Equal({Lu(Function() Langues.msgPasDeChaine)}, d.Messages)
         End Using
         Assert.Equal(Lu(Function() Langues.filtAllTAsks), pj.CurrentFilter)
+
+        ' Closed with the window's close box: no chain is looked for.
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmChaine)(Sub(f) f.Close()))
+            Hote.Ruban().ChaineLien.PerformClick()
+            Assert.Empty(d.Messages)
+        End Using
     End Sub
 
     <Fact>
@@ -177,6 +191,17 @@ Public Class CoutsAnalyse
         Dim pj = Chantier()
         ' The project's options no longer match its calendar's hours.
         pj.HoursPerWeek = 35
+
+        ' Closed with the window's close box: nothing is checked.
+        Dim vue = pj.CurrentView
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmChoix)(Sub(f)
+                                                                       Suivi.Activer(f)
+                                                                       f.Close()
+                                                                   End Sub))
+            Hote.Ruban().Verifier.PerformClick()
+            Assert.True(d.TousRepondus)
+        End Using
+        Assert.Equal(vue, pj.CurrentView)
 
         Using d As New Dialogues(Dialogues.Formulaire(Of frmChoix)(Sub(f) f.cmbOK.PerformClick()))
             Hote.Ruban().Verifier.PerformClick()
