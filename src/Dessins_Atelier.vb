@@ -91,6 +91,8 @@ Module Dessins_Atelier
 
             If IsNothing(CreateObject("Excel.application")) Then
                 MsgBox(msg3DA, MsgBoxStyle.OkOnly, msgTitreImporterDA)
+                MsApp.Calculation = PjCalculation.pjAutomatic
+                ImportDessins = False
                 Exit Sub
             End If
             'Démarrer l'application EXCEL
@@ -101,6 +103,10 @@ Module Dessins_Atelier
             fmImp.ShowDialog()
 
             If Cancel Then
+                XlApp.Quit()
+                XlApp = Nothing
+                MsApp.Calculation = PjCalculation.pjAutomatic
+                ImportDessins = False
                 Exit Sub
             End If
             wbkDessins = XlApp.Workbooks.Open(gstrNomFichierExcel)
@@ -115,6 +121,8 @@ Module Dessins_Atelier
                 XlApp.Quit()
                 XlApp = Nothing
                 MsgBox(Ndessins, MsgBoxStyle.Critical, "Erreur Fatal")
+                MsApp.Calculation = PjCalculation.pjAutomatic
+                ImportDessins = False
                 Exit Sub
             End If
 
@@ -197,6 +205,9 @@ Module Dessins_Atelier
             fmAvrc.Dispose()
             ImportDessins = False
             fmImp.Dispose()
+        Else
+            MsApp.Calculation = PjCalculation.pjAutomatic
+            ImportDessins = False
         End If
     End Sub
 
@@ -291,9 +302,9 @@ Module Dessins_Atelier
             If Section.ContainsKey(SectionDevis) Then
                 NoIndex = Section.IndexOfKey(SectionDevis)
                 NoSeq = Section.GetByIndex(NoIndex)
-                ' Str adds a leading space here too. In section "05", the first blank drawing
-                ' number gives "05-1", the next "05- 2", then "05- 3".
-                NoDessin = SectionDevis & "-" & Str(NoSeq)
+                ' In section "05", the first blank drawing number gives "05-1", the next "05-2",
+                ' then "05-3".
+                NoDessin = SectionDevis & "-" & CStr(NoSeq)
                 NoSeq = NoSeq + 1
                 Section.SetByIndex(NoIndex, NoSeq)
             Else
@@ -790,6 +801,7 @@ Module Dessins_Atelier
         XlApp = CreateObject("Excel.application")
 
         Dim WorkBook_In As Microsoft.Office.Interop.Excel.Workbook = CreerExcelDessins()
+        If WorkBook_In Is Nothing Then Exit Sub
         PreparerFeuilleExcel(WorkBook_In)
 
         WorkBook_In.Save()
@@ -830,7 +842,7 @@ Module Dessins_Atelier
             End If
 
             If Not String.IsNullOrEmpty(NomFichierDessins) Then
-                XlApp.DefaultSaveFormat = Microsoft.Office.Interop.Excel.XlFileFormat.xlWorkbookNormal
+                XlApp.DefaultSaveFormat = xlWorkbookDefault
                 wbk_Dessin.SaveAs(NomFichierDessins)
             Else
                 ' When the dialog is cancelled, Excel is closed and the function returns Nothing.
@@ -1248,6 +1260,9 @@ Module Dessins_Atelier
                 MsgBox(msg26DA, MsgBoxStyle.Critical)
                 FrmAvanc.Hide()
                 FrmAvanc.Dispose()
+                MsApp.Calculation = PjCalculation.pjAutomatic
+                CopieEnCours = False
+                MsApp.DefaultDateFormat = AncienFormat
                 Exit Sub
             End If
             TskCourant = MsApp.ActiveProject.Tasks(TskCourant.ID + 1)
@@ -1288,8 +1303,8 @@ Module Dessins_Atelier
 
                 End If
 
-                TskCourant.SetField(MargeFabID, TskCourant.SuccessorTasks(1).SuccessorTasks(1).TotalSlack)
-                TskCourant.SetField(DureeFabID, TskCourant.SuccessorTasks(1).SuccessorTasks(1).Duration)
+                TskCourant.SetField(MargeFabID, TskCourant.SuccessorTasks(1).SuccessorTasks(1).TotalSlack / 60 / MsApp.ActiveProject.HoursPerDay)
+                TskCourant.SetField(DureeFabID, TskCourant.SuccessorTasks(1).SuccessorTasks(1).Duration / 60 / MsApp.ActiveProject.HoursPerDay)
                 FixerLumièresDessins(TskCourant, TskCourant.GetField(EtatDessinID))
 
             End If
@@ -1311,14 +1326,15 @@ Module Dessins_Atelier
         Dim frmAppro As New FrmApprovisionnement
         Dim FrmLink As frmLiensConstruction
         Dim NoTarget As Long
+        Dim NoTache As Long
         Dim tskTmp As Task
 
         FrmLink = New frmLiensConstruction
         LiensComplet = False
-        ' Rows after the award summary are walked down until the first row with no successors. If
-        ' every award task has successors, that row is the preparation summary (type 0), and the
-        ' walk restarts below the fabrication-livraison summary. Ending on a type-0 row means
-        ' every fabrication task has successors. Otherwise the row found is the first task still
+        ' Rows after the award summary are walked down, over blank rows, until the first row with
+        ' no successors or the last row. If every award task has successors, that row is the
+        ' preparation summary (type 0), and the walk restarts below the fabrication-livraison
+        ' summary. Ending on a type-0 row means every fabrication task has successors. Otherwise the row found is the first task still
         ' missing its links, and it is shown in the form.
         NoTarget = TrouverActiviteID(strOctroiSC)
 
@@ -1327,8 +1343,10 @@ Module Dessins_Atelier
             FrmLink.lblActivite.Text = tskTmp.Name
 
             'trouver la fin du groupe de fabrication par maj du successeur et l'identification de tache vide
-            While Not String.IsNullOrEmpty(tskTmp.Successors)
-                tskTmp = MsApp.ActiveProject.Tasks(tskTmp.ID + 1)
+            NoTache = tskTmp.ID
+            While Not String.IsNullOrEmpty(tskTmp.Successors) And NoTache < MsApp.ActiveProject.Tasks.Count
+                NoTache = NoTache + 1
+                If MsApp.ActiveProject.Tasks(NoTache) IsNot Nothing Then tskTmp = MsApp.ActiveProject.Tasks(NoTache)
             End While
             'si la fin de la liste des fab-liv donne un type "0" et que le nom du type est préparation de dessins
 
@@ -1336,8 +1354,10 @@ Module Dessins_Atelier
                 tskTmp = MsApp.ActiveProject.Tasks(MsApp.ActiveProject.Tasks(strFabLiv).ID + 1)
             End If
 
-            While Not String.IsNullOrEmpty(tskTmp.Successors)
-                tskTmp = MsApp.ActiveProject.Tasks(tskTmp.ID + 1)
+            NoTache = tskTmp.ID
+            While Not String.IsNullOrEmpty(tskTmp.Successors) And NoTache < MsApp.ActiveProject.Tasks.Count
+                NoTache = NoTache + 1
+                If MsApp.ActiveProject.Tasks(NoTache) IsNot Nothing Then tskTmp = MsApp.ActiveProject.Tasks(NoTache)
             End While
 
             If tskTmp.GetField(TypeActID) = 0 Then

@@ -39,7 +39,7 @@ Public Class frmImporterDessins
         TxtOctroi.Text = "5"
         ' Swaps the last three characters of the project path for "xlsx", so "plan.mpp" gives
         ' "plan.xlsx" as the default file name.
-        txtNomFichier.Text = Replace(MsApp.ActiveProject.FullName, Microsoft.VisualBasic.Right(MsApp.ActiveProject.FullName, 3), "xlsx")
+        txtNomFichier.Text = Microsoft.VisualBasic.Left(MsApp.ActiveProject.FullName, Len(MsApp.ActiveProject.FullName) - 3) & "xlsx"
 
     End Sub
 

@@ -112,6 +112,31 @@ Public Class DessinsAtelier
     End Sub
 
     <Fact>
+    Public Sub CreerClasseurAnnuleSansErreur()
+        Chantier()
+        Using d As New Dialogues(Dialogues.Bouton("Cancel"), Dialogues.Bouton("OK"))
+            Hote.Ruban().Creerexcel.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+            Assert.Equal("L'utilisateur a annulé", d.Messages.Single())
+        End Using
+    End Sub
+
+    ''' <summary>Declining the import, or cancelling its dialog, puts back the automatic calculation and the change checks.</summary>
+    <Fact>
+    Public Sub ImporterAbandonneRetablitLeCalcul()
+        Chantier()
+        For Each reponses In {({Dialogues.Bouton("No")}),
+                              ({Dialogues.Bouton("Yes"), Dialogues.Formulaire(Of frmImporterDessins)(Sub(f) f.cmdAnnuler.PerformClick())})}
+            Using d As New Dialogues(reponses)
+                Hote.Ruban().ImporterExcel.PerformClick()
+                Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+            End Using
+            Assert.Equal(MSProject.PjCalculation.pjAutomatic, App().Calculation)
+            Assert.False(Dessins_Atelier.ImportDessins)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ImporterCreeLApprovisionnementEtLesDessins()
         Dim pj = Chantier()
         Using d = Importer(Classeur(pj), Dialogues.Bouton("No"), Dialogues.Bouton("OK"))
@@ -306,6 +331,26 @@ Public Class DessinsAtelier
         Assert.Equal("4", Lire(pj, echantillon, "Lumieres"))
         Assert.Equal("1", Lire(pj, "Préparation du dessin Carrelage", "Lumieres"))
         Assert.Equal("2", Lire(pj, "Préparation du dessin Mur rideau", "Lumieres"))
+    End Sub
+
+    ''' <summary>Initialiser les dates writes the fabrication's slack and duration in days, as Calculer Dessins does; an incomplete chain stops it and leaves the change checks on.</summary>
+    <Fact>
+    Public Sub InitialiserLesDatesDonneLesJours()
+        Dim pj = Relie()
+        pj.Tasks("Étanchéité").LinkSuccessors(pj.Tasks("Revêtement de sol"))
+        Using d As New Dialogues(Dialogues.Bouton("OK"))
+            Dessins_Atelier.Initialiser_Dates_Preparation()
+            Assert.StartsWith("Les activités d'approvisionnement ne sont pas toutes connectées", d.Messages.Single())
+        End Using
+        Assert.False(Dessins_Atelier.CopieEnCours)
+        Assert.Equal(MSProject.PjCalculation.pjAutomatic, App().Calculation)
+
+        pj.Tasks("Revêtement de sol").LinkSuccessors(pj.Tasks("Finition"))
+        pj.Tasks("Finition").LinkSuccessors(pj.Tasks.Add("Réception"))
+        Dessins_Atelier.Initialiser_Dates_Preparation()
+        Dim fab = pj.Tasks("Fabrication/Livraison Mur rideau")
+        Assert.Equal(20.0, CDbl(Lire(pj, "Préparation du dessin Mur rideau", "DureeFab")))
+        Assert.Equal(CDbl(fab.TotalSlack) / 480, CDbl(Lire(pj, "Préparation du dessin Mur rideau", "MargeFab")))
     End Sub
 
     <Fact>
