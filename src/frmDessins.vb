@@ -119,9 +119,10 @@ Public Class frmdessins
             ' InStr matches substrings, so a contractor name that is part of a longer resource
             ' name also brings in that resource's tasks. Only tasks with type 0 are offered.
             If Tsk.Summary = False And InStr(Tsk.ResourceNames, NomSpec) <> 0 And Tsk.GetField(TypeActID) = 0 Then
-                ' The ID goes in the first column and the name in the second. Linking later looks
-                ' the task up by the name column.
+                ' The ID goes in the first column and the name in the second. Linking later takes
+                ' the task kept in the row's Tag, since adding the drawing moves the IDs.
                 livActivites.Items.Add(CStr(Tsk.ID)).SubItems.Add(Tsk.Name)
+                livActivites.Items(livActivites.Items.Count - 1).Tag = Tsk
             End If
         Next
         livActivites.Visible = True
@@ -204,8 +205,16 @@ Public Class frmdessins
         'Get quotation item name
         gstrNomSelection = MsApp.ActiveCell.Task.Name
 
-        ' Yes stops here; No goes on and adds the item without a successor from the list.
-        If livActivites.SelectedItems.Count = 0 Then
+        ' Yes stops here; No goes on and adds the item without a successor from the picker in use.
+        SuccesseursNT = New Collection
+        If Not livActivites.Enabled Then TreeActSelected(TrvActivites.Nodes(0), SuccesseursNT)
+        ' The tasks checked in the tree are kept before the drawing is added, since adding it moves
+        ' the IDs.
+        Dim TachesNT As New Collection
+        For Each NoTsk In SuccesseursNT
+            TachesNT.Add(MsApp.ActiveProject.Tasks(NoTsk))
+        Next
+        If (livActivites.Enabled And livActivites.SelectedItems.Count = 0) Or (Not livActivites.Enabled And SuccesseursNT.Count = 0) Then
             'Flag so no successor selected
             If MsgBox(msg1frmDessins, vbYesNo + vbCritical, strAvertissement) = vbYes Then Exit Sub
         End If
@@ -246,17 +255,17 @@ Public Class frmdessins
             For i = 0 To livActivites.SelectedItems.Count - 1
                 For Each LeSucc As String In Successeurs
                     MsApp.ActiveProject.Tasks(LeSucc).LinkSuccessors( _
-                    MsApp.ActiveProject.Tasks(livActivites.SelectedItems(i).SubItems(1).Text), MSProject.PjTaskLinkType.pjFinishToStart)
+                    livActivites.SelectedItems(i).Tag, MSProject.PjTaskLinkType.pjFinishToStart)
                 Next
             Next
             Flag = True
         Else
             SuccesseursNT = New Collection
             TreeActSelected(TrvActivites.Nodes(0), SuccesseursNT)
-            For Each Tsk In SuccesseursNT
+            For Each Tsk In TachesNT
                 For Each LeSucc As String In Successeurs
                     MsApp.ActiveProject.Tasks(LeSucc).LinkSuccessors( _
-                    MsApp.ActiveProject.Tasks(Tsk), MSProject.PjTaskLinkType.pjFinishToStart)
+                    Tsk, MSProject.PjTaskLinkType.pjFinishToStart)
                 Next
             Next
             Flag = True

@@ -28,7 +28,7 @@ Public Class frmLiensConstruction
         cmdSpecialite.Text = Spec
     End Sub
     Private Sub cmdSpecialite_Click(sender As Object, e As EventArgs) Handles cmdSpecialite.Click
-        Creer_Liste_Successeurs(MsApp.ActiveProject.Tasks(lblActivite.Text).ResourceNames)
+        Creer_Liste_Successeurs(cmdSpecialite.Text)
     End Sub
     Public Sub Creer_Liste_Successeurs(NomSpec As String)
         ' Disabling the tree makes cmdSuivant link from the list instead.
@@ -40,8 +40,8 @@ Public Class frmLiensConstruction
                 ' InStr matches any substring of the resource names; only non-summary tasks of
                 ' type 0 are listed.
                 If ActeP.Summary = False And InStr(ActeP.ResourceNames, NomSpec) <> 0 And ActeP.GetField(CInt(TypeActID)) = 0 Then
-                    ' Column 0 holds the ID and column 1 the name, which cmdSuivant uses to find
-                    ' the task.
+                    ' Column 0 holds the ID, which cmdSuivant uses to find the task, and column 1
+                    ' the name.
                     LigneItem = LivSuccesseurs.Items.Add(ActeP.ID)
                     LigneItem.SubItems.Add(ActeP.Name)
                 End If
@@ -72,7 +72,7 @@ Public Class frmLiensConstruction
             ' it shows the tree.
             If LivSuccesseurs.Enabled = True Then
                 For I As Integer = 0 To LivSuccesseurs.SelectedItems.Count - 1    ' Faire les liens hors construction pour le successeur choisi
-                    Activite.LinkSuccessors(MsApp.ActiveProject.Tasks(LivSuccesseurs.SelectedItems(I).SubItems(1).Text), MSProject.PjTaskLinkType.pjFinishToStart)
+                    Activite.LinkSuccessors(MsApp.ActiveProject.Tasks(CInt(LivSuccesseurs.SelectedItems(I).Text)), MSProject.PjTaskLinkType.pjFinishToStart)
 
                 Next
             Else
@@ -86,10 +86,12 @@ Public Class frmLiensConstruction
         Catch Ex As ExternalException
             MsgBox("Erreur " & Ex.Message)
         End Try
-        ' Steps forward by ID to the first task without successors, which becomes the next one to
-        ' link.
-        While Activite.Successors <> ""                  ' Rechercher la dernière activité de construction
-            Activite = MsApp.ActiveProject.Tasks(Activite.ID + 1)
+        ' Steps forward by ID, over blank rows, to the first task without successors, which becomes
+        ' the next one to link; the walk stops at the last task.
+        Dim NoTache As Long = Activite.ID
+        While Activite.Successors <> "" And NoTache < MsApp.ActiveProject.Tasks.Count                  ' Rechercher la dernière activité de construction
+            NoTache = NoTache + 1
+            If MsApp.ActiveProject.Tasks(NoTache) IsNot Nothing Then Activite = MsApp.ActiveProject.Tasks(NoTache)
         End While
         ' Reaching type 0 ends the walk: after strPrepDessins it continues past strFabLiv,
         ' otherwise linking is complete.

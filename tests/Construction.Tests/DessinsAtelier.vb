@@ -207,6 +207,63 @@ Public Class DessinsAtelier
         Assert.Equal("2024-03-04 17:00", Lire(pj, "Préparation de l'échantillon Carrelage", "LivRequise"))
     End Sub
 
+    ''' <summary>Two construction tasks share a name: the one picked in the list is linked.</summary>
+    <Fact>
+    Public Sub LierRelieLaTacheChoisieParmiLesHomonymes()
+        Dim pj = Chantier()
+        Dim seconde = pj.Tasks.Add("Finition")
+        seconde.ResourceNames = "Céramique"
+        App().EditGoTo(pj.Tasks("Étanchéité").ID)
+        Dim choisir = Dialogues.Formulaire(Of frmLiensConstruction)(Sub(f) f.BeginInvoke(Sub()
+                                                                                           f.cmdSuivant.PerformClick()
+                                                                                           f.LivSuccesseurs.SelectedItems.Clear()
+                                                                                           f.LivSuccesseurs.Items(2).Selected = True
+                                                                                           f.cmdSuivant.PerformClick()
+                                                                                       End Sub))
+        Using d = Importer(Classeur(pj), Dialogues.Bouton("Yes"), choisir, Dialogues.Bouton("OK"))
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+        Assert.Equal({"Fabrication/Livraison Carrelage"}, seconde.PredecessorTasks.Cast(Of MSProject.Task)().Select(Function(t) t.Name))
+        Assert.Equal(0, pj.Tasks(seconde.ID - 1).PredecessorTasks.Count)
+    End Sub
+
+    ''' <summary>When every construction task already has a successor, linking the last fabrication ends the linking, and so does Liens construction.</summary>
+    <Fact>
+    Public Sub LierTermineQuandToutesLesTachesOntUnSuccesseur()
+        Dim pj = Chantier()
+        Dim plans = pj.Tasks.Add("Plans", pj.Tasks("Étanchéité").ID)
+        For Each t In {"Étanchéité", "Revêtement de sol", "Finition"}
+            pj.Tasks(t).LinkSuccessors(plans)
+        Next
+        App().EditGoTo(pj.Tasks("Étanchéité").ID)
+        Importer(Classeur(pj), Dialogues.Bouton("No"), Dialogues.Bouton("OK")).Dispose()
+        pj.Tasks("Fabrication/Livraison Mur rideau").LinkSuccessors(pj.Tasks("Étanchéité"))
+        Using d As New Dialogues(Dialogues.Bouton("OK"), Dialogues.Bouton("OK"))
+            Using f As New frmLiensConstruction
+                f.lblActivite.Text = "Fabrication/Livraison Carrelage"
+                f.Show()
+                f.cmdSuivant.PerformClick()
+            End Using
+            Hote.Ruban().LiensConstruction.PerformClick()
+            Assert.Equal({"vous avez terminé l'ajout des successeurs ", "vous avez terminé l'ajout des successeurs "}, d.Messages)
+        End Using
+        Assert.Equal("Fabrication/Livraison Carrelage", pj.Tasks("Revêtement de sol").PredecessorTasks(1).Name)
+    End Sub
+
+    ''' <summary>For an approval, the trade button lists the successors of the preparer's trade that it shows.</summary>
+    <Fact>
+    Public Sub LierUneApprobationOffreLeMetierDuBouton()
+        Dim pj = Chantier()
+        Importer(Classeur(pj), Dialogues.Bouton("No"), Dialogues.Bouton("OK")).Dispose()
+        Using f As New frmLiensConstruction
+            f.lblActivite.Text = "Approbation du dessin Mur rideau"
+            f.Show()
+            Assert.Equal("Calfeutrage", f.cmdSpecialite.Text)
+            f.cmdSpecialite.PerformClick()
+            Assert.Equal({"Étanchéité"}, f.LivSuccesseurs.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AffichageMontreLaVueEtSesFeux()
         Dim pj = Relie()
@@ -247,6 +304,56 @@ Public Class DessinsAtelier
         ' Needed by the finish of its preparation plus the free slack of its fabrication.
         Assert.Equal("2024-02-20 17:00", Lire(pj, "Préparation de la fiche Solin", "DessinRequis"))
         Assert.Equal("Dessins d'atelier", pj.CurrentView)
+    End Sub
+
+    ''' <summary>Two construction tasks share a name: the new drawing is linked to the one picked in the list.</summary>
+    <Fact>
+    Public Sub NouveauDessinRelieLaTacheChoisieParmiLesHomonymes()
+        Dim pj = Relie()
+        Dim seconde = pj.Tasks.Add("Finition")
+        seconde.ResourceNames = "Céramique"
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmdessins)(Sub(f)
+                                                                        f.txtSection.Text = "09"
+                                                                        f.txtNoDessin.Text = "09-B"
+                                                                        f.txtNomDessin.Text = "Plinthe"
+                                                                        f.cobSpecialite.Text = "Céramique"
+                                                                        f.cobApprobation.Text = "Architecte"
+                                                                        f.chkDessin.Checked = True
+                                                                        f.txtDureePrep.Text = "3"
+                                                                        f.txtDureeFab.Text = "4"
+                                                                        f.livActivites.SelectedItems.Clear()
+                                                                        f.livActivites.Items(2).Selected = True
+                                                                        f.cmdOK.PerformClick()
+                                                                    End Sub))
+            Hote.Ruban().NouveauDessin.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+        Assert.Equal({"Fabrication/Livraison Plinthe"}, seconde.PredecessorTasks.Cast(Of MSProject.Task)().Select(Function(t) t.Name))
+        Assert.DoesNotContain("Fabrication/Livraison Plinthe", pj.Tasks(seconde.ID - 1).PredecessorTasks.Cast(Of MSProject.Task)().Select(Function(t) t.Name))
+    End Sub
+
+    ''' <summary>A task checked in the tree after Tous is the one linked, though the new drawing's rows move the IDs.</summary>
+    <Fact>
+    Public Sub NouveauDessinRelieLaTacheCocheeDansTous()
+        Dim pj = Relie()
+        Dim finition = pj.Tasks("Finition")
+        Using d As New Dialogues(Dialogues.Formulaire(Of frmdessins)(Sub(f)
+                                                                        f.txtSection.Text = "09"
+                                                                        f.txtNoDessin.Text = "09-B"
+                                                                        f.txtNomDessin.Text = "Plinthe"
+                                                                        f.cobSpecialite.Text = "Céramique"
+                                                                        f.cobApprobation.Text = "Architecte"
+                                                                        f.chkDessin.Checked = True
+                                                                        f.txtDureePrep.Text = "3"
+                                                                        f.txtDureeFab.Text = "4"
+                                                                        f.cmdTous.PerformClick()
+                                                                        f.TrvActivites.Nodes.Find(CStr(finition.ID), True).Single().Checked = True
+                                                                        f.cmdOK.PerformClick()
+                                                                    End Sub))
+            Hote.Ruban().NouveauDessin.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+        Assert.Contains("Fabrication/Livraison Plinthe", finition.PredecessorTasks.Cast(Of MSProject.Task)().Select(Function(t) t.Name))
     End Sub
 
     <Fact>
