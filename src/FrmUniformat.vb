@@ -47,7 +47,8 @@ Public Class FrmUniformat
         CboCodeUni.Enabled = False
         CboNomUni.Enabled = False
         CboCoutUni.Enabled = False
-        Cancel = False
+        ' Only OK clears it, so Annuler and the window's close box import nothing.
+        Cancel = True
     End Sub
 
     Private Sub TXtNomFichierUni_TextChanged(sender As Object, e As EventArgs) Handles TXtNomFichierUni.TextChanged
@@ -71,7 +72,7 @@ Public Class FrmUniformat
     End Sub
 
     Private Sub CmdOk_Click(sender As Object, e As EventArgs) Handles CmdOk.Click
-        ' OK leaves Cancel at the False set on load.
+        Cancel = False
         Me.Close()
 
     End Sub

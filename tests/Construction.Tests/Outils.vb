@@ -136,11 +136,13 @@ Public Class Outils
             wb.SaveAs(classeur)
         End Using
 
-        ' Cancelled before any workbook is chosen.
-        Using d As New Dialogues(Dialogues.Formulaire(Of FrmUniformat)(Sub(f) f.CmdAnnuler.PerformClick()))
-            Hote.Ruban().BtnUniformat.PerformClick()
-            Assert.True(d.TousRepondus)
-        End Using
+        ' Cancelled before any workbook is chosen, by Annuler, then by the window's close box.
+        For Each fermer As Action(Of FrmUniformat) In {Sub(f As FrmUniformat) f.CmdAnnuler.PerformClick(), Sub(f As FrmUniformat) f.Close()}
+            Using d As New Dialogues(Dialogues.Formulaire(fermer))
+                Hote.Ruban().BtnUniformat.PerformClick()
+                Assert.True(d.TousRepondus)
+            End Using
+        Next
         Using d As New Dialogues(Dialogues.Formulaire(Of FrmUniformat)(Sub(f)
                                                                           f.TXtNomFichierUni.Text = classeur
                                                                           f.CboFeuille.SelectedItem = "Uniformat"
