@@ -1404,7 +1404,7 @@ Public NotInheritable Class ThisAddIn
                 ' Et que l'on sort de l'interface, l'utilisateur veut sauvegarder
                 ' *************
 
-                If MsgBox(Label1frmAvisMAJ, vbCritical + vbOKCancel) = vbOK Then
+                If MsgBox(Label1frmAvisMAJ, vbCritical) > 0 Then
 
                     ' Si on a déjà ouvert le fichier projet, on doit sauvegarder
                     ' Sinon, on passe à la prochaine étape qui est de sauvegarder le fichier

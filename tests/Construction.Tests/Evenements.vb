@@ -288,23 +288,6 @@ Public Class Evenements
     End Sub
 
     <Fact>
-    Public Sub QuitterLaSaisieDUneMiseAJourEnCoursEstPossibleEnAnnulantLAvis()
-        Suivi.Chantier()
-        Using d As New Dialogues(Suivi.DateDEtat())
-            Hote.Ruban().Inscrire.PerformClick()
-        End Using
-
-        ' The notice closed without OK (Annuler, Esc): the view changes and the update is no longer pending.
-        Using d As New Dialogues(Sub(f) f.Close())
-            App().ViewApply("Diagramme de Gantt")
-            Assert.Equal({"Vous devez enregistrer ou annuler vos mises à jour avant de quitter cet affichage"}, d.Messages)
-        End Using
-
-        Assert.Equal("Diagramme de Gantt", App().ActiveProject.CurrentView)
-        Assert.False(MiseAJour.EnSauvegarde)
-    End Sub
-
-    <Fact>
     Public Sub LesHeuresDeLAvertissementRestentCellesDeLActivationQuandLaListeRecoitLeFocus()
         General.ProjetActuel = CycleDeVie.NouveauProjet(Path.Combine(CycleDeVie.Dossier(), "Tour.mpp"))
         Using f As New frmHeures
