@@ -29,7 +29,7 @@ Module ModeleRepetif
                     .SelectEnd()
                     .EditGoTo(.ActiveCell.Task.ID)
                     plusNumLigne = .ActiveCell.Task.ID - numLigneParent
-                    ' From the last row, the selection is extended up to the copy's first row.
+                    ' The selection runs from the copy's first row (counted from the top) down to its last row.
                     .SelectTaskField(numLigneParent, strNom, False, , plusNumLigne, True)
                     ' Copy n gets floor DebutEtage - 1 + n. With DebutEtage 3 and three copies,
                     ' that gives 3, 4 and 5. Earlier copies no longer hold XXX, so only the new
