@@ -206,7 +206,6 @@ Public Class frmdessins
         gstrNomSelection = MsApp.ActiveCell.Task.Name
 
         ' Yes stops here; No goes on and adds the item without a successor from the picker in use.
-        SuccesseursNT = New Collection
         If Not livActivites.Enabled Then TreeActSelected(TrvActivites.Nodes(0), SuccesseursNT)
         ' The tasks checked in the tree are kept before the drawing is added, since adding it moves
         ' the IDs.
@@ -260,8 +259,6 @@ Public Class frmdessins
             Next
             Flag = True
         Else
-            SuccesseursNT = New Collection
-            TreeActSelected(TrvActivites.Nodes(0), SuccesseursNT)
             For Each Tsk In TachesNT
                 For Each LeSucc As String In Successeurs
                     MsApp.ActiveProject.Tasks(LeSucc).LinkSuccessors( _

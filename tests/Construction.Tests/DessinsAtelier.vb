@@ -306,6 +306,18 @@ Public Class DessinsAtelier
         Assert.Equal("Dessins d'atelier", pj.CurrentView)
     End Sub
 
+    ''' <summary>Fills Nouveau dessin with drawing 09-B Plinthe for Céramique, approved by the architect.</summary>
+    Private Shared Sub Plinthe(f As frmdessins)
+        f.txtSection.Text = "09"
+        f.txtNoDessin.Text = "09-B"
+        f.txtNomDessin.Text = "Plinthe"
+        f.cobSpecialite.Text = "Céramique"
+        f.cobApprobation.Text = "Architecte"
+        f.chkDessin.Checked = True
+        f.txtDureePrep.Text = "3"
+        f.txtDureeFab.Text = "4"
+    End Sub
+
     ''' <summary>Two construction tasks share a name: the new drawing is linked to the one picked in the list.</summary>
     <Fact>
     Public Sub NouveauDessinRelieLaTacheChoisieParmiLesHomonymes()
@@ -313,14 +325,7 @@ Public Class DessinsAtelier
         Dim seconde = pj.Tasks.Add("Finition")
         seconde.ResourceNames = "Céramique"
         Using d As New Dialogues(Dialogues.Formulaire(Of frmdessins)(Sub(f)
-                                                                        f.txtSection.Text = "09"
-                                                                        f.txtNoDessin.Text = "09-B"
-                                                                        f.txtNomDessin.Text = "Plinthe"
-                                                                        f.cobSpecialite.Text = "Céramique"
-                                                                        f.cobApprobation.Text = "Architecte"
-                                                                        f.chkDessin.Checked = True
-                                                                        f.txtDureePrep.Text = "3"
-                                                                        f.txtDureeFab.Text = "4"
+                                                                        Plinthe(f)
                                                                         f.livActivites.SelectedItems.Clear()
                                                                         f.livActivites.Items(2).Selected = True
                                                                         f.cmdOK.PerformClick()
@@ -338,14 +343,7 @@ Public Class DessinsAtelier
         Dim pj = Relie()
         Dim finition = pj.Tasks("Finition")
         Using d As New Dialogues(Dialogues.Formulaire(Of frmdessins)(Sub(f)
-                                                                        f.txtSection.Text = "09"
-                                                                        f.txtNoDessin.Text = "09-B"
-                                                                        f.txtNomDessin.Text = "Plinthe"
-                                                                        f.cobSpecialite.Text = "Céramique"
-                                                                        f.cobApprobation.Text = "Architecte"
-                                                                        f.chkDessin.Checked = True
-                                                                        f.txtDureePrep.Text = "3"
-                                                                        f.txtDureeFab.Text = "4"
+                                                                        Plinthe(f)
                                                                         f.cmdTous.PerformClick()
                                                                         f.TrvActivites.Nodes.Find(CStr(finition.ID), True).Single().Checked = True
                                                                         f.cmdOK.PerformClick()
