@@ -106,7 +106,8 @@ Friend Class frmChampsPersonnalises
         ' When the last task's TypeActID field is 5 or 6, only a message is shown and none of the
         ' renaming below runs, whatever the user answers. A project with no task, or whose last row
         ' is blank, is renamed.
-        If MsApp.ActiveProject.Tasks.Count > 0 AndAlso MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count) IsNot Nothing AndAlso (MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count).GetField(TypeActID) = 6 Or MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count).GetField(TypeActID) = 5) Then
+        Dim Derniere As Microsoft.Office.Interop.MSProject.Task = If(MsApp.ActiveProject.Tasks.Count > 0, MsApp.ActiveProject.Tasks.Item(MsApp.ActiveProject.Tasks.Count), Nothing)
+        If Derniere IsNot Nothing AndAlso (Derniere.GetField(TypeActID) = 6 Or Derniere.GetField(TypeActID) = 5) Then
             MsgBox(Langues.frmCPTMsgFin, MsgBoxStyle.OkCancel)
         Else
             ' Keep the old names before Langues is overwritten: Replace needs them to find the
