@@ -2,8 +2,8 @@
 Imports System.Runtime.InteropServices
 
 ''' <summary>
-''' A mail session. LogOn must come first; the add-in calls it bare and with six arguments
-''' ("", "", True, True, 0, False), whose meaning the add-in does not rely on.
+''' A mail session. LogOn must come first; the add-in calls it bare, and with the default profile,
+''' no password, the profile dialog, a new session, no parent window and mail on.
 ''' </summary>
 <ComImport>
 <InterfaceType(ComInterfaceType.InterfaceIsDual)>
@@ -12,5 +12,5 @@ Public Interface vbMAPI_Session
 	ReadOnly Property Accounts As vbMAPI_Accounts
 	ReadOnly Property Stores As vbMAPI_Stores
 	ReadOnly Property OutlookSignatures As vbMAPI_OutlookSignatures
-	Sub LogOn(Optional p1 As Object = Nothing, Optional p2 As Object = Nothing, Optional p3 As Object = Nothing, Optional p4 As Object = Nothing, Optional p5 As Object = Nothing, Optional p6 As Object = Nothing)
+	Sub LogOn(Optional ProfileName As Object = Nothing, Optional Password As Object = Nothing, Optional ShowDialog As Object = Nothing, Optional NewSession As Object = Nothing, Optional ParentWindowHandle As Object = Nothing, Optional NoMail As Object = Nothing)
 End Interface

@@ -30,7 +30,7 @@ Friend Class MailSession
     Private m_LoggedOn As Boolean
     Private m_Accounts As MailAccounts
 
-    Public Sub LogOn(Optional p1 As Object = Nothing, Optional p2 As Object = Nothing, Optional p3 As Object = Nothing, Optional p4 As Object = Nothing, Optional p5 As Object = Nothing, Optional p6 As Object = Nothing) Implements vbMAPI_Session.LogOn
+    Public Sub LogOn(Optional ProfileName As Object = Nothing, Optional Password As Object = Nothing, Optional ShowDialog As Object = Nothing, Optional NewSession As Object = Nothing, Optional ParentWindowHandle As Object = Nothing, Optional NoMail As Object = Nothing) Implements vbMAPI_Session.LogOn
         m_LoggedOn = True
     End Sub
 
