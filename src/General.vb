@@ -327,7 +327,7 @@ Module General
         Next A
 
         MsApp.CustomFieldDelete(205521068)
-        MsApp.CustomFieldDelete(CInt(MsApp.FieldNameToFieldConstant(NomNoItemPaie, MSProject.PjFieldType.pjTask)))
+        MsApp.CustomFieldDelete(MsApp.FieldNameToFieldConstant(NomNoItemPaie, MSProject.PjFieldType.pjTask))
         MsApp.CustomFieldDelete(188743786)
         MsApp.CustomFieldDelete(188743787)
         MsApp.CustomFieldDelete(188743788)
@@ -1033,7 +1033,7 @@ L0:     ValueListCount = A - 1
             Dim UniWKS As Excel.Worksheet = .TempWKS.Worksheets.Item(.CboFeuille.Text)
             UniSheet = UniWKS
             Dim ligneDebut As Long = .NudDonnees.Value
-            Dim TotalLignes As Long = CType(UniWKS.Range("A1").CurrentRegion.Rows.Count, Long)
+            Dim TotalLignes As Long = UniWKS.Range("A1").CurrentRegion.Rows.Count
             ' The loop runs from the start row through TotalLignes rows further. Starting at row 2
             ' with a 50-row region, it reads rows 2 to 52.
             Dim ligneFin As Long = .NudDonnees.Value + TotalLignes
@@ -1202,8 +1202,8 @@ L0:     ValueListCount = A - 1
                 NomChampATester = Temp & Cpt
 
                 'Le voisin est-il libre ?
-                If String.IsNullOrEmpty(MsApp.CustomFieldGetName(CInt(MsApp.FieldNameToFieldConstant(NomChampATester, CType(TypeDechamp, MSProject.PjFieldType))))) Then
-                    TrouverChampLibre = CLng([Enum].Parse(GetType(MSProject.PjCustomField), CStr(CType(CInt(MsApp.FieldNameToFieldConstant(NomChampATester, CType(TypeDechamp, MSProject.PjFieldType))), Integer))))
+                If String.IsNullOrEmpty(MsApp.CustomFieldGetName(MsApp.FieldNameToFieldConstant(NomChampATester, CType(TypeDechamp, MSProject.PjFieldType)))) Then
+                    TrouverChampLibre = MsApp.FieldNameToFieldConstant(NomChampATester, CType(TypeDechamp, MSProject.PjFieldType))
                     Exit Function
                 End If
             Next Cpt
