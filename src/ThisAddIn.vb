@@ -1174,7 +1174,7 @@ Public NotInheritable Class ThisAddIn
                         ' Journal line layout, tab separated: date, ID, UniqueID, task name, field
                         ' name, value. Str puts a leading space before a non-negative number, so
                         ' an ID of 7 is written as " 7".
-                        Entree = FormatDateTime(Now, DateFormat.GeneralDate) & vbTab & CStr(Str(tsk.ID)) & vbTab & CStr(Str(tsk.UniqueID)) & vbTab & tsk.Name & vbTab & TypeChamps & vbTab & Valeur & vbNewLine
+                        Entree = FormatDateTime(Now, DateFormat.GeneralDate) & vbTab & Str(tsk.ID) & vbTab & Str(tsk.UniqueID) & vbTab & tsk.Name & vbTab & TypeChamps & vbTab & Valeur & vbNewLine
                         Construction_2017.EcrireJournal(Entree, "")
                     End If
 
@@ -1275,7 +1275,7 @@ Public NotInheritable Class ThisAddIn
 
         ' Envoyer valeurs dans le fichier journal
         ' ******************
-        Entree = FormatDateTime(Now, DateFormat.GeneralDate) & vbTab & CStr(Str(tsk.ID)) & vbTab & CStr(Str(tsk.UniqueID)) & vbTab & tsk.Name & vbTab & vbTab & strSupprime
+        Entree = FormatDateTime(Now, DateFormat.GeneralDate) & vbTab & Str(tsk.ID) & vbTab & Str(tsk.UniqueID) & vbTab & tsk.Name & vbTab & vbTab & strSupprime
         EcrireJournal(Entree, "")
     End Sub
 
