@@ -326,18 +326,18 @@ Module General
             End If
         Next A
 
-        MsApp.CustomFieldDelete(205521068)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomResourceCost10)
         MsApp.CustomFieldDelete(MsApp.FieldNameToFieldConstant(NomNoItemPaie, MSProject.PjFieldType.pjTask))
-        MsApp.CustomFieldDelete(188743786)
-        MsApp.CustomFieldDelete(188743787)
-        MsApp.CustomFieldDelete(188743788)
-        MsApp.CustomFieldDelete(188743938)
-        MsApp.CustomFieldDelete(188743939)
-        MsApp.CustomFieldDelete(188743940)
-        MsApp.CustomFieldDelete(188743941)
-        MsApp.CustomFieldDelete(188743942)
-        MsApp.CustomFieldDelete(188743943)
-        MsApp.CustomFieldDelete(188743944)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost1)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost2)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost3)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost4)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost5)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost6)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost7)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost8)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost9)
+        MsApp.CustomFieldDelete(MSProject.PjCustomField.pjCustomTaskCost10)
 
     End Sub
 
