@@ -12,10 +12,10 @@ Partial Public Class frmDateDetat
         cmbAnnuler.Text = strAnnuler
 
         ' The project's current date is the starting status date.
-        dtpEtat.Value = CDate(CStr(MsApp.ActiveProject.CurrentDate))
+        dtpEtat.Value = CDate(MsApp.ActiveProject.CurrentDate)
         ' These override the designer value of 2: three weeks after and none before.
-        spmSemAp.Text = CStr(3)
-        spmSemAv.Text = CStr(0)
+        spmSemAp.Text = "3"
+        spmSemAv.Text = "0"
 
     End Sub
     Private Sub cmbOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbOK.Click
