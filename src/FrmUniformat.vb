@@ -53,7 +53,6 @@ Public Class FrmUniformat
 
     Private Sub TXtNomFichierUni_TextChanged(sender As Object, e As EventArgs) Handles TXtNomFichierUni.TextChanged
         Dim TempObj As Worksheet
-        Dim existingWorkbook As Workbook
 
         If String.IsNullOrEmpty(TXtNomFichierUni.Text) Then Exit Sub
         ' Typing in the box fires this on every keystroke, so nothing opens until the text names
@@ -61,8 +60,7 @@ Public Class FrmUniformat
         If Not System.IO.File.Exists(TXtNomFichierUni.Text) Then Exit Sub
         ' A workbook opened for an earlier choice is closed before the new one opens.
         If TempWKS IsNot Nothing Then TempWKS.Close(SaveChanges:=False)
-        existingWorkbook = XlApp.Workbooks.Open(TXtNomFichierUni.Text)
-        TempWKS = existingWorkbook
+        TempWKS = XlApp.Workbooks.Open(TXtNomFichierUni.Text)
         ' Clearing first keeps sheet names from a previously opened workbook out of the list.
         CboFeuille.Items.Clear()
         For Each TempObj In TempWKS.Worksheets

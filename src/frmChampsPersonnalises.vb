@@ -161,8 +161,7 @@ Friend Class frmChampsPersonnalises
         fichier.Filter = "Toutes les images (*.emf;*.wmf;*.jpg;*.jpeg;*.jfif;*.jpe;*.png;*.bmp;*.dib;*.emz;*.wmz;*.pcz;*.tif;*.tiff;*.svg;*.pct;*.pict;*.wpg)|*.emf;*.wmf;*.jpg;*.jpeg;*.jfif;*.jpe;*.png;*.bmp;*.dib;*.emz;*.wmz;*.pcz;*.tif;*.tiff;*.svg;*.pct;*.pict;*.wpg"
         fichier.InitialDirectory = System.Environment.CurrentDirectory
         fichier.FilterIndex = 1
-        Dim p As DialogResult = fichier.ShowDialog()
-        If p = Windows.Forms.DialogResult.OK Then
+        If fichier.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.txtLogo.Text = fichier.FileName
             My.Settings.LogoFileName = Me.txtLogo.Text
             Me.PicLogo.ImageLocation = Me.txtLogo.Text
@@ -171,8 +170,7 @@ Friend Class frmChampsPersonnalises
 
     Private Sub RtbCourielRappelDessins_MouseDown(sender As Object, e As MouseEventArgs) Handles RtbCourielRappelDessins.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim p As DialogResult = FontDialog1.ShowDialog()
-            If p = Windows.Forms.DialogResult.OK Then
+            If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Me.RtbCourielRappelDessins.Font = FontDialog1.Font
             End If
 
@@ -186,8 +184,7 @@ Friend Class frmChampsPersonnalises
 
     Private Sub RtbCourrielTransmission_MouseDown(sender As Object, e As MouseEventArgs) Handles RtbCourrielTransmission.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim p As DialogResult = FontDialog1.ShowDialog()
-            If p = Windows.Forms.DialogResult.OK Then
+            If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Me.RtbCourrielTransmission.Font = FontDialog1.Font
             End If
 
@@ -201,8 +198,7 @@ Friend Class frmChampsPersonnalises
     Private Sub CmbTemplatesPath_Click(sender As Object, e As EventArgs) Handles CmbTemplatesPath.Click
         Dim fichier As New System.Windows.Forms.FolderBrowserDialog
         fichier.ShowNewFolderButton = False
-        Dim p As DialogResult = fichier.ShowDialog()
-        If p = Windows.Forms.DialogResult.OK Then
+        If fichier.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.txtTemplatePath.Text = fichier.SelectedPath
         End If
     End Sub
