@@ -247,7 +247,7 @@ Public Class frmdessins
         Successeurs.Add(strFabLiv & " " & txtNomDessin.Text)
         Flag = False
         'if cancel then remove any link
-        Dim _Select As String = ""
+        Dim NomFab As String = ""
 
         ' Enabled tells which picker is in use: the list, or the tree after Tous.
         If livActivites.Enabled = True Then
@@ -272,9 +272,9 @@ Public Class frmdessins
         MsApp.CalculateProject()
 
         'Set the Delivery date of drawings to the finishing date of preparation of drawings
-        _Select = prefixFabDessins & txtNomDessin.Text
+        NomFab = prefixFabDessins & txtNomDessin.Text
         ' Reads dates only after CalculateProject, so the new links are already reflected in them.
-        Dim LivTsk As MSProject.Task = MsApp.ActiveProject.Tasks(_Select)
+        Dim LivTsk As MSProject.Task = MsApp.ActiveProject.Tasks(NomFab)
 
         ' Each SuccessorTasks(1) below needs at least one successor at that step, or the call
         ' fails.
@@ -298,7 +298,7 @@ Public Class frmdessins
             LivTsk.SetField(LivRequiseID, LivraisonRequise(LivTsk.SuccessorTasks(1).SuccessorTasks(1)))
         End If
         If Flag = False Then
-            MsgBox(msg9frmDessins & _Select)
+            MsgBox(msg9frmDessins & NomFab)
         End If
 
         'Set date requiered for the drawings documents
