@@ -20,7 +20,7 @@ Public Class FrmApprovisionnement
             If TskE IsNot Nothing Then
                 ' Only type-1 tasks outside the strPrepDessins parent are re-marked 11, and their
                 ' parent gets the same value.
-                If TskE.GetField(TypeActID) = 1 And TskE.OutlineParent.Name <> strPrepDessins Then
+                If TskE.GetField(TypeActID) = gcstPreparationDessin And TskE.OutlineParent.Name <> strPrepDessins Then
                     TskE.OutlineParent.SetField(TypeActID, 11)
                     TskE.SetField(TypeActID, 11)
                 End If

@@ -294,7 +294,7 @@ Public Class frmdessins
         End If
 
         'Set the required informations for the approved drawings
-        If LivTsk.GetField(TypeActID) = 1 Then
+        If LivTsk.GetField(TypeActID) = gcstPreparationDessin Then
             LivTsk.SetField(LivRequiseID, LivraisonRequise(LivTsk.SuccessorTasks(1).SuccessorTasks(1)))
         End If
         If Flag = False Then

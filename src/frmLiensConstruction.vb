@@ -19,7 +19,7 @@ Public Class frmLiensConstruction
         Dim Spec As String
         ' For type 2 the trade comes from the first predecessor's resources, so such a task needs
         ' at least one predecessor.
-        If Activite.GetField(CInt(TypeActID)) = 2 Then
+        If Activite.GetField(CInt(TypeActID)) = gcstApprobationDessin Then
             Spec = Activite.PredecessorTasks(1).ResourceNames
         Else
             Spec = Activite.ResourceNames
@@ -108,7 +108,7 @@ Public Class frmLiensConstruction
         End If
         lblActivite.Text = Activite.Name
         Dim Spec As String
-        If Activite.GetField(CInt(TypeActID)) = 2 Then
+        If Activite.GetField(CInt(TypeActID)) = gcstApprobationDessin Then
             Spec = Activite.PredecessorTasks(1).ResourceNames
         Else
             Spec = Activite.ResourceNames
