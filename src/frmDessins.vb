@@ -205,7 +205,6 @@ Public Class frmdessins
         'Get quotation item name
         gstrNomSelection = MsApp.ActiveCell.Task.Name
 
-        ' Yes stops here; No goes on and adds the item without a successor from the picker in use.
         If Not livActivites.Enabled Then TreeActSelected(TrvActivites.Nodes(0), SuccesseursNT)
         ' The tasks checked in the tree are kept before the drawing is added, since adding it moves
         ' the IDs.
@@ -213,6 +212,7 @@ Public Class frmdessins
         For Each NoTsk In SuccesseursNT
             TachesNT.Add(MsApp.ActiveProject.Tasks(NoTsk))
         Next
+        ' Yes stops here; No goes on and adds the item without a successor from the picker in use.
         If (livActivites.Enabled And livActivites.SelectedItems.Count = 0) Or (Not livActivites.Enabled And SuccesseursNT.Count = 0) Then
             'Flag so no successor selected
             If MsgBox(msg1frmDessins, vbYesNo + vbCritical, strAvertissement) = vbYes Then Exit Sub
