@@ -205,7 +205,6 @@ Public Class frmdessins
         'Get quotation item name
         gstrNomSelection = MsApp.ActiveCell.Task.Name
 
-        ' Yes stops here; No goes on and adds the item without a successor from the picker in use.
         If Not livActivites.Enabled Then TreeActSelected(TrvActivites.Nodes(0), SuccesseursNT)
         ' The tasks checked in the tree are kept before the drawing is added, since adding it moves
         ' the IDs.
@@ -213,6 +212,7 @@ Public Class frmdessins
         For Each NoTsk In SuccesseursNT
             TachesNT.Add(MsApp.ActiveProject.Tasks(NoTsk))
         Next
+        ' Yes stops here; No goes on and adds the item without a successor from the picker in use.
         If (livActivites.Enabled And livActivites.SelectedItems.Count = 0) Or (Not livActivites.Enabled And SuccesseursNT.Count = 0) Then
             'Flag so no successor selected
             If MsgBox(msg1frmDessins, vbYesNo + vbCritical, strAvertissement) = vbYes Then Exit Sub
@@ -247,7 +247,7 @@ Public Class frmdessins
         Successeurs.Add(strFabLiv & " " & txtNomDessin.Text)
         Flag = False
         'if cancel then remove any link
-        Dim _Select As String = ""
+        Dim NomFab As String = ""
 
         ' Enabled tells which picker is in use: the list, or the tree after Tous.
         If livActivites.Enabled = True Then
@@ -272,9 +272,9 @@ Public Class frmdessins
         MsApp.CalculateProject()
 
         'Set the Delivery date of drawings to the finishing date of preparation of drawings
-        _Select = prefixFabDessins & txtNomDessin.Text
+        NomFab = prefixFabDessins & txtNomDessin.Text
         ' Reads dates only after CalculateProject, so the new links are already reflected in them.
-        Dim LivTsk As MSProject.Task = MsApp.ActiveProject.Tasks(_Select)
+        Dim LivTsk As MSProject.Task = MsApp.ActiveProject.Tasks(NomFab)
 
         ' Each SuccessorTasks(1) below needs at least one successor at that step, or the call
         ' fails.
@@ -294,11 +294,11 @@ Public Class frmdessins
         End If
 
         'Set the required informations for the approved drawings
-        If LivTsk.GetField(TypeActID) = 1 Then
+        If LivTsk.GetField(TypeActID) = gcstPreparationDessin Then
             LivTsk.SetField(LivRequiseID, LivraisonRequise(LivTsk.SuccessorTasks(1).SuccessorTasks(1)))
         End If
         If Flag = False Then
-            MsgBox(msg9frmDessins & _Select)
+            MsgBox(msg9frmDessins & NomFab)
         End If
 
         'Set date requiered for the drawings documents
