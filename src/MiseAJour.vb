@@ -21,7 +21,7 @@ Module MiseAJour
         Dim FDateEtat As New frmDateDetat
         Dim DPeriodeDebut, DPeriodeFin As String
 
-        MsApp.OptionsViewEx(, 20)
+        MsApp.OptionsViewEx(, PjDateFormat.pjDate_mm_dd_yyyy)
 
         FDateEtat.lblTitreDate.Text = msg1MAJ
         FDateEtat.ShowDialog()
@@ -50,7 +50,7 @@ Module MiseAJour
         MsApp.OptionsSave(, , , , , False)
         EnSauvegarde = False
 
-        MsApp.OptionsViewEx(, 20)
+        MsApp.OptionsViewEx(, PjDateFormat.pjDate_mm_dd_yyyy)
         Fdate.ShowDialog()
         If Cancel Then Exit Sub
             Dim NomProj As String
@@ -140,7 +140,7 @@ Module MiseAJour
     Public Sub Plan_Court_terme()
         Dim FDateEtat As New frmDateDetat
         Dim DPeriodeDebut, DPeriodeFin As String
-        MsApp.OptionsViewEx(, 20)
+        MsApp.OptionsViewEx(, PjDateFormat.pjDate_mm_dd_yyyy)
         FDateEtat.ShowDialog()
         If Cancel Then Exit Sub
         NomFichierActif = MsApp.ActiveProject.FullName
