@@ -1197,7 +1197,7 @@ Module Dessins_Atelier
         Dim tskTmp As Task
 
         For Each tskTmp In Tache.SuccessorTasks
-            If tskTmp.GetField(TypeActID) = 3 Then
+            If tskTmp.GetField(TypeActID) = gcstFabrication Then
                 Return tskTmp
             End If
         Next
@@ -1420,7 +1420,7 @@ Module Dessins_Atelier
         TypeActivite = MsApp.ActiveSelection.Tasks(1).GetField(TypeActID)
         ' Only drawing preparations (type 1) can be chosen; the approval and fabrication are
         ' removed through it.
-        If TypeActivite = 1 Then
+        If TypeActivite = gcstPreparationDessin Then
             LigneCourante = MsApp.ActiveSelection.Tasks(1)
         Else
             MsgBox(msg25DA)
@@ -1523,13 +1523,13 @@ Module Dessins_Atelier
 
 
                     tskAutre = MsApp.ActiveProject.Tasks(1)
-                    While tskAutre.GetField(TypeActID) <> 1
+                    While tskAutre.GetField(TypeActID) <> gcstPreparationDessin
                         tskAutre = MsApp.ActiveProject.Tasks(tskAutre.ID + 1)
                     End While
                     IdTskFin = tskAutre.ID - 1    'donne la dernière id avant le sommaire dessin
 
                     If Not OCTCree Then
-                        CreerUneActivite(NomOctroiSc, strPrepDessins, gstrPredecesseurOSC, ResTmp.Name, gstrDureeOctroi, 4)
+                        CreerUneActivite(NomOctroiSc, strPrepDessins, gstrPredecesseurOSC, ResTmp.Name, gstrDureeOctroi, gcstOctroiSC)
                     End If
                 End If
 
@@ -1719,7 +1719,7 @@ Module Dessins_Atelier
         CopieEnCours = True
 
         ' Award tasks are the contiguous type-4 rows right after the award summary.
-        While MsApp.ActiveProject.Tasks(NoTsk).GetField(TypeActID) = 4
+        While MsApp.ActiveProject.Tasks(NoTsk).GetField(TypeActID) = gcstOctroiSC
             tsktmp = MsApp.ActiveProject.Tasks(NoTsk)
 
             ' The free slack comes from the award itself when its first successor is untyped.
