@@ -337,17 +337,17 @@ Module VerifierEcheancier
                     End If
                     'Verifer s'il y a differentes duree
                     If Tsk.Duration <> NlleTache.Duration Then
-                        Resultat = Resultat + "DD,"
+                        Resultat = Resultat + DureeDifferente + ","
                         ResultatTexte = ResultatTexte + DD + ","
                     End If
                     'Verifier s'il y a differentes succ
                     If Tsk.UniqueIDSuccessors <> NlleTache.UniqueIDSuccessors Then
-                        Resultat = Resultat + "SD,"
+                        Resultat = Resultat + SucesseursDifferents + ","
                         ResultatTexte = ResultatTexte + SD + ","
                     End If
                     'Verifier s'il y a differentes pred
                     If Tsk.UniqueIDPredecessors <> NlleTache.UniqueIDPredecessors Then
-                        Resultat = Resultat + "PD,"
+                        Resultat = Resultat + PredecesseursDifferents + ","
                         ResultatTexte = ResultatTexte + PD + ","
                     End If
                     'Verification des tache normales
@@ -357,16 +357,16 @@ Module VerifierEcheancier
                             ' AD is added when an actual date is set on one side only, or set on
                             ' both but different; start and finish can each add it.
                             If IsDate(NlleTache.ActualStart) Then
-                                Resultat = Resultat + "AD,"
+                                Resultat = Resultat + DatesReelDifferentes + ","
                                 ResultatTexte = ResultatTexte + AD + ","
                             End If
                         Else
                             If Not IsDate(NlleTache.ActualStart) Then
-                                Resultat = Resultat + "AD,"
+                                Resultat = Resultat + DatesReelDifferentes + ","
                                 ResultatTexte = ResultatTexte + AD + ","
                             Else
                                 If Tsk.ActualStart <> NlleTache.ActualStart Then
-                                    Resultat = Resultat + "AD,"
+                                    Resultat = Resultat + DatesReelDifferentes + ","
                                     ResultatTexte = ResultatTexte + AD + ","
                                 End If
                             End If
@@ -374,16 +374,16 @@ Module VerifierEcheancier
 
                         If Not IsDate(Tsk.ActualFinish) Then
                             If IsDate(NlleTache.ActualFinish) Then
-                                Resultat = Resultat + "AD,"
+                                Resultat = Resultat + DatesReelDifferentes + ","
                                 ResultatTexte = ResultatTexte + AD + ","
                             End If
                         Else
                             If Not IsDate(NlleTache.ActualFinish) Then
-                                Resultat = Resultat + "AD,"
+                                Resultat = Resultat + DatesReelDifferentes + ","
                                 ResultatTexte = ResultatTexte + AD + ","
                             Else
                                 If Tsk.ActualFinish <> NlleTache.ActualFinish Then
-                                    Resultat = Resultat + "AD,"
+                                    Resultat = Resultat + DatesReelDifferentes + ","
                                     ResultatTexte = ResultatTexte + AD + ","
                                 End If
                             End If
@@ -393,11 +393,11 @@ Module VerifierEcheancier
                     ' DR and FR mark tasks started or finished in both schedules; this also runs
                     ' for summaries.
                     If IsDate(Tsk.ActualStart) And IsDate(NlleTache.ActualStart) Then
-                        Resultat = Resultat + "DR,"
+                        Resultat = Resultat + ACommence + ","
                         ResultatTexte = ResultatTexte + DR + ","
                     End If
                     If IsDate(Tsk.ActualFinish) And IsDate(NlleTache.ActualFinish) Then
-                        Resultat = Resultat + "FR,"
+                        Resultat = Resultat + EstTermine + ","
                         ResultatTexte = ResultatTexte + FR + ","
                     End If
                     'Sortir de la boucle
