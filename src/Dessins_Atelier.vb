@@ -112,15 +112,15 @@ Module Dessins_Atelier
             wbkDessins = XlApp.Workbooks.Open(gstrNomFichierExcel)
 
             Dim rgeDessins As Microsoft.Office.Interop.Excel.Range = DefinirChampDessins(wbkDessins.Worksheets("Dessins"))
-            Dim Ndessins As String
+            Dim ErreursListe As String
             ' An empty string means the list passed every check. Anything else is the message
             ' shown to the user, and Excel is closed before anything is created in the project.
-            Ndessins = VerifierListeDesDessins(rgeDessins)
+            ErreursListe = VerifierListeDesDessins(rgeDessins)
 
-            If Not String.IsNullOrEmpty(Ndessins) Then
+            If Not String.IsNullOrEmpty(ErreursListe) Then
                 XlApp.Quit()
                 XlApp = Nothing
-                MsgBox(Ndessins, MsgBoxStyle.Critical, "Erreur Fatal")
+                MsgBox(ErreursListe, MsgBoxStyle.Critical, "Erreur Fatal")
                 MsApp.Calculation = PjCalculation.pjAutomatic
                 ImportDessins = False
                 Exit Sub
@@ -685,8 +685,8 @@ Module Dessins_Atelier
     ''' drawings.
     ''' </summary>
     Public Function VerifierListeDesDessins(ByVal liste As Microsoft.Office.Interop.Excel.Range) As String
-        Dim DessinsExiste, DessinsExcel As String
-        Dim DMercu, DSection, DNumero As String
+        Dim LignesVides, LignesSansTitre As String
+        Dim LignesSansMarque, LignesSansPreparateur, LignesSansApprobateur As String
         Dim i As Integer
         Dim j As Integer
         Dim Vide As Boolean
@@ -700,11 +700,11 @@ Module Dessins_Atelier
 
         If liste.Cells(2, 3).text <> "" Then            'on vérifie si la première ligne est vide
 
-            DSection = ""
-            DNumero = ""
-            DessinsExcel = ""
-            DMercu = ""
-            DessinsExiste = ""
+            LignesSansPreparateur = ""
+            LignesSansApprobateur = ""
+            LignesSansTitre = ""
+            LignesSansMarque = ""
+            LignesVides = ""
             For i = 2 To liste.Rows.Count
                 FrmBarre.PrbAvancement.PerformStep()
                 With liste
@@ -717,11 +717,11 @@ Module Dessins_Atelier
 
                     Next
 
-                    If Vide Then DessinsExiste += Str(i) & ","                  'si la ligne est vide alors 
-                    If String.IsNullOrEmpty(.Cells(i, 3).text) Then DessinsExcel += Str(i) & ", "
-                    If String.IsNullOrEmpty(.Cells(i, 4).text) And String.IsNullOrEmpty(.Cells(i, 5).text) And String.IsNullOrEmpty(.Cells(i, 6).text) Then DMercu += Str(i) & ", "
-                    If String.IsNullOrEmpty(.Cells(i, 7).text) Then DSection += Str(i) & ", "
-                    If String.IsNullOrEmpty(.Cells(i, 9).text) Then DNumero += Str(i) & ", "
+                    If Vide Then LignesVides += Str(i) & ","                  'si la ligne est vide alors 
+                    If String.IsNullOrEmpty(.Cells(i, 3).text) Then LignesSansTitre += Str(i) & ", "
+                    If String.IsNullOrEmpty(.Cells(i, 4).text) And String.IsNullOrEmpty(.Cells(i, 5).text) And String.IsNullOrEmpty(.Cells(i, 6).text) Then LignesSansMarque += Str(i) & ", "
+                    If String.IsNullOrEmpty(.Cells(i, 7).text) Then LignesSansPreparateur += Str(i) & ", "
+                    If String.IsNullOrEmpty(.Cells(i, 9).text) Then LignesSansApprobateur += Str(i) & ", "
                 End With
             Next
             FrmBarre.Close()
@@ -729,12 +729,12 @@ Module Dessins_Atelier
 
             VerifierListeDesDessins = ""
 
-            If DessinsExiste.Length <> 0 Then VerifierListeDesDessins = msg7DA & DessinsExiste & msg8DA & vbCrLf & vbCrLf
-            If DessinsExcel.Length <> 0 Then VerifierListeDesDessins &= msg9DA & DessinsExcel & vbCrLf & vbCrLf
+            If LignesVides.Length <> 0 Then VerifierListeDesDessins = msg7DA & LignesVides & msg8DA & vbCrLf & vbCrLf
+            If LignesSansTitre.Length <> 0 Then VerifierListeDesDessins &= msg9DA & LignesSansTitre & vbCrLf & vbCrLf
 
-            If DMercu.Length <> 0 Then VerifierListeDesDessins &= msg10DA & DMercu & vbCrLf & vbCrLf
-            If DSection.Length <> 0 Then VerifierListeDesDessins &= msg11DA & DSection & vbCrLf & vbCrLf & vbCrLf
-            If DNumero.Length <> 0 Then VerifierListeDesDessins &= msg12DA & DNumero & vbCrLf & vbCrLf
+            If LignesSansMarque.Length <> 0 Then VerifierListeDesDessins &= msg10DA & LignesSansMarque & vbCrLf & vbCrLf
+            If LignesSansPreparateur.Length <> 0 Then VerifierListeDesDessins &= msg11DA & LignesSansPreparateur & vbCrLf & vbCrLf & vbCrLf
+            If LignesSansApprobateur.Length <> 0 Then VerifierListeDesDessins &= msg12DA & LignesSansApprobateur & vbCrLf & vbCrLf
             If VerifierListeDesDessins.Length <> 0 Then
                 VerifierListeDesDessins &= msg13DA
             End If
