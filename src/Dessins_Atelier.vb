@@ -562,9 +562,9 @@ Module Dessins_Atelier
         ' Expects the selected preparation as the first selected task, with its first successor
         ' being the approval. The revision preparation goes just below the original preparation,
         ' and the revision approval just below the original approval.
-        Dim tsk1, tsk2 As Task
+        Dim tskApp, tskPrep As Task
         Dim NoId As Integer
-        Dim tsk3 As Task
+        Dim tskSuivante As Task
         Dim tskRevPrep As Task
         Dim NomRevisionApp As String
         Dim NvTache As Task
@@ -573,44 +573,44 @@ Module Dessins_Atelier
         Dim NomLivpreparation As String = ""
 
         'Inserer une activité de Préparation et d'approbation pour la révision 
-        tsk2 = MsApp.ActiveSelection.Tasks(1)
+        tskPrep = MsApp.ActiveSelection.Tasks(1)
 
-        tsk1 = tsk2.SuccessorTasks(1)
+        tskApp = tskPrep.SuccessorTasks(1)
 
-        tsk3 = MsApp.ActiveProject.Tasks(tsk2.ID + 1)
-        NomPrepRevision = NomRevision(tsk2.Name, NoRevision)
+        tskSuivante = MsApp.ActiveProject.Tasks(tskPrep.ID + 1)
+        NomPrepRevision = NomRevision(tskPrep.Name, NoRevision)
         CopieEnCours = True
         ' The revision preparation is linked after the original preparation. The link added
         ' further down also makes it wait for the original approval.
-        CreerUneActivite(NomPrepRevision, tsk3.Name, tsk2.Name, tsk2.Resources(1).Name, DureePreparation, gcstPreparationDessin, tsk2.GetField(SectionDevisID), tsk2.GetField(NoDessinID), tsk2.OutlineLevel)
+        CreerUneActivite(NomPrepRevision, tskSuivante.Name, tskPrep.Name, tskPrep.Resources(1).Name, DureePreparation, gcstPreparationDessin, tskPrep.GetField(SectionDevisID), tskPrep.GetField(NoDessinID), tskPrep.OutlineLevel)
 
         'rajouter la revision de l'approbation
         tskRevPrep = MsApp.ActiveProject.Tasks(NomPrepRevision)
 
-        NoId = tsk1.ID + 1
-        tsk3 = MsApp.ActiveProject.Tasks(NoId)
-        NomRevisionApp = NomRevision(tsk1.Name, NoRevision)
+        NoId = tskApp.ID + 1
+        tskSuivante = MsApp.ActiveProject.Tasks(NoId)
+        NomRevisionApp = NomRevision(tskApp.Name, NoRevision)
 
-        CreerUneActivite(NomRevisionApp, tsk3.Name, tskRevPrep.Name, tsk1.Resources(1).Name, Dureeapprobation, gcstApprobationDessin, tsk2.GetField(SectionDevisID), tsk2.GetField(NoDessinID))
+        CreerUneActivite(NomRevisionApp, tskSuivante.Name, tskRevPrep.Name, tskApp.Resources(1).Name, Dureeapprobation, gcstApprobationDessin, tskPrep.GetField(SectionDevisID), tskPrep.GetField(NoDessinID))
 
         NvTache = MsApp.ActiveProject.Tasks(NomRevisionApp)
 
         ' The revision approval takes over the original approval's successors, including the link
         ' to fabrication.
-        NvTache.Successors = tsk1.Successors
+        NvTache.Successors = tskApp.Successors
 
-        tskRevPrep.LinkPredecessors(tsk1, PjTaskLinkType.pjFinishToStart)
+        tskRevPrep.LinkPredecessors(tskApp, PjTaskLinkType.pjFinishToStart)
 
         MsApp.Alerts(True)
 
-        Dim FrmPreRevision As Boolean
+        Dim SuccesseurFab As Boolean
 
         ' Only the first successor is examined, and the flag is set only when it is a fabrication
         ' task.
         For Each tskTmp In NvTache.SuccessorTasks
             If tskTmp IsNot Nothing Then
                 If tskTmp.GetField(TypeActID) = gcstFabrication Then
-                    FrmPreRevision = True
+                    SuccesseurFab = True
 
                     NomLivpreparation = tskTmp.Name
                     Exit For
@@ -623,7 +623,7 @@ Module Dessins_Atelier
         Next
         ' Preparations at level 4 sit under a drawing sub-title, and no delivery dates are written
         ' for them here.
-        If tsk2.OutlineLevel = 4 Then FrmPreRevision = False
+        If tskPrep.OutlineLevel = 4 Then SuccesseurFab = False
 
         ' The project is recalculated before NvTache.Finish is read, so the copied date reflects
         ' the new links.
@@ -631,7 +631,7 @@ Module Dessins_Atelier
 
         tskRevPrep.SetField(ARecevoirARchID, NvTache.Finish)
 
-        If FrmPreRevision Then
+        If SuccesseurFab Then
             'trouver la date de livraison requise au sommaire si la tache est la première
 
 
@@ -650,9 +650,9 @@ Module Dessins_Atelier
         End If
         ' RevDessin refuses a preparation whose RetourSTID is "NC", so this field holds the date
         ' the revision starts from.
-        tskRevPrep.ActualStart = tsk2.GetField(RetourSTID)
+        tskRevPrep.ActualStart = tskPrep.GetField(RetourSTID)
 
-        CalculerDessin(tskRevPrep, PjField.pjTaskActualStart, tsk2.GetField(RetourSTID))
+        CalculerDessin(tskRevPrep, PjField.pjTaskActualStart, tskPrep.GetField(RetourSTID))
 
     End Sub
 
