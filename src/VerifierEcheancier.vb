@@ -44,7 +44,7 @@ Module VerifierEcheancier
         Dim DelaiOK As Boolean
 
         'Declaration et instanciation des formulaaires
-        Dim X As New frmAvancement
+        Dim FrmAvanc As New frmAvancement
         Dim frmOptions As New frmHeures
 
         'Desactivation du calcul automatique
@@ -62,12 +62,12 @@ Module VerifierEcheancier
 
         'Permet de verifier si un delai est deduit au diminution des decalages
         DelaiOK = False
-        X.Text = frmAvancementVer
-        X.lblTotal.Text = MsApp.ActiveProject.Tasks.Count
-        X.lblDessin.Text = lblDessinfrmAvancementVer
-        X.lblDescription.Text = lblDescriptionfrmAvancementVer
+        FrmAvanc.Text = frmAvancementVer
+        FrmAvanc.lblTotal.Text = MsApp.ActiveProject.Tasks.Count
+        FrmAvanc.lblDessin.Text = lblDessinfrmAvancementVer
+        FrmAvanc.lblDescription.Text = lblDescriptionfrmAvancementVer
         'Affichage de l'UserForm
-        X.Show()
+        FrmAvanc.Show()
 
         ' The pass works on whichever project is active when the dialog closes.
         ProjetActuel = MsApp.ActiveProject
@@ -81,8 +81,8 @@ Module VerifierEcheancier
                 With tsk
 
                     'Affichage de l'avancement
-                    X.lblAvancement.Text = tsk.ID
-                    X.Refresh()
+                    FrmAvanc.lblAvancement.Text = tsk.ID
+                    FrmAvanc.Refresh()
 
                     'Vider les champs de verification
                     tsk.SetField(CodeVerID, "")
@@ -283,7 +283,7 @@ Module VerifierEcheancier
         Next tsk
 
         'Fermeture de l'UserForm
-        X.Close()
+        FrmAvanc.Close()
 
         'Application de la vue comparer echeancier
         MsApp.ViewApply(vueVerifierEcheancier)
@@ -307,7 +307,7 @@ Module VerifierEcheancier
         MsApp.CalculateAll()
         Verification = False
         'Disposing the userform
-        X.Dispose()
+        FrmAvanc.Dispose()
 
 
     End Sub
@@ -479,10 +479,10 @@ Module VerifierEcheancier
         Dim ResultatTexte As String
         Dim Tache As Task
         Dim ProjActuel As Project
-        Dim UniqueID() As String
+        Dim NomsTaches() As String
         Dim i As Integer
 
-        Dim X As New frmAvancement
+        Dim FrmAvanc As New frmAvancement
 
 
         Compar2.ShowDialog()
@@ -503,20 +503,20 @@ Module VerifierEcheancier
 
         CopieEnCours = True
 
-        X.Text = frmAvancementVer
-        X.lblTotal.Text = ProjActuel.Tasks.Count
-        X.lblDessin.Text = lblDessinfrmAvancementVer
-        X.lblDescription.Text = lblDescriptionfrmAvancementVer
+        FrmAvanc.Text = frmAvancementVer
+        FrmAvanc.lblTotal.Text = ProjActuel.Tasks.Count
+        FrmAvanc.lblDessin.Text = lblDessinfrmAvancementVer
+        FrmAvanc.lblDescription.Text = lblDescriptionfrmAvancementVer
         'Affichage de l'UserForm
-        X.Show()
+        FrmAvanc.Show()
         Verification = True
 
         For Each Tache In ProjActuel.Tasks
             Resultat = ""
             If Not Tache Is Nothing Then
                 'Affichage de l'avancement
-                X.lblAvancement.Text = Tache.ID
-                X.Refresh()
+                FrmAvanc.lblAvancement.Text = Tache.ID
+                FrmAvanc.Refresh()
                 Resultat = ""
                 ResultatTexte = ""
                 TacheExiste(NomAncien, Tache, Resultat, ResultatTexte)
@@ -527,9 +527,9 @@ Module VerifierEcheancier
                     i = i + 1
                     ' The array starts filling at index 1 and index 0 stays empty, which is why
                     ' the later loop starts at 1.
-                    ReDim Preserve UniqueID(i)
+                    ReDim Preserve NomsTaches(i)
 
-                    UniqueID(i) = Tache.Name
+                    NomsTaches(i) = Tache.Name
 
                 Else
 
@@ -553,8 +553,8 @@ Module VerifierEcheancier
                 TacheExiste(NomActuel, Tache, Resultat, ResultatTexte)
                 If Resultat = UniquementDansActuel Then
                     i = i + 1
-                    ReDim Preserve UniqueID(i)
-                    UniqueID(i) = Tache.Name
+                    ReDim Preserve NomsTaches(i)
+                    NomsTaches(i) = Tache.Name
                 End If
             End If
         Next Tache
@@ -566,15 +566,15 @@ Module VerifierEcheancier
             ' A heading row is added first, then each collected name is added as a level-2 task
             ' under it with code SU.
             ProjActuel.Tasks.Add(str1Verifier & NomAncien)
-            For p As Integer = 1 To UBound(UniqueID)
-                Tache = ProjActuel.Tasks.Add(UniqueID(p))
+            For p As Integer = 1 To UBound(NomsTaches)
+                Tache = ProjActuel.Tasks.Add(NomsTaches(p))
                 Tache.OutlineLevel = 2
                 Tache.SetField(CodeCompID, UniquementDansAncien)
 
             Next p
         End If
         Verification = False
-        X.Close()
+        FrmAvanc.Close()
         ' The current schedule is activated first, so the view is applied to it.
         MsApp.WindowActivate(ProjActuel.Name)
         MsApp.ViewApply(vueComparerEcheancier)
