@@ -230,7 +230,7 @@ Module MiseAJour
         Dim T, TPredExec As MSProject.Task
 
         Dim TODC As MSProject.Task
-        Dim IndInspAtelier As MSProject.Task
+        Dim TEtapePrec As MSProject.Task
             Dim ODC As Boolean
 
             Cancel = False
@@ -326,29 +326,29 @@ Module MiseAJour
             End If
 
             ' Holds the previous step, so each new task is linked after it.
-            IndInspAtelier = T
+            TEtapePrec = T
 
             T = MsApp.ActiveProject.Tasks.Add(prefPrixODC & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrEG).ID)
             T.SetField(TypeActID, 6)
-            T.LinkPredecessors(IndInspAtelier)
+            T.LinkPredecessors(TEtapePrec)
 
-            IndInspAtelier = T
+            TEtapePrec = T
             T = MsApp.ActiveProject.Tasks.Add(prefApArchODC & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrArchitecte).ID)
             T.SetField(TypeActID, 6)
-            T.LinkPredecessors(IndInspAtelier)
+            T.LinkPredecessors(TEtapePrec)
 
-            IndInspAtelier = T
+            TEtapePrec = T
             T = MsApp.ActiveProject.Tasks.Add(prefApProp & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrProp).ID)
             T.SetField(TypeActID, 6)
-            T.LinkPredecessors(IndInspAtelier)
+            T.LinkPredecessors(TEtapePrec)
 
-            IndInspAtelier = T
+            TEtapePrec = T
             T = MsApp.ActiveProject.Tasks.Add(ExecODC & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrEG).ID)
@@ -356,7 +356,7 @@ Module MiseAJour
 
 
             If Not FODC.ChkExecutoire.Checked Then
-                T.LinkPredecessors(IndInspAtelier)
+                T.LinkPredecessors(TEtapePrec)
             End If
 
             ListeAct = New Collection
