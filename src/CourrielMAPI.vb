@@ -17,7 +17,7 @@ Module Courrielmapi
         Dim FrmChoixST As New FrmChoixST
         Dim frmAvancement As New frmAvancement()
         Dim frmEnvoie As New frmEnvoie()
-        Dim DirectoryPath, PDFPath, ToRecipient, SubjectEmail, BodyEmail, Dessin As String
+        Dim DirectoryPath, PDFPath, ToRecipient, SubjectEmail, BodyEmail, NomIntervenant As String
         Dim EmailAccount As vbMAPI_Account
         Dim ErreurPDF As Boolean
         Session = vbMAPI_Init.NewSession
@@ -61,12 +61,12 @@ Module Courrielmapi
                 ' The progress number follows list position, so it can jump.
                 If .Resources(ListeTransmission(I)).Assignments.Count <> 0 Then
                     frmAvancement.lblAvancement.Text = Str(I + 1)
-                    Dessin = ListeTransmission(I)
-                    frmAvancement.lblDessin.Text = Dessin
+                    NomIntervenant = ListeTransmission(I)
+                    frmAvancement.lblDessin.Text = NomIntervenant
                     ' Rebuilds the filter for each subcontractor: non-summary tasks first, then an
                     ' And condition on resource names containing this name.
                     MsApp.FilterEdit(Langues.filtESFixe, True, True, True, , , MsApp.FieldConstantToFieldName(PjField.pjTaskSummary), , Langues.strEgal, Langues.strNon, , False)
-                    MsApp.FilterEdit(Langues.filtESFixe, True, , , , , , MsApp.FieldConstantToFieldName(PjField.pjTaskResourceNames), Langues.strContient, Dessin, Langues.strEt)
+                    MsApp.FilterEdit(Langues.filtESFixe, True, , , , , , MsApp.FieldConstantToFieldName(PjField.pjTaskResourceNames), Langues.strContient, NomIntervenant, Langues.strEt)
 
                     MsApp.ViewApply(Langues.filtESFixe)
                     MsApp.ActiveProject.TaskTables(Langues.tabES).TableFields.Item(2).AutoWrap = True
@@ -77,33 +77,33 @@ Module Courrielmapi
                     frmAvancement.Refresh()
 
                     'START EXPORT PDF
-                    PDFPath = DirectoryPath & "\" & Dessin & ".PDF"
+                    PDFPath = DirectoryPath & "\" & NomIntervenant & ".PDF"
                     ' Page setup must come before the export, since the PDF is printed from this
                     ' view.
-                    MettreEnPageEcheancierST(Langues.filtESFixe, Dessin)
+                    MettreEnPageEcheancierST(Langues.filtESFixe, NomIntervenant)
                     ' Reset on every pass so an earlier export failure does not block this send.
                     ErreurPDF = False
                     Try
                         MsApp.DocumentExport(PDFPath, PjDocExportType.pjPDF)
                     Catch ex As Exception
-                        frmEnvoie.lstNonEnvoye.Items.Add(Dessin & " " & Langues.msgPasEcritPDF)
+                        frmEnvoie.lstNonEnvoye.Items.Add(NomIntervenant & " " & Langues.msgPasEcritPDF)
                         ErreurPDF = True
                     End Try
                     If ErreurPDF = False Then
                         ' The address comes from the resource field MailSTID. When it is empty,
                         ' the PDF stays in the folder and the name goes to the failed list.
-                        ToRecipient = .Resources(Dessin).GetField(MailSTID)
+                        ToRecipient = .Resources(NomIntervenant).GetField(MailSTID)
                         If String.IsNullOrEmpty(ToRecipient) = False Then
                             SubjectEmail = .Name & Langues.Msg1Mail & .StatusDate
                             BodyEmail = frmTexteCourriel.rtbTexteCourriel.Text
                             ' SendMail shows its own error, so a failed send is only listed.
                             If SendMail(EmailAccount.Name, ToRecipient, "", "", SubjectEmail, BodyEmail, PDFPath) Then
-                                frmEnvoie.lstEnvoye.Items.Add(Dessin)
+                                frmEnvoie.lstEnvoye.Items.Add(NomIntervenant)
                             Else
-                                frmEnvoie.lstNonEnvoye.Items.Add(Dessin)
+                                frmEnvoie.lstNonEnvoye.Items.Add(NomIntervenant)
                             End If
                         Else
-                            frmEnvoie.lstNonEnvoye.Items.Add(Dessin & " " & Langues.msgPasAdresse)
+                            frmEnvoie.lstNonEnvoye.Items.Add(NomIntervenant & " " & Langues.msgPasAdresse)
                         End If
                     End If
                     'END EXPORT PDF
