@@ -112,15 +112,15 @@ Module Dessins_Atelier
             wbkDessins = XlApp.Workbooks.Open(gstrNomFichierExcel)
 
             Dim rgeDessins As Microsoft.Office.Interop.Excel.Range = DefinirChampDessins(wbkDessins.Worksheets("Dessins"))
-            Dim Ndessins As String
+            Dim ErreursListe As String
             ' An empty string means the list passed every check. Anything else is the message
             ' shown to the user, and Excel is closed before anything is created in the project.
-            Ndessins = VerifierListeDesDessins(rgeDessins)
+            ErreursListe = VerifierListeDesDessins(rgeDessins)
 
-            If Not String.IsNullOrEmpty(Ndessins) Then
+            If Not String.IsNullOrEmpty(ErreursListe) Then
                 XlApp.Quit()
                 XlApp = Nothing
-                MsgBox(Ndessins, MsgBoxStyle.Critical, "Erreur Fatal")
+                MsgBox(ErreursListe, MsgBoxStyle.Critical, "Erreur Fatal")
                 MsApp.Calculation = PjCalculation.pjAutomatic
                 ImportDessins = False
                 Exit Sub
@@ -562,9 +562,9 @@ Module Dessins_Atelier
         ' Expects the selected preparation as the first selected task, with its first successor
         ' being the approval. The revision preparation goes just below the original preparation,
         ' and the revision approval just below the original approval.
-        Dim tsk1, tsk2 As Task
+        Dim tskApp, tskPrep As Task
         Dim NoId As Integer
-        Dim tsk3 As Task
+        Dim tskSuivante As Task
         Dim tskRevPrep As Task
         Dim NomRevisionApp As String
         Dim NvTache As Task
@@ -573,44 +573,44 @@ Module Dessins_Atelier
         Dim NomLivpreparation As String = ""
 
         'Inserer une activité de Préparation et d'approbation pour la révision 
-        tsk2 = MsApp.ActiveSelection.Tasks(1)
+        tskPrep = MsApp.ActiveSelection.Tasks(1)
 
-        tsk1 = tsk2.SuccessorTasks(1)
+        tskApp = tskPrep.SuccessorTasks(1)
 
-        tsk3 = MsApp.ActiveProject.Tasks(tsk2.ID + 1)
-        NomPrepRevision = NomRevision(tsk2.Name, NoRevision)
+        tskSuivante = MsApp.ActiveProject.Tasks(tskPrep.ID + 1)
+        NomPrepRevision = NomRevision(tskPrep.Name, NoRevision)
         CopieEnCours = True
         ' The revision preparation is linked after the original preparation. The link added
         ' further down also makes it wait for the original approval.
-        CreerUneActivite(NomPrepRevision, tsk3.Name, tsk2.Name, tsk2.Resources(1).Name, DureePreparation, gcstPreparationDessin, tsk2.GetField(SectionDevisID), tsk2.GetField(NoDessinID), tsk2.OutlineLevel)
+        CreerUneActivite(NomPrepRevision, tskSuivante.Name, tskPrep.Name, tskPrep.Resources(1).Name, DureePreparation, gcstPreparationDessin, tskPrep.GetField(SectionDevisID), tskPrep.GetField(NoDessinID), tskPrep.OutlineLevel)
 
         'rajouter la revision de l'approbation
         tskRevPrep = MsApp.ActiveProject.Tasks(NomPrepRevision)
 
-        NoId = tsk1.ID + 1
-        tsk3 = MsApp.ActiveProject.Tasks(NoId)
-        NomRevisionApp = NomRevision(tsk1.Name, NoRevision)
+        NoId = tskApp.ID + 1
+        tskSuivante = MsApp.ActiveProject.Tasks(NoId)
+        NomRevisionApp = NomRevision(tskApp.Name, NoRevision)
 
-        CreerUneActivite(NomRevisionApp, tsk3.Name, tskRevPrep.Name, tsk1.Resources(1).Name, Dureeapprobation, gcstApprobationDessin, tsk2.GetField(SectionDevisID), tsk2.GetField(NoDessinID))
+        CreerUneActivite(NomRevisionApp, tskSuivante.Name, tskRevPrep.Name, tskApp.Resources(1).Name, Dureeapprobation, gcstApprobationDessin, tskPrep.GetField(SectionDevisID), tskPrep.GetField(NoDessinID))
 
         NvTache = MsApp.ActiveProject.Tasks(NomRevisionApp)
 
         ' The revision approval takes over the original approval's successors, including the link
         ' to fabrication.
-        NvTache.Successors = tsk1.Successors
+        NvTache.Successors = tskApp.Successors
 
-        tskRevPrep.LinkPredecessors(tsk1, PjTaskLinkType.pjFinishToStart)
+        tskRevPrep.LinkPredecessors(tskApp, PjTaskLinkType.pjFinishToStart)
 
         MsApp.Alerts(True)
 
-        Dim FrmPreRevision As Boolean
+        Dim SuccesseurFab As Boolean
 
         ' Only the first successor is examined, and the flag is set only when it is a fabrication
         ' task.
         For Each tskTmp In NvTache.SuccessorTasks
             If tskTmp IsNot Nothing Then
                 If tskTmp.GetField(TypeActID) = gcstFabrication Then
-                    FrmPreRevision = True
+                    SuccesseurFab = True
 
                     NomLivpreparation = tskTmp.Name
                     Exit For
@@ -623,7 +623,7 @@ Module Dessins_Atelier
         Next
         ' Preparations at level 4 sit under a drawing sub-title, and no delivery dates are written
         ' for them here.
-        If tsk2.OutlineLevel = 4 Then FrmPreRevision = False
+        If tskPrep.OutlineLevel = 4 Then SuccesseurFab = False
 
         ' The project is recalculated before NvTache.Finish is read, so the copied date reflects
         ' the new links.
@@ -631,7 +631,7 @@ Module Dessins_Atelier
 
         tskRevPrep.SetField(ARecevoirARchID, NvTache.Finish)
 
-        If FrmPreRevision Then
+        If SuccesseurFab Then
             'trouver la date de livraison requise au sommaire si la tache est la première
 
 
@@ -650,9 +650,9 @@ Module Dessins_Atelier
         End If
         ' RevDessin refuses a preparation whose RetourSTID is "NC", so this field holds the date
         ' the revision starts from.
-        tskRevPrep.ActualStart = tsk2.GetField(RetourSTID)
+        tskRevPrep.ActualStart = tskPrep.GetField(RetourSTID)
 
-        CalculerDessin(tskRevPrep, PjField.pjTaskActualStart, tsk2.GetField(RetourSTID))
+        CalculerDessin(tskRevPrep, PjField.pjTaskActualStart, tskPrep.GetField(RetourSTID))
 
     End Sub
 
@@ -685,8 +685,8 @@ Module Dessins_Atelier
     ''' drawings.
     ''' </summary>
     Public Function VerifierListeDesDessins(ByVal liste As Microsoft.Office.Interop.Excel.Range) As String
-        Dim DessinsExiste, DessinsExcel As String
-        Dim DMercu, DSection, DNumero As String
+        Dim LignesVides, LignesSansTitre As String
+        Dim LignesSansMarque, LignesSansPreparateur, LignesSansApprobateur As String
         Dim i As Integer
         Dim j As Integer
         Dim Vide As Boolean
@@ -700,11 +700,11 @@ Module Dessins_Atelier
 
         If liste.Cells(2, 3).text <> "" Then            'on vérifie si la première ligne est vide
 
-            DSection = ""
-            DNumero = ""
-            DessinsExcel = ""
-            DMercu = ""
-            DessinsExiste = ""
+            LignesSansPreparateur = ""
+            LignesSansApprobateur = ""
+            LignesSansTitre = ""
+            LignesSansMarque = ""
+            LignesVides = ""
             For i = 2 To liste.Rows.Count
                 FrmBarre.PrbAvancement.PerformStep()
                 With liste
@@ -717,11 +717,11 @@ Module Dessins_Atelier
 
                     Next
 
-                    If Vide Then DessinsExiste += Str(i) & ","                  'si la ligne est vide alors 
-                    If String.IsNullOrEmpty(.Cells(i, 3).text) Then DessinsExcel += Str(i) & ", "
-                    If String.IsNullOrEmpty(.Cells(i, 4).text) And String.IsNullOrEmpty(.Cells(i, 5).text) And String.IsNullOrEmpty(.Cells(i, 6).text) Then DMercu += Str(i) & ", "
-                    If String.IsNullOrEmpty(.Cells(i, 7).text) Then DSection += Str(i) & ", "
-                    If String.IsNullOrEmpty(.Cells(i, 9).text) Then DNumero += Str(i) & ", "
+                    If Vide Then LignesVides += Str(i) & ","                  'si la ligne est vide alors 
+                    If String.IsNullOrEmpty(.Cells(i, 3).text) Then LignesSansTitre += Str(i) & ", "
+                    If String.IsNullOrEmpty(.Cells(i, 4).text) And String.IsNullOrEmpty(.Cells(i, 5).text) And String.IsNullOrEmpty(.Cells(i, 6).text) Then LignesSansMarque += Str(i) & ", "
+                    If String.IsNullOrEmpty(.Cells(i, 7).text) Then LignesSansPreparateur += Str(i) & ", "
+                    If String.IsNullOrEmpty(.Cells(i, 9).text) Then LignesSansApprobateur += Str(i) & ", "
                 End With
             Next
             FrmBarre.Close()
@@ -729,12 +729,12 @@ Module Dessins_Atelier
 
             VerifierListeDesDessins = ""
 
-            If DessinsExiste.Length <> 0 Then VerifierListeDesDessins = msg7DA & DessinsExiste & msg8DA & vbCrLf & vbCrLf
-            If DessinsExcel.Length <> 0 Then VerifierListeDesDessins &= msg9DA & DessinsExcel & vbCrLf & vbCrLf
+            If LignesVides.Length <> 0 Then VerifierListeDesDessins = msg7DA & LignesVides & msg8DA & vbCrLf & vbCrLf
+            If LignesSansTitre.Length <> 0 Then VerifierListeDesDessins &= msg9DA & LignesSansTitre & vbCrLf & vbCrLf
 
-            If DMercu.Length <> 0 Then VerifierListeDesDessins &= msg10DA & DMercu & vbCrLf & vbCrLf
-            If DSection.Length <> 0 Then VerifierListeDesDessins &= msg11DA & DSection & vbCrLf & vbCrLf & vbCrLf
-            If DNumero.Length <> 0 Then VerifierListeDesDessins &= msg12DA & DNumero & vbCrLf & vbCrLf
+            If LignesSansMarque.Length <> 0 Then VerifierListeDesDessins &= msg10DA & LignesSansMarque & vbCrLf & vbCrLf
+            If LignesSansPreparateur.Length <> 0 Then VerifierListeDesDessins &= msg11DA & LignesSansPreparateur & vbCrLf & vbCrLf & vbCrLf
+            If LignesSansApprobateur.Length <> 0 Then VerifierListeDesDessins &= msg12DA & LignesSansApprobateur & vbCrLf & vbCrLf
             If VerifierListeDesDessins.Length <> 0 Then
                 VerifierListeDesDessins &= msg13DA
             End If
@@ -1197,7 +1197,7 @@ Module Dessins_Atelier
         Dim tskTmp As Task
 
         For Each tskTmp In Tache.SuccessorTasks
-            If tskTmp.GetField(TypeActID) = 3 Then
+            If tskTmp.GetField(TypeActID) = gcstFabrication Then
                 Return tskTmp
             End If
         Next
@@ -1420,7 +1420,7 @@ Module Dessins_Atelier
         TypeActivite = MsApp.ActiveSelection.Tasks(1).GetField(TypeActID)
         ' Only drawing preparations (type 1) can be chosen; the approval and fabrication are
         ' removed through it.
-        If TypeActivite = 1 Then
+        If TypeActivite = gcstPreparationDessin Then
             LigneCourante = MsApp.ActiveSelection.Tasks(1)
         Else
             MsgBox(msg25DA)
@@ -1523,13 +1523,13 @@ Module Dessins_Atelier
 
 
                     tskAutre = MsApp.ActiveProject.Tasks(1)
-                    While tskAutre.GetField(TypeActID) <> 1
+                    While tskAutre.GetField(TypeActID) <> gcstPreparationDessin
                         tskAutre = MsApp.ActiveProject.Tasks(tskAutre.ID + 1)
                     End While
                     IdTskFin = tskAutre.ID - 1    'donne la dernière id avant le sommaire dessin
 
                     If Not OCTCree Then
-                        CreerUneActivite(NomOctroiSc, strPrepDessins, gstrPredecesseurOSC, ResTmp.Name, gstrDureeOctroi, 4)
+                        CreerUneActivite(NomOctroiSc, strPrepDessins, gstrPredecesseurOSC, ResTmp.Name, gstrDureeOctroi, gcstOctroiSC)
                     End If
                 End If
 
@@ -1719,7 +1719,7 @@ Module Dessins_Atelier
         CopieEnCours = True
 
         ' Award tasks are the contiguous type-4 rows right after the award summary.
-        While MsApp.ActiveProject.Tasks(NoTsk).GetField(TypeActID) = 4
+        While MsApp.ActiveProject.Tasks(NoTsk).GetField(TypeActID) = gcstOctroiSC
             tsktmp = MsApp.ActiveProject.Tasks(NoTsk)
 
             ' The free slack comes from the award itself when its first successor is untyped.

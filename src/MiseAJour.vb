@@ -21,7 +21,7 @@ Module MiseAJour
         Dim FDateEtat As New frmDateDetat
         Dim DPeriodeDebut, DPeriodeFin As String
 
-        MsApp.OptionsViewEx(, 20)
+        MsApp.OptionsViewEx(, PjDateFormat.pjDate_mm_dd_yyyy)
 
         FDateEtat.lblTitreDate.Text = msg1MAJ
         FDateEtat.ShowDialog()
@@ -50,7 +50,7 @@ Module MiseAJour
         MsApp.OptionsSave(, , , , , False)
         EnSauvegarde = False
 
-        MsApp.OptionsViewEx(, 20)
+        MsApp.OptionsViewEx(, PjDateFormat.pjDate_mm_dd_yyyy)
         Fdate.ShowDialog()
         If Cancel Then Exit Sub
             Dim NomProj As String
@@ -140,7 +140,7 @@ Module MiseAJour
     Public Sub Plan_Court_terme()
         Dim FDateEtat As New frmDateDetat
         Dim DPeriodeDebut, DPeriodeFin As String
-        MsApp.OptionsViewEx(, 20)
+        MsApp.OptionsViewEx(, PjDateFormat.pjDate_mm_dd_yyyy)
         FDateEtat.ShowDialog()
         If Cancel Then Exit Sub
         NomFichierActif = MsApp.ActiveProject.FullName
@@ -230,7 +230,7 @@ Module MiseAJour
         Dim T, TPredExec As MSProject.Task
 
         Dim TODC As MSProject.Task
-        Dim IndInspAtelier As MSProject.Task
+        Dim TEtapePrec As MSProject.Task
             Dim ODC As Boolean
 
             Cancel = False
@@ -326,29 +326,29 @@ Module MiseAJour
             End If
 
             ' Holds the previous step, so each new task is linked after it.
-            IndInspAtelier = T
+            TEtapePrec = T
 
             T = MsApp.ActiveProject.Tasks.Add(prefPrixODC & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrEG).ID)
             T.SetField(TypeActID, 6)
-            T.LinkPredecessors(IndInspAtelier)
+            T.LinkPredecessors(TEtapePrec)
 
-            IndInspAtelier = T
+            TEtapePrec = T
             T = MsApp.ActiveProject.Tasks.Add(prefApArchODC & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrArchitecte).ID)
             T.SetField(TypeActID, 6)
-            T.LinkPredecessors(IndInspAtelier)
+            T.LinkPredecessors(TEtapePrec)
 
-            IndInspAtelier = T
+            TEtapePrec = T
             T = MsApp.ActiveProject.Tasks.Add(prefApProp & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrProp).ID)
             T.SetField(TypeActID, 6)
-            T.LinkPredecessors(IndInspAtelier)
+            T.LinkPredecessors(TEtapePrec)
 
-            IndInspAtelier = T
+            TEtapePrec = T
             T = MsApp.ActiveProject.Tasks.Add(ExecODC & TitreActivite)
             T.OutlineLevel = 3
             T.Assignments.Add(ResourceID:=MsApp.ActiveProject.Resources(gstrEG).ID)
@@ -356,7 +356,7 @@ Module MiseAJour
 
 
             If Not FODC.ChkExecutoire.Checked Then
-                T.LinkPredecessors(IndInspAtelier)
+                T.LinkPredecessors(TEtapePrec)
             End If
 
             ListeAct = New Collection
