@@ -644,8 +644,8 @@ Partial Module SubInitialisation
             Dim ProjetVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineFinish) & "]"
             Dim DateEtat As String = "[" & Langues.PjProjStatusdate & "]"
             Dim DebutVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineStart) & "]"
-            Dim CoutEstime As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineDuration) & "]"
-            Dim Calendarait As String = "[" & Langues.pjProjCalendrier & "]"
+            Dim DureeVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineDuration) & "]"
+            Dim CalendrierProjet As String = "[" & Langues.pjProjCalendrier & "]"
 
             ' The result is 0 when Cost is 0 or the baseline starts after the status date. It is
             ' the full Cost once the baseline finish has passed. In between, it is elapsed
@@ -655,7 +655,7 @@ Partial Module SubInitialisation
             str2 = "Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & "Iif(" & ProjetVisee & "<" & DateEtat & Langues.Sep & CoutFinalPrev & Langues.Sep & "Iif(" & ProjetVisee & ">" & _
                     DateEtat & "And" & DebutVisee & "<" & DateEtat & _
                     Langues.Sep & "(Iif(" & ProjetVisee & ">" & DateEtat & "And" & DebutVisee & "<" & DateEtat & _
-                    Langues.Sep & "(ProjDateDIff(" & DebutVisee & Langues.Sep & DateEtat & Langues.Sep & Calendarait & ")/480)" & Langues.Sep & "0))*(Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & CoutFinalPrev & "/" & CoutEstime & "*480))" & Langues.Sep & "0)))"
+                    Langues.Sep & "(ProjDateDIff(" & DebutVisee & Langues.Sep & DateEtat & Langues.Sep & CalendrierProjet & ")/480)" & Langues.Sep & "0))*(Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & CoutFinalPrev & "/" & DureeVisee & "*480))" & Langues.Sep & "0)))"
             .CustomFieldSetFormula(VPID, str2)
 
             'section Suivi des Présences
