@@ -493,7 +493,7 @@ Partial Module SubInitialisation
             ' cpt is reused as the list code. Langues.LumCHoix needs indexes 0 to 6, matching the
             ' seven indicator criteria below.
             For cpt = 0 To 6
-                .CustomFieldValueListAdd(CInt(LumieresID), cpt, Langues.LumCHoix(cpt))
+                .CustomFieldValueListAdd(LumieresID, cpt, Langues.LumCHoix(cpt))
             Next
             ' Lumieres icons by value: 0 clock, 1 red, 2 yellow, 3 green, 4 check mark, 5 push
             ' pin, 6 delete mark. They apply to non-summary tasks only.
