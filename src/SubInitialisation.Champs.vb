@@ -497,16 +497,16 @@ Partial Module SubInitialisation
             Next
             ' Lumieres icons by value: 0 clock, 1 red, 2 yellow, 3 green, 4 check mark, 5 push
             ' pin, 6 delete mark. They apply to non-summary tasks only.
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 0.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorClock, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 1)
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 1.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereRed, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 2)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "0", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorClock, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 1)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "1", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereRed, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 2)
 
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 2.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereYellow, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 3)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "2", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereYellow, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 3)
 
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 3.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereGreen, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 4)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "3", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereGreen, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 4)
 
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 4.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorCheckMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 5)
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 5.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorPushPin, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 6)
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 6.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorDeleteMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 7)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "4", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorCheckMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 5)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "5", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorPushPin, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 6)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "6", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorDeleteMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 7)
             'Section LumDIT
             .CustomFieldPropertiesEx(LumDITID, Microsoft.Office.Interop.MSProject.PjCustomFieldAttribute.pjFieldAttributeFormula, PjSummaryCalc.pjCalcNone, True, Type.Missing, False)
             ' Result codes: 3 when Actual Finish is 100000 or less, which is taken as finished.
