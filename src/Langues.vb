@@ -3539,8 +3539,8 @@ End Sub
         Select Case General.ChoixLangue
             ' English list. The names go into Nomfr even in this branch.
             Case 1033 'la version anglaise
-                ' Type stays 2 for every entry in both branches.
-                Ress.Type = 2
+                ' Type stays pjResourceTypeCost for every entry in both branches.
+                Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Groupe = "EX"
                 Ress.Nomfr = "Laboratory underwriter's"
                 ' NomEn is set empty once and never changed, so every entry carries an empty
@@ -3781,7 +3781,7 @@ End Sub
                 ' The last English entry, the buyer, goes into index 75, the upper bound of the
                 ' array.
                 Ress.Groupe = "CS"
-                Ress.Type = 2
+                Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Nomfr = "Buyer"
                 i = i + 1
                 gRessources(i) = Ress
@@ -3789,7 +3789,7 @@ End Sub
             ' French list, built in the same order with one entry per index as the English list,
             ' so both branches end at index 75.
             Case 1036 'la version française
-                Ress.Type = 2
+                Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Groupe = "EX"
                 ' Entry 1. The French names also go into Nomfr, and NomEn stays empty.
                 Ress.Nomfr = "Laboratoire underwriter's"
@@ -3802,12 +3802,12 @@ End Sub
                 ' The group codes here must match the French strGroupe values: CL, CO, ES, FO, PE
                 ' and EX.
                 Ress.Groupe = "CL"
-                Ress.Type = 2
+                Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Nomfr = "Client"
                 i = i + 1
                 gRessources(i) = Ress
                 Ress.Groupe = "CO"
-                Ress.Type = 2
+                Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Nomfr = "Consultant Service Alimentaire"
                 i = i + 1
                 gRessources(i) = Ress
@@ -3977,7 +3977,7 @@ End Sub
                 gRessources(i) = Ress
                 ' Entries 59 to 74 are suppliers and inherit "FO".
                 Ress.Groupe = "FO"
-                Ress.Type = 2
+                Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Nomfr = "Fournisseur accessoires de toilettes"
                 i = i + 1
                 gRessources(i) = Ress
@@ -4028,7 +4028,7 @@ End Sub
                 gRessources(i) = Ress
                 ' The last French entry, the buyer, in group PE at index 75.
                 Ress.Groupe = "PE"
-                Ress.Type = 2
+                Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Nomfr = "Acheteur"
                 i = i + 1
                 gRessources(i) = Ress
