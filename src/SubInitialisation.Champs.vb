@@ -493,20 +493,20 @@ Partial Module SubInitialisation
             ' cpt is reused as the list code. Langues.LumCHoix needs indexes 0 to 6, matching the
             ' seven indicator criteria below.
             For cpt = 0 To 6
-                .CustomFieldValueListAdd(CInt(LumieresID), cpt, Langues.LumCHoix(cpt))
+                .CustomFieldValueListAdd(LumieresID, cpt, Langues.LumCHoix(cpt))
             Next
             ' Lumieres icons by value: 0 clock, 1 red, 2 yellow, 3 green, 4 check mark, 5 push
             ' pin, 6 delete mark. They apply to non-summary tasks only.
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 0.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorClock, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 1)
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 1.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereRed, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 2)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "0", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorClock, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 1)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "1", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereRed, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 2)
 
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 2.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereYellow, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 3)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "2", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereYellow, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 3)
 
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 3.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereGreen, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 4)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "3", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorSphereGreen, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 4)
 
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 4.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorCheckMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 5)
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 5.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorPushPin, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 6)
-            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, 6.ToString, Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorDeleteMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 7)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "4", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorCheckMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 5)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "5", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorPushPin, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 6)
+            .CustomFieldIndicatorAdd(LumieresID, Microsoft.Office.Interop.MSProject.PjComparison.pjCompareEquals, "6", Microsoft.Office.Interop.MSProject.PjIndicator.pjIndicatorDeleteMark, Microsoft.Office.Interop.MSProject.PjCriteriaList.pjCriteriaNonSummary, 7)
             'Section LumDIT
             .CustomFieldPropertiesEx(LumDITID, Microsoft.Office.Interop.MSProject.PjCustomFieldAttribute.pjFieldAttributeFormula, PjSummaryCalc.pjCalcNone, True, Type.Missing, False)
             ' Result codes: 3 when Actual Finish is 100000 or less, which is taken as finished.
@@ -644,8 +644,8 @@ Partial Module SubInitialisation
             Dim ProjetVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineFinish) & "]"
             Dim DateEtat As String = "[" & Langues.PjProjStatusdate & "]"
             Dim DebutVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineStart) & "]"
-            Dim CoutEstime As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineDuration) & "]"
-            Dim Calendarait As String = "[" & Langues.pjProjCalendrier & "]"
+            Dim DureeVisee As String = "[" & .FieldConstantToFieldName(PjField.pjTaskBaselineDuration) & "]"
+            Dim CalendrierProjet As String = "[" & Langues.pjProjCalendrier & "]"
 
             ' The result is 0 when Cost is 0 or the baseline starts after the status date. It is
             ' the full Cost once the baseline finish has passed. In between, it is elapsed
@@ -655,7 +655,7 @@ Partial Module SubInitialisation
             str2 = "Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & "Iif(" & ProjetVisee & "<" & DateEtat & Langues.Sep & CoutFinalPrev & Langues.Sep & "Iif(" & ProjetVisee & ">" & _
                     DateEtat & "And" & DebutVisee & "<" & DateEtat & _
                     Langues.Sep & "(Iif(" & ProjetVisee & ">" & DateEtat & "And" & DebutVisee & "<" & DateEtat & _
-                    Langues.Sep & "(ProjDateDIff(" & DebutVisee & Langues.Sep & DateEtat & Langues.Sep & Calendarait & ")/480)" & Langues.Sep & "0))*(Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & CoutFinalPrev & "/" & CoutEstime & "*480))" & Langues.Sep & "0)))"
+                    Langues.Sep & "(ProjDateDIff(" & DebutVisee & Langues.Sep & DateEtat & Langues.Sep & CalendrierProjet & ")/480)" & Langues.Sep & "0))*(Iif(" & CoutFinalPrev & "=0" & Langues.Sep & "0" & Langues.Sep & CoutFinalPrev & "/" & DureeVisee & "*480))" & Langues.Sep & "0)))"
             .CustomFieldSetFormula(VPID, str2)
 
             'section Suivi des Présences
