@@ -959,7 +959,7 @@ Public NotInheritable Class ThisAddIn
                                         If tsk.SuccessorTasks.Count <> 0 Then
                                             For Each TacheSC In tsk.SuccessorTasks
                                                 ' Si succédans = Faire approuver  | dessin fournisseur -> faire corriger ()
-                                                If TacheSC.GetField(TypeActID) = 2 Then
+                                                If TacheSC.GetField(TypeActID) = gcstApprobationDessin Then
 
                                                     ' Identifier la tache pour la correction du dessin
                                                     ' **************
@@ -974,7 +974,7 @@ Public NotInheritable Class ThisAddIn
                                                     ' **************
                                                     For Each LivraisonSC In TacheSC.SuccessorTasks
 
-                                                        If LivraisonSC.GetField(TypeActID) = 3 Then
+                                                        If LivraisonSC.GetField(TypeActID) = gcstFabrication Then
 
                                                             CorrectionEnCours = True
 
@@ -1016,7 +1016,7 @@ Public NotInheritable Class ThisAddIn
                                         ' ***************
                                         If tsk.SuccessorTasks.Count <> 0 Then
                                             For Each TacheSC In tsk.SuccessorTasks
-                                                If TacheSC.GetField(TypeActID) = 3 Then
+                                                If TacheSC.GetField(TypeActID) = gcstFabrication Then
                                                     ' Identifier la tache pour la correction du dessin
                                                     CorrectionEnCours = True
 
@@ -1308,7 +1308,7 @@ Public NotInheritable Class ThisAddIn
             tacheDessin = MsApp.ActiveProject.Tasks(DessinAAjuster)
 
 
-            If tacheDessin.GetField(TypeActID) = 1 Then
+            If tacheDessin.GetField(TypeActID) = gcstPreparationDessin Then
                 ' These writes are the add-in's own, so they are neither checked nor logged.
                 CopieEnCours = True
 
