@@ -3538,7 +3538,7 @@ End Sub
         ' default.
         Select Case General.ChoixLangue
             ' English list. The names go into Nomfr even in this branch.
-            Case Microsoft.Office.Core.MsoLanguageID.msoLanguageIDEnglishUS 'la version anglaise
+            Case 1033 'la version anglaise
                 ' Type stays pjResourceTypeCost for every entry in both branches.
                 Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Groupe = "EX"
@@ -3788,7 +3788,7 @@ End Sub
 
             ' French list, built in the same order with one entry per index as the English list,
             ' so both branches end at index 75.
-            Case Microsoft.Office.Core.MsoLanguageID.msoLanguageIDFrench 'la version française
+            Case 1036 'la version française
                 Ress.Type = PjResourceTypes.pjResourceTypeCost
                 Ress.Groupe = "EX"
                 ' Entry 1. The French names also go into Nomfr, and NomEn stays empty.
