@@ -94,7 +94,7 @@ Public Class frmDIT
             TK = MsApp.ActiveProject.Tasks.Add(NomTache,NextActiviteID)
         End If
         
-        TK.SetField(CInt(TypeActID), "5")
+        TK.SetField(TypeActID, "5")
 
         ' Indents the new task one level below the top-level tasks.
         TK.OutlineLevel = 2

@@ -19,7 +19,7 @@ Public Class frmLiensConstruction
         Dim Spec As String
         ' For type 2 the trade comes from the first predecessor's resources, so such a task needs
         ' at least one predecessor.
-        If Activite.GetField(CInt(TypeActID)) = gcstApprobationDessin Then
+        If Activite.GetField(TypeActID) = gcstApprobationDessin Then
             Spec = Activite.PredecessorTasks(1).ResourceNames
         Else
             Spec = Activite.ResourceNames
@@ -39,7 +39,7 @@ Public Class frmLiensConstruction
             If ActeP IsNot Nothing Then
                 ' InStr matches any substring of the resource names; only non-summary tasks of
                 ' type 0 are listed.
-                If ActeP.Summary = False And InStr(ActeP.ResourceNames, NomSpec) <> 0 And ActeP.GetField(CInt(TypeActID)) = 0 Then
+                If ActeP.Summary = False And InStr(ActeP.ResourceNames, NomSpec) <> 0 And ActeP.GetField(TypeActID) = 0 Then
                     ' Column 0 holds the ID, which cmdSuivant uses to find the task, and column 1
                     ' the name.
                     LigneItem = LivSuccesseurs.Items.Add(ActeP.ID)
@@ -95,7 +95,7 @@ Public Class frmLiensConstruction
         End While
         ' Reaching type 0 ends the walk: after strPrepDessins it continues past strFabLiv,
         ' otherwise linking is complete.
-        If Activite.GetField(CInt(TypeActID)) = 0 Then           ' On est arrivé à la dernière activité de construction
+        If Activite.GetField(TypeActID) = 0 Then           ' On est arrivé à la dernière activité de construction
             If Activite.Name = strPrepDessins Then
                 Activite = MsApp.ActiveProject.Tasks(MsApp.ActiveProject.Tasks(strFabLiv).ID + 1)
             Else
@@ -108,7 +108,7 @@ Public Class frmLiensConstruction
         End If
         lblActivite.Text = Activite.Name
         Dim Spec As String
-        If Activite.GetField(CInt(TypeActID)) = gcstApprobationDessin Then
+        If Activite.GetField(TypeActID) = gcstApprobationDessin Then
             Spec = Activite.PredecessorTasks(1).ResourceNames
         Else
             Spec = Activite.ResourceNames
