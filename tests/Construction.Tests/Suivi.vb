@@ -40,6 +40,34 @@ Public Class Suivi
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Transmettre to every subcontractor: the e-mail text (texte, or the one shown when Nothing), then
+    ''' OK on each of the messages that follow, then reads the lists of sent and not sent.
+    ''' </summary>
+    Private Shared Function Transmettre(texte As String, messages As Integer) As (Envoyes As String(), NonEnvoyes As String())
+        Dim lus As String()() = Nothing
+        Dim reponses As New List(Of Action(Of Form)) From {
+            Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
+                                                          Activer(f)
+                                                          If texte IsNot Nothing Then f.rtbTexteCourriel.Text = texte
+                                                          f.cmbOK.PerformClick()
+                                                      End Sub),
+            Dialogues.Formulaire(Of FrmChoixST)(Sub(f)
+                                                    f.cmbTousES.PerformClick()
+                                                    f.cmbOK.PerformClick()
+                                                End Sub)}
+        reponses.AddRange(Enumerable.Repeat(Dialogues.Bouton("OK"), messages))
+        reponses.Add(Dialogues.Formulaire(Of frmEnvoie)(Sub(f)
+                                                            lus = {f.lstEnvoye.Items.Cast(Of String)().ToArray(), f.lstNonEnvoye.Items.Cast(Of String)().ToArray()}
+                                                            f.cmdOK.PerformClick()
+                                                        End Sub))
+        Using d As New Dialogues(reponses.ToArray())
+            Hote.Ruban().Courriel.PerformClick()
+            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
+        End Using
+        Return (lus(0), lus(1))
+    End Function
+
     <Fact>
     Public Sub TransmettreEnvoieLEcheancierDeChaqueSousTraitantAvecAdresse()
         Dim outbox = CycleDeVie.Dossier()
@@ -47,30 +75,11 @@ Public Class Suivi
         Dim pj = Chantier()
         Dim avec = pj.Tasks("Coffrage").Resources(1), sans = pj.Tasks("Électricité").Resources(1)
         InscrireCourriel(pj, avec, "coffreur@example.com")
-        Dim envoyes As String() = Nothing, nonEnvoyes As String() = Nothing
-        Using d As New Dialogues(
-            Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
-                                                          Activer(f)
-                                                          f.rtbTexteCourriel.Text = "Voici votre échéancier."
-                                                          f.cmbOK.PerformClick()
-                                                      End Sub),
-            Dialogues.Formulaire(Of FrmChoixST)(Sub(f)
-                                                    f.cmbTousES.PerformClick()
-                                                    f.cmbOK.PerformClick()
-                                                End Sub),
-            Dialogues.Bouton("OK"),
-            Dialogues.Formulaire(Of frmEnvoie)(Sub(f)
-                                                   envoyes = f.lstEnvoye.Items.Cast(Of String)().ToArray()
-                                                   nonEnvoyes = f.lstNonEnvoye.Items.Cast(Of String)().ToArray()
-                                                   f.cmdOK.PerformClick()
-                                               End Sub))
-            Hote.Ruban().Courriel.PerformClick()
-            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
-        End Using
+        Dim envoi = Transmettre("Voici votre échéancier.", 1)
 
-        Assert.Equal({avec.Name}, envoyes)
-        Assert.Equal(1, nonEnvoyes.Length)
-        Assert.StartsWith(sans.Name & " ", nonEnvoyes(0))
+        Assert.Equal({avec.Name}, envoi.Envoyes)
+        Assert.Equal(1, envoi.NonEnvoyes.Length)
+        Assert.StartsWith(sans.Name & " ", envoi.NonEnvoyes(0))
         Dim pdf = Path.Combine(pj.Path, "Echeancier_Reference", avec.Name & ".PDF")
         Dim listing = File.ReadAllText(pdf)
         Assert.Contains("Header Center: Échéancier du sous-traitant en " & avec.Name, listing)
@@ -92,28 +101,10 @@ Public Class Suivi
         Dim pj = Chantier()
         Dim avec = pj.Tasks("Coffrage").Resources(1)
         InscrireCourriel(pj, avec, "coffreur@example.com")
-        Dim envoyes As String() = Nothing, nonEnvoyes As String() = Nothing
-        Using d As New Dialogues(
-            Dialogues.Formulaire(Of frmTexteCourriel)(Sub(f)
-                                                          Activer(f)
-                                                          f.cmbOK.PerformClick()
-                                                      End Sub),
-            Dialogues.Formulaire(Of FrmChoixST)(Sub(f)
-                                                    f.cmbTousES.PerformClick()
-                                                    f.cmbOK.PerformClick()
-                                                End Sub),
-            Dialogues.Bouton("OK"), Dialogues.Bouton("OK"),
-            Dialogues.Formulaire(Of frmEnvoie)(Sub(f)
-                                                   envoyes = f.lstEnvoye.Items.Cast(Of String)().ToArray()
-                                                   nonEnvoyes = f.lstNonEnvoye.Items.Cast(Of String)().ToArray()
-                                                   f.cmdOK.PerformClick()
-                                               End Sub))
-            Hote.Ruban().Courriel.PerformClick()
-            Assert.True(d.TousRepondus, String.Join(" | ", d.Messages))
-        End Using
+        Dim envoi = Transmettre(Nothing, 2)
 
-        Assert.Empty(envoyes)
-        Assert.Contains(avec.Name, nonEnvoyes)
+        Assert.Empty(envoi.Envoyes)
+        Assert.Contains(avec.Name, envoi.NonEnvoyes)
     End Sub
 
     <Fact>
