@@ -93,7 +93,7 @@ Namespace Microsoft.Office.Interop.MSProject
             For Each f In {"ID", "Indicators", "Name", "Duration", "Start", "Finish", "Predecessors", "Resource Names"}
                 Tables(0).TableFields.List.Add(New TableField(f))
             Next
-            For Each f In {"ID", "Indicators", "Name", "Type", "Material Label", "Group"}
+            For Each f In {"ID", "Name", "Type", "Material Label", "Group"}
                 Tables(1).TableFields.List.Add(New TableField(f, True))
             Next
             FilterList.Add(New Filter(Me, allT, True)) : FilterList.Add(New Filter(Me, allR, False))
