@@ -115,12 +115,13 @@ Public Class FenetrePrincipale
 
     ''' <summary>Runs what the user asked for, then shows the project as it now is.</summary>
     Private Sub Agir(action As Action)
+        Dim avant = If(MsApp.ActiveProject Is Nothing, Nothing, MsApp.ActiveProject.SelectedRows())
         Try
             action()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Microsoft Project")
         End Try
-        Afficher()
+        Afficher(avant)
     End Sub
 
     Private Sub Ouvrir()
@@ -136,7 +137,7 @@ Public Class FenetrePrincipale
     End Function
 
     ''' <summary>The grid and the status line for the active project and its current view.</summary>
-    Public Sub Afficher()
+    Public Sub Afficher(Optional selectionAvant As List(Of MSProject.Task) = Nothing)
         Dim position As Drawing.Point? = Nothing
         If Grille.CurrentCell IsNot Nothing Then position = New Drawing.Point(Grille.CurrentCell.ColumnIndex, Grille.CurrentCell.RowIndex)
         Remplissage = True
@@ -161,7 +162,12 @@ Public Class FenetrePrincipale
             Etat.Text = ""
         End If
         Remplissage = False
-        ' The cursor stays where the user left it.
+        ' Where the action selected other tasks (the add-in's Find, say), the cursor stands on the first of them; else it stays where the user left it.
+        Dim choisies = If(pj Is Nothing OrElse pj.ShowsResources(), New List(Of MSProject.Task), pj.SelectedRows())
+        Dim choisie = Grille.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(l) choisies.Contains(TryCast(l.Tag, MSProject.Task)))
+        If choisie IsNot Nothing AndAlso (selectionAvant Is Nothing OrElse Not choisies.SequenceEqual(selectionAvant)) Then
+            position = New Drawing.Point(If(position Is Nothing, 0, position.Value.X), choisie.Index)
+        End If
         If position IsNot Nothing AndAlso position.Value.Y < Grille.Rows.Count AndAlso position.Value.X < Grille.Columns.Count Then
             Grille.CurrentCell = Grille.Rows(position.Value.Y).Cells(position.Value.X)
         End If

@@ -44,6 +44,12 @@ Namespace Microsoft.Office.Interop.MSProject
             Selected.Clear()
             Selected.AddRange(rows)
         End Sub
+
+        ''' <summary>The rows the project has selected (by the user or the add-in); none when nothing is.</summary>
+        Public Function SelectedRows() As List(Of Task)
+            Selected.RemoveAll(Function(t) Not TaskList.Contains(t))
+            Return Selected.ToList()
+        End Function
     End Class
 
     Partial Public Class Application
