@@ -288,9 +288,9 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
         ' The selected rows; with none selected, the cursor's row 1, as in a Project window.
         Friend Function SelectedTasks() As List(Of Task)
-            Selected.RemoveAll(Function(t) Not TaskList.Contains(t))
-            If Selected.Count = 0 AndAlso TaskList.Count > 0 Then Return New List(Of Task) From {TaskList(0)}
-            Return Selected.ToList()
+            Dim rows = SelectedRows()
+            If rows.Count = 0 AndAlso TaskList.Count > 0 Then rows.Add(TaskList(0))
+            Return rows
         End Function
         Friend Function FindView(name As String) As View
             Return ViewList.Find(Function(v) v.Name.Equals(If(name, ""), StringComparison.OrdinalIgnoreCase))
